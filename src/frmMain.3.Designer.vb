@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents imgMain As System.Windows.Forms.PictureBox
+    Friend WithEvents grpSource As System.Windows.Forms.GroupBox
+    Friend WithEvents grpResult As System.Windows.Forms.GroupBox
+    Friend WithEvents imgResult As System.Windows.Forms.PictureBox
+    Friend WithEvents imgPreview As System.Windows.Forms.PictureBox
+    Friend WithEvents panHolder As System.Windows.Forms.Panel
+    Friend WithEvents grpFine As System.Windows.Forms.GroupBox
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents nudSelStep As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtStatusBar As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripButton22 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents panQuickLaunch As System.Windows.Forms.Panel
+    Friend WithEvents lblQuickLaunch As System.Windows.Forms.Label
+    Friend WithEvents panQL_0 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_4 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_3 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_2 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_1 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_9 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_8 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_7 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_6 As System.Windows.Forms.Panel
+    Friend WithEvents panQL_5 As System.Windows.Forms.Panel
+    Friend WithEvents imgRulers As System.Windows.Forms.PictureBox
+    Friend WithEvents panInstant As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents nudRange As System.Windows.Forms.NumericUpDown
+    Friend WithEvents imgEX1 As System.Windows.Forms.PictureBox
+    Friend WithEvents imgEX2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents nudStep As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblFont As System.Windows.Forms.Label
+    Friend WithEvents imgEX3 As System.Windows.Forms.PictureBox
+    Friend WithEvents rbtHor As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtVert As System.Windows.Forms.RadioButton
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+End Class

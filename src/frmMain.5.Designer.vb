@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chkMoveResize As System.Windows.Forms.CheckBox
+    Friend WithEvents panLocation As System.Windows.Forms.Panel
+    Friend WithEvents btnSW As System.Windows.Forms.Button
+    Friend WithEvents btnNW As System.Windows.Forms.Button
+    Friend WithEvents btnSE As System.Windows.Forms.Button
+    Friend WithEvents btnNE As System.Windows.Forms.Button
+    Friend WithEvents chkSquare As System.Windows.Forms.CheckBox
+    Friend WithEvents grpMerge As System.Windows.Forms.GroupBox
+    Friend WithEvents hsbW As System.Windows.Forms.HScrollBar
+    Friend WithEvents hsbH As System.Windows.Forms.HScrollBar
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents hsbX As System.Windows.Forms.HScrollBar
+    Friend WithEvents hsbY As System.Windows.Forms.HScrollBar
+    Friend WithEvents imgEX4 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblIM_W As System.Windows.Forms.Label
+    Friend WithEvents lblIM_H As System.Windows.Forms.Label
+    Friend WithEvents lblIM_X As System.Windows.Forms.Label
+    Friend WithEvents lblIM_Y As System.Windows.Forms.Label
+    Friend WithEvents txtIMH As System.Windows.Forms.TextBox
+    Friend WithEvents txtIMW As System.Windows.Forms.TextBox
+    Friend WithEvents txtIMY As System.Windows.Forms.TextBox
+    Friend WithEvents txtIMX As System.Windows.Forms.TextBox
+    Friend WithEvents lblIM_2 As System.Windows.Forms.Label
+    Friend WithEvents lblIM_1 As System.Windows.Forms.Label
+    Friend WithEvents tbb3D As System.Windows.Forms.Button
+    Friend WithEvents grpControlPanel As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbtSphere As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtFlat As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblBackColor As System.Windows.Forms.PictureBox
+    Friend WithEvents lblAmbilight As System.Windows.Forms.PictureBox
+    Friend WithEvents lbllightColour As System.Windows.Forms.PictureBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents nudDistance As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents nudLevels As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents nudColumns As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudRows As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudRadius As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblColumns As System.Windows.Forms.Label
+    Friend WithEvents lblRows As System.Windows.Forms.Label
+    Friend WithEvents lblRadius As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents btnGrid As System.Windows.Forms.Button
+    Friend WithEvents btnLightBright As System.Windows.Forms.Button
+    Friend WithEvents imgPalette As System.Windows.Forms.PictureBox
+End Class

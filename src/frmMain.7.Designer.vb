@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UserManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OnlineHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FAQFrequentlyAskedQuestionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DiagnosticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PerformanceInfoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HardwareInfoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OperatingSystemInfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductInfoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tstrpMinimize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tstrpClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tstrpFullscreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents lblSeamRetouch As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblUpDown As CalsaVel.SliceClickButton
+    Friend WithEvents lblLeftRight As CalsaVel.SliceClickButton
+    Friend WithEvents lblAdjShowHide As CalsaVel.SliceClickButton
+    Friend WithEvents sbtUpDwn As CalsaVel.SliceClickButton
+    Friend WithEvents sbtMenus As CalsaVel.SliceClickButton
+    Friend WithEvents btnSwitch As System.Windows.Forms.Button
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblCrop As CalsaVel.SliceClickButton
+    Friend WithEvents nudCropY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudCropX As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents CropAndResizeCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendTextureTilePreviewWindowToTheNextMonitorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents scbRotate As CalsaVel.SliceClickButton
+    Friend WithEvents panSrcImgCtrl As System.Windows.Forms.Panel
+    Friend WithEvents scbFlipH As CalsaVel.SliceClickButton
+    Friend WithEvents scbFlipV As CalsaVel.SliceClickButton
+    Friend WithEvents scbLoad As CalsaVel.SliceClickButton
+    Friend WithEvents scbColors As CalsaVel.SliceClickButton
+    Friend WithEvents scbFilters As CalsaVel.SliceClickButton
+    Friend WithEvents panGenPatCtrl As System.Windows.Forms.Panel
+    Friend WithEvents scbSave As CalsaVel.SliceClickButton
+    Friend WithEvents scbFlipGV As CalsaVel.SliceClickButton
+    Friend WithEvents scbFlipGH As CalsaVel.SliceClickButton
+    Friend WithEvents scbRotateG As CalsaVel.SliceClickButton
+    Friend WithEvents scbSendToQL As CalsaVel.SliceClickButton
+    Friend WithEvents scbSendPatternToQL As CalsaVel.SliceClickButton
+    Friend WithEvents lblFlip As CalsaVel.SliceOnOffButton
+    Friend WithEvents grpSeamsDistribution As System.Windows.Forms.GroupBox
+    Friend WithEvents chkWallY As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWallX As System.Windows.Forms.CheckBox
+    Friend WithEvents TutorialsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HowToUseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
