@@ -12,6 +12,7 @@ Imports System.IO
 Public Class MainServices
 
     Dim InstSlc As New InstantSliceTexture
+    Dim BatchTex As New BatchInstantTexture
     Dim FilGen As New FilterGen
     Dim sngRGB(2) As Single
     ''' <summary>
@@ -739,8 +740,8 @@ Public Class MainServices
             Select Case frmMain.lblInstant.BorderStyle
                 Case BorderStyle.Fixed3D
                     If frmMain.chk2x2.CheckState = CheckState.Checked Then
-                        bmpCropBitmap = InstSlc.Draw2x2_TB(bmpCropBitmap)
-                        bmpCropBitmap = InstSlc.Draw2x2_LR(bmpCropBitmap)
+                        bmpCropBitmap = BatchTex.Draw2x2_TB(bmpCropBitmap)
+                        bmpCropBitmap = BatchTex.Draw2x2_LR(bmpCropBitmap)
                         bmpCropBitmap = InstSlc.GenerateTexturePattern(bmpCropBitmap)
                     Else
                         bmpCropBitmap = InstSlc.GenerateTexturePattern(bmpCropBitmap)

@@ -716,4 +716,13 @@ Partial Public Class frmBatchConfig
         End If
     End Sub
 
+    'The batch resizes to the size set here
+    Private Sub nudWidth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        szeNewBatchSize.Width = CInt(Me.nudWidth.Value)
+    End Sub
+
+    Private Sub nudHeight_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        szeNewBatchSize.Height = CInt(Me.nudHeight.Value)
+    End Sub
+
 End Class

@@ -6,7 +6,7 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     'Subroutines
-    Private Sub btnGrid_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnGrid_Click(sender As System.Object, e As System.EventArgs) Handles btnGrid.Click
 
         Dim Bitmap_Temp As Bitmap
         Dim BitmapX_Temp As Bitmap
@@ -51,7 +51,7 @@ Partial Public Class frmMain
         nudDistance.Focus()
     End Sub
 
-    Private Sub btnRefresh_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub btnRefresh_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btnRefresh.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' PerformClick raises only Click, so refreshes triggered from btnGrid_Click do not
             ' reach this handler. A real click runs Click first, which reloads the plain texture,
@@ -60,35 +60,35 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub btnLightBright_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnLightBright_Click(sender As System.Object, e As System.EventArgs) Handles btnLightBright.Click
         lbllightColour.BackColor = Color.White
         lblAmbilight.BackColor = Color.White
         nudDistance.Focus()
     End Sub
 
-    Private Sub imgPalette_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub imgPalette_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles imgPalette.MouseClick
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
                 ' Left picks the light colour, right the ambient colour; in MouseMove, held
                 ' buttons allow picking by dragging, and middle sets the background.
-                lbllightColour.BackColor = GetCurrentPixel(imgPalette.Image, e.Location)
+                lbllightColour.BackColor = InstSlc.GetCurrentPixel(imgPalette.Image, e.Location)
             Case Windows.Forms.MouseButtons.Right
-                lblAmbilight.BackColor = GetCurrentPixel(imgPalette.Image, e.Location)
+                lblAmbilight.BackColor = InstSlc.GetCurrentPixel(imgPalette.Image, e.Location)
         End Select
     End Sub
 
-    Private Sub imgPalette_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub imgPalette_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles imgPalette.MouseMove
         Select Case e.Button
             Case Windows.Forms.MouseButtons.Left
-                lbllightColour.BackColor = GetCurrentPixel(imgPalette.Image, e.Location)
+                lbllightColour.BackColor = InstSlc.GetCurrentPixel(imgPalette.Image, e.Location)
             Case Windows.Forms.MouseButtons.Right
-                lblAmbilight.BackColor = GetCurrentPixel(imgPalette.Image, e.Location)
+                lblAmbilight.BackColor = InstSlc.GetCurrentPixel(imgPalette.Image, e.Location)
             Case Windows.Forms.MouseButtons.Middle
-                lblBackColor.BackColor = GetCurrentPixel(imgPalette.Image, e.Location)
+                lblBackColor.BackColor = InstSlc.GetCurrentPixel(imgPalette.Image, e.Location)
         End Select
     End Sub
 
-    Private Sub btnReset_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnReset_Click(sender As System.Object, e As System.EventArgs) Handles btnReset.Click
         lbllightColour.BackColor = Color.White
         lblBackColor.BackColor = Color.LightSteelBlue
         lblAmbilight.BackColor = Color.FromArgb(255, 64, 64, 64)
@@ -103,11 +103,11 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub nudLevels_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub nudLevels_ValueChanged(sender As Object, e As System.EventArgs) Handles nudLevels.ValueChanged
         nudDistance.Focus()
     End Sub
 
-    Private Sub chkZoom_Click(sender As Object, e As System.EventArgs)
+    Private Sub chkZoom_Click(sender As Object, e As System.EventArgs) Handles chkZoom.Click
         Select Case chkZoom.CheckState
             Case CheckState.Checked
                 ' Field of view is PI / intPerspective: 2 gives 90 degrees, 4 gives 45. An
@@ -118,11 +118,11 @@ Partial Public Class frmMain
         End Select
     End Sub
 
-    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         Render()
     End Sub
 
-    Private Sub BackColour_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BackColour_Click(sender As System.Object, e As System.EventArgs) Handles lblBackColor.Click
         Dim diaColours As New ColorDialog
 
         If diaColours.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -130,7 +130,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub rbtBox_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub rbtBox_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbtFlat.CheckedChanged
         If rbtFlat.Checked = True Then
             nudRadius.Increment = 1
             ' For the box, Radius is the width and Rows the height; Columns has no use there. Each
@@ -154,11 +154,11 @@ Partial Public Class frmMain
         btnGrid.Text = "grid on"
     End Sub
 
-    Private Sub rbtSphere_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub rbtSphere_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbtSphere.CheckedChanged
         nudDistance.Focus()
     End Sub
 
-    Private Sub radius_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub radius_ValueChanged(sender As Object, e As System.EventArgs) Handles nudRadius.ValueChanged
         ' ValueChanged can fire during form setup, before a device exists.
         If Me.Created Then
             OnResetDevice(devDevice, Nothing)
@@ -167,7 +167,7 @@ Partial Public Class frmMain
         btnGrid.Text = "grid on"
         nudDistance.Focus()
     End Sub
-    Private Sub Rows_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub Rows_ValueChanged(sender As Object, e As System.EventArgs) Handles nudRows.ValueChanged
         If Me.Created Then
             OnResetDevice(devDevice, Nothing)
         End If
@@ -175,7 +175,7 @@ Partial Public Class frmMain
         btnGrid.Text = "grid on"
         nudDistance.Focus()
     End Sub
-    Private Sub Columns_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub Columns_ValueChanged(sender As Object, e As System.EventArgs) Handles nudColumns.ValueChanged
         If Me.Created Then
             OnResetDevice(devDevice, Nothing)
         End If
@@ -184,7 +184,7 @@ Partial Public Class frmMain
         nudDistance.Focus()
     End Sub
 
-    Private Sub btnRefresh_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnRefresh_Click(sender As System.Object, e As System.EventArgs) Handles btnRefresh.Click
         LoadTex()
         nudDistance.Focus()
     End Sub
@@ -279,7 +279,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub nudDistance_ValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub nudDistance_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudDistance.ValueChanged
         btnGrid.Text = "grid on"
         If nudDistance.Value <= -100 Then
             MsgBox("You have reached the surface of the 'Void' - the ultimate data source for this program." & vbNewLine & "All known laws of physics and mathematics are falling apart here." & vbNewLine & "The roots of this system are unknown and inaccessible, we cannot provide more information about this dimension." & vbNewLine & "We are sorry, but you cannot enter deeper in the subroutines of this universe!", MsgBoxStyle.Critical, "Unknown System Pattern")
@@ -340,11 +340,11 @@ Partial Public Class frmMain
             If bmpCropBitmap Is Nothing Then
                 ' TextureLoader reads from a file, so the image is written to a temporary file
                 ' that is deleted right after loading.
-                imgMain.BackgroundImage.Save(strDefDir & "\TMP\prev.slu")
+                UsrInteract.ImageStreamWrite(strDefDir & "\TMP\prev.slu", imgMain.BackgroundImage, Imaging.ImageFormat.Png)
                 texObjectTexture = TextureLoader.FromFile(devDevice, strDefDir & "\TMP\prev.slu")
                 Microsoft.VisualBasic.FileSystem.Kill(strDefDir & "\TMP\prev.slu")
             Else
-                bmpCropBitmap.Save(strDefDir & "\TMP\prev.slu")
+                UsrInteract.ImageStreamWrite(strDefDir & "\TMP\prev.slu", bmpCropBitmap, Imaging.ImageFormat.Png)
                 texObjectTexture = TextureLoader.FromFile(devDevice, strDefDir & "\TMP\prev.slu")
                 Microsoft.VisualBasic.FileSystem.Kill(strDefDir & "\TMP\prev.slu")
             End If
@@ -434,7 +434,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub PerformanceInfoToolStripMenuItem1_Click(sender As Object, e As System.EventArgs)
+    Private Sub PerformanceInfoToolStripMenuItem1_Click(sender As Object, e As System.EventArgs) Handles PerformanceInfoToolStripMenuItem1.Click
         Try
             frmPerfCount.Show()
             ' An exception from Show is taken to mean the window is already open.
@@ -444,7 +444,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub HardwareInfoToolStripMenuItem1_Click(sender As Object, e As System.EventArgs)
+    Private Sub HardwareInfoToolStripMenuItem1_Click(sender As Object, e As System.EventArgs) Handles HardwareInfoToolStripMenuItem1.Click
         Try
             frmSysInfo.Show(Me)
             ' Placed to the right of the performance window.
@@ -454,11 +454,11 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub OperatingSystemInfoToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
+    Private Sub OperatingSystemInfoToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles OperatingSystemInfoToolStripMenuItem.Click
         MsgBox("Computer Name: " & Environment.MachineName & vbNewLine & vbNewLine & "User Name: " & Environment.UserName & vbNewLine & vbNewLine & "OS Name: " & My.Computer.Info.OSFullName & vbNewLine & vbNewLine & "OS Platform: " & My.Computer.Info.OSPlatform & vbNewLine & vbNewLine & "OS Version: " & My.Computer.Info.OSVersion & vbNewLine & vbNewLine & "OS Language: " & My.Computer.Info.InstalledUICulture.TwoLetterISOLanguageName.ToUpper, MsgBoxStyle.Information, "OS Info")
     End Sub
 
-    Private Sub ProductInfoToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
+    Private Sub ProductInfoToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles ProductInfoToolStripMenuItem.Click
         Dim strProdMsg As String
         ' A zero ID means none was retrieved.
         If lngPID = 0 Then
@@ -487,7 +487,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub AdobePhotoshopToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
+    Private Sub AdobePhotoshopToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles AdobePhotoshopToolStripMenuItem.Click
         Dim psImage As String
 
         psImage = strDefDir & "\TMP\TMP_PS.png"
@@ -498,22 +498,22 @@ Partial Public Class frmMain
             Try
 
                 bmpCropBitmap.Save(psImage)
-                SendToPS(psImage)
+                MainServ.SendToPS(psImage)
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
         End If
     End Sub
 
-    Private Sub panSendToPS_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub panSendToPS_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles panSendToPS.MouseClick
         AdobePhotoshopToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub panSendToPaint_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub panSendToPaint_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles panSendToPaint.MouseClick
         MSPaintToolStripMenuItem.PerformClick()
     End Sub
 
-    Private Sub SearchWebForImagesToolStripMenuItem_Click(sender As Object, e As System.EventArgs)
+    Private Sub SearchWebForImagesToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles SearchWebForImagesToolStripMenuItem.Click
         Try
             frmWebSearch.Show(Me)
         Catch ex As Exception
@@ -521,7 +521,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub btnMap_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnMap_Click(sender As System.Object, e As System.EventArgs) Handles btnMap.Click
         Try
             btnDefImg.PerformClick()
             frmShader.Show(Me)
@@ -531,12 +531,12 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub lblRepeat_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblRepeat_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblRepeat.MouseUp
         Try
             If e.Button = Windows.Forms.MouseButtons.Left Then
-                RepeatMe()
+                UsrInteract.RepeatMe()
             ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
-                AdjustMarkersPos()
+                MainServ.AdjustMarkersPos()
             End If
 
             ' Either show the bitmap as is or re-apply the current zoom level.
@@ -565,12 +565,12 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub cobSeamRetouch_SelectedIndexChanged(sender As Object, e As System.EventArgs)
+    Private Sub cobSeamRetouch_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cobSeamRetouch.SelectedIndexChanged
         UpdateTex.PerformClick()
         trbZoomInOut.Focus()
     End Sub
 
-    Private Sub lblSeamRetouch_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lblSeamRetouch_Click(sender As System.Object, e As System.EventArgs) Handles lblSeamRetouch.Click
         If cobSeamRetouch.ComboBox.DroppedDown Then
             cobSeamRetouch.ComboBox.DroppedDown = False
         Else
@@ -579,7 +579,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub lblAdjShowHide_Click(sender As Object, e As System.EventArgs)
+    Private Sub lblAdjShowHide_Click(sender As Object, e As System.EventArgs) Handles lblAdjShowHide.Click
         If lblAdjShowHide.Text = "undock tools" Then
             lblAdjShowHide.Text = "dock tools"
             grpFine.Location = New Point((Me.Width - (grpFine.Width + 65)), 0)

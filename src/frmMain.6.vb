@@ -51,6 +51,7 @@ Partial Public Class frmMain
         Else
 
             Call UsrInteract.MouseLocChange(e)
+            Call UsrInteract.MagnifyImage(e)
 
             ' Refreshing here repaints the status text during the move, before the grid is
             ' redrawn.

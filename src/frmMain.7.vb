@@ -161,7 +161,7 @@ InitializeAndLoadBars:
                 mnuRtm.Text = CStr(o(11)) 'RTM = True when you stop window resizing. Also, the bug from the changing status of the current document's background image every time when you load your program and the image is different, has been corrected when this function is activated!
             Else
                 'Do the following if the program doesn't have any setting file in 'strDefDir'.
-                EnableDisableVisualStyles(True)  'Enable visual styles
+                UsrInteract.EnableDisableVisualStyles(True)  'Enable visual styles
                 ' With no settings file, these defaults apply: 50 undo levels (51 slots), and
                 ' automatic updates on.
                 intUndoState = 50 : ReDim bmpUndoRedo(intUndoState) : bmpUndoRedo(0) = CType(imgMain.Image.Clone, Bitmap) : intUndoPos = 1 'Set undo levels to 50 and initialize Undo/Redo variables
@@ -187,8 +187,8 @@ InitializeAndLoadBars:
                 grpSource.BackColor = DirectCast(i(0), Color) : panInstant.BackColor = DirectCast(i(1), Color) : panQuickLaunch.BackColor = DirectCast(i(2), Color) : MenuStrip1.BackColor = DirectCast(i(3), Color) : txtStatusBar.BackColor = DirectCast(i(4), Color) : booDynamicColor = CType(i(5), Boolean)
                 booVisualStyles = CType(i(6), Boolean)
                 Select Case booVisualStyles
-                    Case False : EnableDisableVisualStylesOnLoad(False)
-                    Case True : EnableDisableVisualStylesOnLoad(True)
+                    Case False : UsrInteract.EnableDisableVisualStylesOnLoad(False)
+                    Case True : UsrInteract.EnableDisableVisualStylesOnLoad(True)
                 End Select
                 ' Panels without their own toolbar background all take panInstant's background
                 ' image.
@@ -199,7 +199,7 @@ InitializeAndLoadBars:
             Catch ex As Exception
             End Try
         End If
-        If IsReachEdRunning() = True Then rbtSend.Show()
+        If MainServ.IsReachEdRunning() = True Then rbtSend.Show()
         frmInstant.Dispose() : panLocation.Visible = False
         Try : cobSeamRetouch.Text = "Both" : Catch ex As Exception : End Try 'Disable the Window Fading BUG(some times, rarely, the window is semi-transparent when testing CalsaVel after loading the settings file) by making the program to change the dropdown of the combobox(used for MDI preview) before it is completely initialized. Don't worry, the text will automatically revert to 'Both'.
         ' In a single-line If, the Else covers both statements after it. So AdjustControlBox only
@@ -214,13 +214,13 @@ InitializeAndLoadBars:
         ' Each booNewClick flag is checked in turn, so several start-up actions can run one after
         ' another once loading is done.
         If booNewClick(0) = True Then NewToolStripMenuItem.PerformClick()
-        If booNewClick(1) = True Then TestLoad()
-        If booNewClick(2) = True Then ImgLoad()
-        If booNewClick(3) = True Then SlcLoad()
+        If booNewClick(1) = True Then UsrInteract.TestLoad()
+        If booNewClick(2) = True Then UsrInteract.ImgLoad()
+        If booNewClick(3) = True Then UsrInteract.SlcLoad()
         If booNewClick(4) = True Then frmBatchConfig.ShowDialog()
         If booNewClick(5) = True Then CheckForUpdatesToolStripMenuItem.PerformClick()
         ' The automatic update check runs last, after all settings have been applied.
-        AutomaticUpdate()
+        MainServ.AutomaticUpdate()
     End Sub
 
     '*****************

@@ -85,7 +85,7 @@ Partial Public Class frmMain
         Finally
             ' Runs on every path, including the swallowed exceptions above, so the menus are
             ' always restored.
-            ShowMenus()
+            UsrInteract.ShowMenus()
         End Try
     End Sub
 
@@ -119,14 +119,14 @@ Partial Public Class frmMain
         Catch ex As Exception
 
         Finally
-            ShowMenus()
+            UsrInteract.ShowMenus()
         End Try
     End Sub
 
     Public Sub ApplyUndoRedo()
         ' Markers are repositioned from the restored selection before the changes are applied.
-        AdjustMarkersPos()
-        ApplyChanges()
+        MainServ.AdjustMarkersPos()
+        MainServ.ApplyChanges()
     End Sub
 
     Private Sub hsbHorizontalMerge_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbW.MouseEnter
@@ -153,7 +153,7 @@ Partial Public Class frmMain
                     ' Redraws only while lblMerge is Orange; otherwise the scrollbar just updates
                     ' its text box.
                     If lblMerge.BackColor = Color.Orange Then
-                        DrawInstant()
+                        MainServ.DrawInstant()
                     End If
                 End If
             End If
@@ -178,7 +178,7 @@ Partial Public Class frmMain
             If e.Type = ScrollEventType.EndScroll Then
                 If mnuRtm.Text = "Real Time Texture Generating\Off" Then
                     If lblMerge.BackColor = Color.Orange Then
-                        DrawInstant()
+                        MainServ.DrawInstant()
                     End If
                 End If
             End If
@@ -204,7 +204,7 @@ Partial Public Class frmMain
                 If mnuRtm.Text = "Real Time Texture Generating\Off" Then
                     If lblMerge.BackColor = Color.Orange Then
                         ' The X and Y offsets feed DrawPattern, whereas W and H feed DrawInstant.
-                        DrawPattern()
+                        MainServ.DrawPattern()
                     End If
                 End If
             End If
@@ -230,7 +230,7 @@ Partial Public Class frmMain
             If e.Type = ScrollEventType.EndScroll Then
                 If mnuRtm.Text = "Real Time Texture Generating\Off" Then
                     If lblMerge.BackColor = Color.Orange Then
-                        DrawPattern()
+                        MainServ.DrawPattern()
                     End If
                 End If
             End If
@@ -262,7 +262,7 @@ Partial Public Class frmMain
         Try
             If mnuRtm.Text = "Real Time Texture Generating\On" Then
                 If lblMerge.BackColor = Color.Orange Then
-                    DrawInstant()
+                    MainServ.DrawInstant()
                 End If
                 imgPreview.Refresh()
                 txtIMW.Text = hsbW.Value
@@ -278,7 +278,7 @@ Partial Public Class frmMain
         Try
             If mnuRtm.Text = "Real Time Texture Generating\On" Then
                 If lblMerge.BackColor = Color.Orange Then
-                    DrawInstant()
+                    MainServ.DrawInstant()
                 End If
                 imgPreview.Refresh()
                 txtIMH.Text = hsbH.Value
@@ -294,7 +294,7 @@ Partial Public Class frmMain
         Try
             If mnuRtm.Text = "Real Time Texture Generating\On" Then
                 If lblMerge.BackColor = Color.Orange Then
-                    DrawPattern()
+                    MainServ.DrawPattern()
                 End If
                 If mnuRtm.Text = "Real Time Texture Generating\On" Then
                     imgPreview.Refresh()
@@ -312,7 +312,7 @@ Partial Public Class frmMain
         Try
             If mnuRtm.Text = "Real Time Texture Generating\On" Then
                 If lblMerge.BackColor = Color.Orange Then
-                    DrawPattern()
+                    MainServ.DrawPattern()
                 End If
                 imgPreview.Refresh()
                 txtIMY.Text = hsbY.Value
@@ -324,23 +324,23 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblInstant_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblInstant.Click
-        InstantOnOff()
+        MainServ.InstantOnOff()
     End Sub
 
     Private Sub lblInstDiag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblInstDiag.Click
-        InstantOnOff2()
+        MainServ.InstantOnOff2()
     End Sub
 
     Private Sub lblMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMerge.Click
-        InstantMerge()
+        MainServ.InstantMerge()
     End Sub
 
     Private Sub lblHybrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblHybrid.Click
-        HybridMode()
+        MainServ.HybridMode()
     End Sub
 
     Private Sub lblFlip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblFlip.Click
-        WallpaperMode()
+        MainServ.WallpaperMode()
     End Sub
 
     Private Sub txtIMX_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtIMX.KeyDown
@@ -415,7 +415,7 @@ Partial Public Class frmMain
 
 
     Private Sub lblReset_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblReset.MouseUp
-        ResetVal()
+        UsrInteract.ResetVal()
     End Sub
 
     Private Sub NumericUpDown2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudRange.Click
@@ -423,13 +423,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub nudRange_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudRange.KeyDown
-        KeyManipulator(e)
+        UsrInteract.KeyManipulator(e)
     End Sub
 
     Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudRange.ValueChanged
         ' intFeather is set before DrawInstant so the redraw uses the new range.
         intFeather = Convert.ToInt32(nudRange.Value)
-        DrawInstant()
+        MainServ.DrawInstant()
         trbZoomInOut.Focus()
         lblRange.Text = nudRange.Value
     End Sub
@@ -439,13 +439,13 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub nudStep_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudStep.KeyDown
-        KeyManipulator(e)
+        UsrInteract.KeyManipulator(e)
     End Sub
 
     Private Sub NumericUpDown3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudStep.ValueChanged
         ' intStep is set before DrawInstant so the redraw uses the new step.
         intStep = Convert.ToInt32(nudStep.Value)
-        DrawInstant()
+        MainServ.DrawInstant()
         trbZoomInOut.Focus()
         lblStep.Text = nudStep.Value
     End Sub
@@ -460,7 +460,7 @@ Partial Public Class frmMain
                 grpResult.Size = bmpCropBitmap.Size
                 grpResult.Width += 10
                 grpResult.Height += 20
-                AdjustMarkersPos()
+                MainServ.AdjustMarkersPos()
                 trbZoomInOut.Focus()
             End If
 
@@ -479,7 +479,7 @@ Partial Public Class frmMain
                 grpResult.Size = bmpCropBitmap.Size
                 grpResult.Width += 10
                 grpResult.Height += 20
-                AdjustMarkersPos()
+                MainServ.AdjustMarkersPos()
                 trbZoomInOut.Focus()
             End If
 
@@ -497,7 +497,7 @@ Partial Public Class frmMain
                 grpResult.Size = bmpCropBitmap.Size
                 grpResult.Width += 10
                 grpResult.Height += 20
-                AdjustMarkersPos()
+                MainServ.AdjustMarkersPos()
                 trbZoomInOut.Focus()
             End If
 
@@ -551,7 +551,7 @@ Partial Public Class frmMain
             grpResult.Width += 10
             grpResult.Height += 20
 
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         Catch ex As Exception
 
@@ -568,16 +568,16 @@ Partial Public Class frmMain
         If chkMoveResize.CheckState = CheckState.Checked Then
             ' ActivateUndo runs before the crop values change in every branch, so it sees the
             ' selection as it was.
-            ActivateUndo()
+            MainServ.ActivateUndo()
             ' With move checked the selection shifts right; otherwise it widens to the right while
             ' the left edge stays.
             intCropX = intCropX + nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         Else
-            ActivateUndo()
+            MainServ.ActivateUndo()
             intCropWidth = intCropWidth + nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
@@ -586,26 +586,26 @@ Partial Public Class frmMain
         Dim checkVal As Integer
         checkVal = intCropWidth - nudStep.Value
         If checkVal > 0 Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             intCropWidth = intCropWidth - nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If chkMoveResize.CheckState = CheckState.Checked Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             intCropX = intCropX - nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         Else
-            ActivateUndo()
+            MainServ.ActivateUndo()
             ' Growing to the left keeps the right edge fixed: X=100, W=50, step 10 gives X=90,
             ' W=60, right edge still 150.
             intCropX = intCropX - nudSelStep.Value
             intCropWidth = intCropWidth + nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
@@ -614,28 +614,28 @@ Partial Public Class frmMain
         Dim checkVal As Integer
         checkVal = intCropWidth - nudStep.Value
         If checkVal > 0 Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             ' Shrinking from the left keeps the right edge fixed: X=100, W=50, step 10 gives
             ' X=110, W=40.
             intCropX = intCropX + nudSelStep.Value
             intCropWidth = intCropWidth - nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         If chkMoveResize.CheckState = CheckState.Checked Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             intCropY = intCropY - nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         Else
-            ActivateUndo()
+            MainServ.ActivateUndo()
             ' Growing upward keeps the bottom edge fixed: Y=80, H=40, step 10 gives Y=70, H=50.
             intCropHeight = intCropHeight + nudSelStep.Value
             intCropY = intCropY - nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
@@ -644,12 +644,12 @@ Partial Public Class frmMain
         Dim checkVal As Integer
         checkVal = intCropHeight - nudStep.Value
         If checkVal > 0 Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             ' Shrinking from the top keeps the bottom edge fixed: Y=80, H=40, step 10 gives Y=90,
             ' H=30.
             intCropHeight = intCropHeight - nudSelStep.Value
             intCropY = intCropY + nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
@@ -658,25 +658,25 @@ Partial Public Class frmMain
         Dim checkVal As Integer
         checkVal = intCropHeight - nudStep.Value
         If checkVal > 0 Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             intCropHeight = intCropHeight - nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         If chkMoveResize.CheckState = CheckState.Checked Then
-            ActivateUndo()
+            MainServ.ActivateUndo()
             ' With move checked the selection shifts down; otherwise it grows downward while the
             ' top edge stays.
             intCropY = intCropY + nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         Else
-            ActivateUndo()
+            MainServ.ActivateUndo()
             intCropHeight = intCropHeight + nudSelStep.Value
-            AdjustMarkersPos()
+            MainServ.AdjustMarkersPos()
             trbZoomInOut.Focus()
         End If
     End Sub
@@ -692,13 +692,13 @@ Partial Public Class frmMain
         ' intButtonIndex is set before QuckClick and QuickRemove so it is current when they run.
         ' Both receive every click with the same mouse arguments.
         intButtonIndex = 0
-        QuckClick(e, 0, panQL_0)
-        QuickRemove(panQL_0, e, 0)
+        MainServ.QuckClick(e, 0, panQL_0)
+        MainServ.QuickRemove(panQL_0, e, 0)
     End Sub
 
     Private Sub panQL_1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_1.MouseClick
         intButtonIndex = 1
-        QuckClick(e, 1, panQL_1)
-        QuickRemove(panQL_1, e, 1)
+        MainServ.QuckClick(e, 1, panQL_1)
+        MainServ.QuickRemove(panQL_1, e, 1)
     End Sub
 End Class

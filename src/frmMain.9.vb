@@ -2,9 +2,6 @@ Imports System.IO
 Imports System.Drawing.Drawing2D
 Imports Microsoft.VisualBasic
 Imports System.Threading.Thread
-Imports CalsaVel.UsrInteract
-Imports CalsaVel.MainServ
-Imports CalsaVel.CustomControlsModule
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -15,43 +12,43 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub panQL_2_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_2.MouseClick
         intButtonIndex = 2
-        Call QuckClick(e, 2, panQL_2)
-        Call QuickRemove(panQL_2, e, 2)
+        Call MainServ.QuckClick(e, 2, panQL_2)
+        Call MainServ.QuickRemove(panQL_2, e, 2)
     End Sub
     Private Sub panQL_3_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_3.MouseClick
         intButtonIndex = 3
-        Call QuckClick(e, 3, panQL_3)
-        Call QuickRemove(panQL_3, e, 3)
+        Call MainServ.QuckClick(e, 3, panQL_3)
+        Call MainServ.QuickRemove(panQL_3, e, 3)
     End Sub
     Private Sub panQL_4_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_4.MouseClick
         intButtonIndex = 4
-        Call QuckClick(e, 4, panQL_4)
-        Call QuickRemove(panQL_4, e, 4)
+        Call MainServ.QuckClick(e, 4, panQL_4)
+        Call MainServ.QuickRemove(panQL_4, e, 4)
     End Sub
     Private Sub panQL_5_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_5.MouseClick
         intButtonIndex = 5
-        Call QuckClick(e, 5, panQL_5)
-        Call QuickRemove(panQL_5, e, 5)
+        Call MainServ.QuckClick(e, 5, panQL_5)
+        Call MainServ.QuickRemove(panQL_5, e, 5)
     End Sub
     Private Sub panQL_6_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_6.MouseClick
         intButtonIndex = 6
-        Call QuckClick(e, 6, panQL_6)
-        Call QuickRemove(panQL_6, e, 6)
+        Call MainServ.QuckClick(e, 6, panQL_6)
+        Call MainServ.QuickRemove(panQL_6, e, 6)
     End Sub
     Private Sub panQL_7_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_7.MouseClick
         intButtonIndex = 7
-        Call QuckClick(e, 7, panQL_7)
-        Call QuickRemove(panQL_7, e, 7)
+        Call MainServ.QuckClick(e, 7, panQL_7)
+        Call MainServ.QuickRemove(panQL_7, e, 7)
     End Sub
     Private Sub panQL_8_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_8.MouseClick
         intButtonIndex = 8
-        Call QuckClick(e, 8, panQL_8)
-        Call QuickRemove(panQL_8, e, 8)
+        Call MainServ.QuckClick(e, 8, panQL_8)
+        Call MainServ.QuickRemove(panQL_8, e, 8)
     End Sub
     Private Sub panQL_9_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles panQL_9.MouseClick
         intButtonIndex = 9
-        Call QuckClick(e, 9, panQL_9)
-        Call QuickRemove(panQL_9, e, 9)
+        Call MainServ.QuckClick(e, 9, panQL_9)
+        Call MainServ.QuickRemove(panQL_9, e, 9)
     End Sub
     Private Sub tstrpMinimize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstrpMinimize.Click
         Me.WindowState = FormWindowState.Minimized
@@ -83,7 +80,7 @@ Partial Public Class frmMain
         End Try
     End Sub
     Private Sub MSPaintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MSPaintToolStripMenuItem.Click
-        SendToPaint()
+        UsrInteract.SendToPaint()
     End Sub
     Private Sub WindowsClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WindowsClipboardToolStripMenuItem.Click
         SendWC()
@@ -103,7 +100,7 @@ Partial Public Class frmMain
         ' The source window is shown only when neither the 3D view (tbb3D) nor tile preview
         ' (tbbShowHide) is marked Gold. Either view being active leaves it hidden.
         If tbb3D.BackColor <> Color.Gold And tbbShowHide.BackColor <> Color.Gold Then grpSource.Show()
-        Call ShowHideSelection()
+        Call UsrInteract.ShowHideSelection()
         imgMain.Refresh()
     End Sub
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
@@ -119,7 +116,7 @@ Partial Public Class frmMain
                 ' menus are restored after it closes.
                 grpSource.Show()
                 frmResize.ShowDialog()
-                ShowMenus()
+                UsrInteract.ShowMenus()
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -220,7 +217,7 @@ Partial Public Class frmMain
     Private Sub WindowsClipboardToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clipinsert.Click
         Select Case intImageMode
             Case 0
-                Call SelHide()
+                Call UsrInteract.SelHide()
                 ' SelHide has already run when this check fails, so the selection stays hidden
                 ' even when nothing is inserted.
                 If My.Computer.Clipboard.GetImage Is Nothing Then
@@ -248,7 +245,7 @@ Partial Public Class frmMain
     Private Sub CalsaVelCacheToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cacheinsert.Click
         Select Case intImageMode
             Case 0
-                Call SelHide()
+                Call UsrInteract.SelHide()
                 If bmpCache Is Nothing Then
                     MsgBox("There is no data to insert!", MsgBoxStyle.Exclamation, "CalsaVel Cache Is Empty")
                     Exit Sub
@@ -278,7 +275,7 @@ Partial Public Class frmMain
                 ' PurgeMe's argument picks what to clear: 0 clipboard, 1 cache, 2 generated
                 ' pattern, 3 undo storage, 4 source image undo storage, 5 all. These follow the
                 ' menu items that call it.
-                PurgeMe(0)
+                MainServ.PurgeMe(0)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -288,7 +285,7 @@ Partial Public Class frmMain
     Private Sub CalsaVelCacheToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalsaVelCacheToolStripMenuItem1.Click
         Select Case intImageMode
             Case 0
-                PurgeMe(1)
+                MainServ.PurgeMe(1)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -298,7 +295,7 @@ Partial Public Class frmMain
     Private Sub GeneratedTexturePatternToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeneratedTexturePatternToolStripMenuItem.Click
         Select Case intImageMode
             Case 0
-                PurgeMe(2)
+                MainServ.PurgeMe(2)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -308,7 +305,7 @@ Partial Public Class frmMain
     Private Sub UndoStorageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoStorageToolStripMenuItem.Click
         Select Case intImageMode
             Case 0
-                PurgeMe(3)
+                MainServ.PurgeMe(3)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -318,7 +315,7 @@ Partial Public Class frmMain
     Private Sub SourceImageUndoStorageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SourceImageUndoStorageToolStripMenuItem.Click
         Select Case intImageMode
             Case 0
-                PurgeMe(4)
+                MainServ.PurgeMe(4)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -328,7 +325,7 @@ Partial Public Class frmMain
     Private Sub AllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllToolStripMenuItem.Click
         Select Case intImageMode
             Case 0
-                PurgeMe(5)
+                MainServ.PurgeMe(5)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -340,7 +337,7 @@ Partial Public Class frmMain
             Case 0
                 ' RotateMe(False) acts on the source image; the generated pattern handler passes
                 ' True.
-                RotateMe(False)
+                MainServ.RotateMe(False)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -350,7 +347,7 @@ Partial Public Class frmMain
     Private Sub GeneratedPatternToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeneratedPatternToolStripMenuItem.Click
         Select Case intImageMode
             Case 0
-                RotateMe(True)
+                MainServ.RotateMe(True)
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
             Case 2
@@ -361,7 +358,7 @@ Partial Public Class frmMain
         frmBatchConfig.ShowDialog()
     End Sub
     Private Sub tstrpFullscreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tstrpFullscreen.Click
-        Call FullScreenMode()
+        Call MainServ.FullScreenMode()
     End Sub
     Private Sub TutorialsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TutorialsToolStripMenuItem.Click
         Try
@@ -383,7 +380,7 @@ Partial Public Class frmMain
         ' Update checks run only when booIsRegistered is True. In trial mode a message is shown
         ' instead.
         If booIsRegistered = True Then
-            UpdateMe(True)
+            MainServ.UpdateMe(True)
         Else
             MsgBox("This service is unavailable in trial mode!", MsgBoxStyle.Exclamation, "Slice Update")
         End If
@@ -446,7 +443,7 @@ Partial Public Class frmMain
         End Try
     End Sub
     Private Sub ResizeBackgroundToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResizeBackgroundToolStripMenuItem.Click
-        ShowMenus()
+        UsrInteract.ShowMenus()
         ' The same menu item opens and closes the background resize panel, and booResizeBckgr
         ' follows its visibility.
         If grpBckgrRes.Visible = False Then
@@ -481,10 +478,10 @@ Partial Public Class frmMain
         Select Case intImageMode
             Case 0
                 grpSource.Show()
-                ShowMenus()
+                UsrInteract.ShowMenus()
                 ' Errors from AfterLoad are ignored so that the colour window still opens.
                 Try
-                    AfterLoad()
+                    MainServ.AfterLoad()
                 Catch ex As Exception
                     'Relax
                 End Try
@@ -508,7 +505,7 @@ Partial Public Class frmMain
         ReloadLast()
     End Sub
     Private Sub QuickLaunchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuickLaunchToolStripMenuItem.Click
-        QuickAdd(False)
+        MainServ.QuickAdd(False)
     End Sub
     Private Sub RectangleFilledWithTextureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RectangleFilledWithTextureToolStripMenu.Click
         frmRectFill.ShowDialog()
@@ -538,7 +535,7 @@ Partial Public Class frmMain
         End If
     End Sub
     Private Sub ToggleFullscreenOnOffToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToggleFullscreenOnOffToolStripMenuItem.Click
-        FullScreenMode()
+        MainServ.FullScreenMode()
     End Sub
     ''' <summary>
     ''' Any move of the source window, including the fixed placement from the menu, pulls the result

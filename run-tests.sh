@@ -1,0 +1,18 @@
+#!/usr/bin/env bash
+# Builds the program, the stand-ins and the tests, then runs the tests under Mono on a display
+# (its own Xvfb where none is set), with a new empty registry: a machine that never ran the program.
+set -eo pipefail
+cd "$(dirname "$0")"
+dotnet build tests/CalsaVel.Tests.vbproj -nologo -v q
+if [ -z "$DISPLAY" ]; then
+  Xvfb :97 -screen 0 1600x1000x24 >/dev/null 2>&1 &
+  XVFB=$!; trap 'kill $XVFB' EXIT; export DISPLAY=:97; sleep 1
+fi
+export MONO_IOMAP=all MONO_REGISTRY_PATH="$(mktemp -d)"
+rc=0
+mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+  tests/bin/Debug/net48/CalsaVel.Tests.dll -noshadow -noappdomain "$@" | tee /tmp/calsavel-tests.log || rc=$?
+# The plain closing line: 'P passed, F failed'
+sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/calsavel-tests.log | tail -1 |
+  { read t e f s; echo "$((t - f - s)) passed, $((f + e)) failed"; }
+exit $rc

@@ -1,0 +1,3 @@
+Public Class frmAbout
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmAcc
+    Inherits System.Windows.Forms.Form
+End Class

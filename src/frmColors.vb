@@ -1,0 +1,3 @@
+Public Class frmColors
+    Inherits System.Windows.Forms.Form
+End Class

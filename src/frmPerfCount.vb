@@ -1,0 +1,3 @@
+Public Class frmPerfCount
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmProtect
+    Inherits System.Windows.Forms.Form
+End Class
