@@ -6,7 +6,7 @@ Public Class InstantSliceTexture
 
 
     Dim ptrPointX As Point
-    Dim bmpTMP() As Bitmap
+    Dim bmpTMP(1) As Bitmap
     Dim bmpPad As Bitmap
     Dim bmpClone As Bitmap
     Dim bmpCrop() As Bitmap

@@ -22,6 +22,8 @@ Public Module Ui
             thrUi.SetApartmentState(ApartmentState.STA)
             thrUi.IsBackground = True
             thrUi.Start()
+            'Forms left open are not finalized at exit: Mono's Form finalizer throws on a closed display
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Application.OpenForms.Cast(Of Form).ToList.ForEach(AddressOf GC.SuppressFinalize)
         End If
         Dim exOut As Exception = Nothing
         Dim evtDone As New ManualResetEventSlim
