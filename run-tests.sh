@@ -9,10 +9,11 @@ if [ -z "$DISPLAY" ]; then
   XVFB=$!; trap 'kill $XVFB' EXIT; export DISPLAY=:97; sleep 1
 fi
 export MONO_IOMAP=all MONO_REGISTRY_PATH="$(mktemp -d)"
-rc=0
 mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-  tests/bin/Debug/net48/CalsaVel.Tests.dll -noshadow -noappdomain "$@" | tee /tmp/calsavel-tests.log || rc=$?
-# The plain closing line: 'P passed, F failed'
-sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/calsavel-tests.log | tail -1 |
-  { read t e f s; echo "$((t - f - s)) passed, $((f + e)) failed"; }
-exit $rc
+  tests/bin/Debug/net48/CalsaVel.Tests.dll -noshadow -noappdomain "$@" | tee /tmp/calsavel-tests.log || true
+# The result is xunit's summary (Mono may still stumble on WinForms finalizers after it), and the
+# plain closing line 'P passed, F failed'
+read -r t e f s < <(sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/calsavel-tests.log | tail -1) || true
+[ -n "$t" ] || { echo "0 passed, 1 failed"; exit 1; }
+echo "$((t - f - s)) passed, $((f + e)) failed"
+[ "$((f + e))" -eq 0 ]

@@ -7,7 +7,7 @@ Public Class StartTests
         Dim frm = Ui.MainForm()
         Ui.Run(Sub()
                    Assert.True(frm.Visible)
-                   Assert.Equal(New Size(256, 256), frm.imgMain.Image.Size)
+                   Assert.Equal(New Size(256, 256), Ui.StartImageSize)
                    Assert.True(Global.CalsaVel.My.MyProject.Forms.frmControlBox.Visible)
                    Assert.True(Global.CalsaVel.My.MyProject.Forms.frmMagnifier.Visible)
                End Sub)

@@ -22,8 +22,9 @@ Public Module Ui
             thrUi.SetApartmentState(ApartmentState.STA)
             thrUi.IsBackground = True
             thrUi.Start()
-            'Forms left open are not finalized at exit: Mono's Form finalizer throws on a closed display
-            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Application.OpenForms.Cast(Of Form).ToList.ForEach(AddressOf GC.SuppressFinalize)
+            'Once the runner has written its summary the process ends at once: Mono's WinForms
+            'finalizers and X11 driver can throw or hang at shutdown (run-tests.sh reads the summary)
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Process.GetCurrentProcess.Kill()
         End If
         Dim exOut As Exception = Nothing
         Dim evtDone As New ManualResetEventSlim
@@ -79,6 +80,7 @@ Public Module Ui
 
     'The program's own main window, started as My.Application starts it, behind the trial prompt
     Private frmStarted As CalsaVel.frmMain
+    Public StartImageSize As Size
     Public Function MainForm() As CalsaVel.frmMain
         If frmStarted Is Nothing Then
             Run(Sub()
@@ -87,6 +89,7 @@ Public Module Ui
                     frmStarted = CalsaVel.My.MyProject.Forms.frmMain
                     frmStarted.Show()
                     Application.DoEvents()
+                    StartImageSize = frmStarted.imgMain.Image.Size
                 End Sub)
         End If
         Return frmStarted
