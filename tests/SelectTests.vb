@@ -2,38 +2,18 @@ Imports CalsaVel
 
 Public Class SelectTests
 
-    'A 64x48 source with a horizontal and vertical gradient, loaded as the program loads one
-    Private Function LoadSource() As frmMain
-        Dim frm = Ui.MainForm()
-        Ui.Run(Sub()
-                   Dim bmp As New Bitmap(64, 48)
-                   For y = 0 To 47 : For x = 0 To 63 : bmp.SetPixel(x, y, Color.FromArgb(x * 4, y * 5, 100)) : Next : Next
-                   frm.imgMain.Image = bmp
-                   bmpResizeX = bmp.Clone
-                   booIsSomethingLoaded = True
-                   ResetUndoStorage()
-               End Sub)
-        Return frm
-    End Function
-
-    Private Sub Drag(ByVal usr As UserInteract, ByVal ptrFrom As Point, ByVal ptrTo As Point)
-        usr.Mouse_Down(New MouseEventArgs(MouseButtons.Left, 1, ptrFrom.X, ptrFrom.Y, 0))
-        usr.MouseLocChange(New MouseEventArgs(MouseButtons.Left, 1, ptrTo.X, ptrTo.Y, 0))
-        usr.Mouse_Up(New MouseEventArgs(MouseButtons.Left, 1, ptrTo.X, ptrTo.Y, 0))
-    End Sub
-
     <Fact>
     Public Sub MouseSelectionMakesThePatternAndUndoBringsBackTheEarlierOne()
-        Dim frm = LoadSource()
+        Dim frm = Ui.LoadSource()
         Ui.Run(Sub()
                    Dim usr As New UserInteract
-                   Drag(usr, New Point(10, 10), New Point(42, 38))
+                   Ui.Drag(usr, New Point(10, 10), New Point(42, 38))
                    Assert.Equal(New Rectangle(10, 10, 32, 28), New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight))
                    Assert.Equal(New Size(32, 28), bmpCropBitmap.Size)
                    'Source pixel (6, 6) is the pattern's corner: the crop frame sits 4 pixels in
                    Assert.Equal(CType(frm.imgMain.Image, Bitmap).GetPixel(6, 6), bmpCropBitmap.GetPixel(0, 0))
                    Assert.True(frm.pobCenter.Visible)
-                   Drag(usr, New Point(30, 20), New Point(20, 12))
+                   Ui.Drag(usr, New Point(30, 20), New Point(20, 12))
                    Assert.Equal(New Rectangle(20, 12, 10, 8), New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight))
                    usr.KeyManipulator(New KeyEventArgs(Keys.ControlKey))
                    usr.KeyManipulator(New KeyEventArgs(Keys.Z))
@@ -46,10 +26,10 @@ Public Class SelectTests
 
     <Fact>
     Public Sub InstantTextureMakesASeamlessPatternOfTheSelectionsSize()
-        Dim frm = LoadSource()
+        Dim frm = Ui.LoadSource()
         Ui.Run(Sub()
                    Dim usr As New UserInteract
-                   Drag(usr, New Point(4, 4), New Point(68, 52))
+                   Ui.Drag(usr, New Point(4, 4), New Point(68, 52))
                    Dim bmpPlain = CType(bmpCropBitmap.Clone, Bitmap)
                    usr.KeyManipulator(New KeyEventArgs(Keys.N))
                    Try
@@ -60,6 +40,124 @@ Public Class SelectTests
                    Finally
                        usr.KeyManipulator(New KeyEventArgs(Keys.N))
                    End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SelectAllHandlesNudgeAndShowHide()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim usr As New UserInteract
+                   Ui.Key(usr, Keys.ControlKey, Keys.A)
+                   Assert.Equal(New Rectangle(4, 4, 64, 48), Ui.Crop(frm))
+                   Assert.Equal(New Size(64, 48), bmpCropBitmap.Size)
+                   Assert.True(frm.pobEast.Visible)
+                   'H hides the selection, H again shows it
+                   Ui.Key(usr, Keys.H)
+                   Assert.False(frm.pobEast.Visible)
+                   Ui.Key(usr, Keys.H)
+                   Assert.True(frm.pobEast.Visible)
+                   'Dragging the east handle 10 pixels left narrows the selection by 10
+                   Ui.Raise(frm.pobEast, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Ui.Raise(frm.pobEast, "MouseMove", New MouseEventArgs(MouseButtons.Left, 1, -5, 5, 0))
+                   Ui.Raise(frm.pobEast, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, -5, 5, 0))
+                   Assert.Equal(New Rectangle(4, 4, 54, 48), Ui.Crop(frm))
+                   Assert.Equal(New Size(54, 48), bmpCropBitmap.Size)
+                   'The center handle moves the whole selection
+                   Ui.Raise(frm.pobCenter, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                   Ui.Raise(frm.pobCenter, "MouseMove", New MouseEventArgs(MouseButtons.Left, 1, 8, 5, 0))
+                   Ui.Raise(frm.pobCenter, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 8, 5, 0))
+                   Assert.Equal(New Rectangle(7, 4, 54, 48), Ui.Crop(frm))
+                   'Nudges: the step widens, with move checked it shifts; corners move both ways
+                   frm.nudSelStep.Value = 2
+                   Ui.Raise(frm.Button1, "Click", EventArgs.Empty)
+                   Assert.Equal(New Rectangle(7, 4, 56, 48), Ui.Crop(frm))
+                   frm.chkMoveResize.Checked = True
+                   Assert.True(Global.CalsaVel.My.MyProject.Forms.frmControlBox.chkMoveResize.Checked)
+                   Ui.Raise(frm.Button1, "Click", EventArgs.Empty)
+                   Assert.Equal(New Rectangle(9, 4, 56, 48), Ui.Crop(frm))
+                   Ui.Raise(frm.btnSE, "Click", EventArgs.Empty)
+                   Assert.Equal(New Rectangle(11, 6, 56, 48), Ui.Crop(frm))
+                   frm.chkMoveResize.Checked = False
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UndoStackWrapsAtItsLevelsAndRedoStopsAtTheNewest()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim intLevels = intUndoState
+                   Try
+                       intUndoState = 3
+                       ResetUndoStorage()
+                       Dim srv As New MainServices
+                       For i = 1 To 4
+                           frm.intCropX = 10 * i : srv.ActivateUndo()
+                       Next
+                       'The fourth state took slot 1 again
+                       Assert.Equal(1, intUndoCount)
+                       frm.UndoState()
+                       Assert.Equal(40, frm.intCropX)
+                       'A new state after an undo drops the slots after it, so redo has nowhere to go
+                       frm.intCropX = 50 : srv.ActivateUndo()
+                       Assert.Equal(2, intUndoCount)
+                       Assert.False(File.Exists(strDefDir & "/TMP/3.slu"))
+                       frm.RedoState()
+                       Assert.Equal(50, frm.intCropX)
+                   Finally
+                       intUndoState = intLevels
+                       ResetUndoStorage()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CloneRegionPaintsFromTheSourcePointAndUndoes()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim usr As New UserInteract
+                   Dim bmpBefore = CType(frm.imgMain.Image.Clone, Bitmap)
+                   frm.chkSmudge.Checked = True
+                   frm.nudCW.Value = 10 : frm.nudCH.Value = 10
+                   'Right click picks the clone source, Shift-drag paints it elsewhere
+                   usr.Mouse_Down(New MouseEventArgs(MouseButtons.Right, 1, 20, 20, 0))
+                   booShiftDown = True
+                   usr.Mouse_Down(New MouseEventArgs(MouseButtons.Left, 1, 50, 40, 0))
+                   usr.MouseLocChange(New MouseEventArgs(MouseButtons.Left, 1, 50, 40, 0))
+                   usr.Mouse_Up(New MouseEventArgs(MouseButtons.Left, 1, 50, 40, 0))
+                   booShiftDown = False
+                   Dim bmpAfter = CType(frm.imgMain.Image, Bitmap)
+                   Assert.NotEqual(bmpBefore.GetPixel(40, 30), bmpAfter.GetPixel(40, 30))
+                   'Its red comes from the source point's columns, far to the left
+                   Assert.True(bmpAfter.GetPixel(40, 30).R < bmpBefore.GetPixel(40, 30).R)
+                   Ui.Raise(frm.lblUndo, "Click", EventArgs.Empty)
+                   Ui.Raise(frm.lblUndo, "Click", EventArgs.Empty)
+                   Assert.Equal(bmpBefore.GetPixel(40, 30), CType(frm.imgMain.Image, Bitmap).GetPixel(40, 30))
+                   frm.chkSmudge.Checked = False
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FlipRotateAndCropTheSourceAndRotateThePattern()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim usr As New UserInteract
+                   'A bitmap that nothing has drawn from yet: libgdiplus leaves one that has unflipped
+                   frm.imgMain.Image = CType(frm.imgMain.Image, Bitmap).Clone
+                   Dim clrCorner = CType(frm.imgMain.Image, Bitmap).GetPixel(0, 0)
+                   Ui.Raise(frm.scbFlipH, "Click", EventArgs.Empty)
+                   Assert.Equal(clrCorner, CType(frm.imgMain.Image, Bitmap).GetPixel(63, 0))
+                   Ui.Raise(frm.scbRotate, "Click", EventArgs.Empty)
+                   Assert.Equal(New Size(48, 64), frm.imgMain.Image.Size)
+                   Ui.Drag(usr, New Point(14, 9), New Point(46, 25))
+                   Dim clrCrop = bmpCropBitmap.GetPixel(0, 0)
+                   Ui.Key(usr, Keys.ControlKey, Keys.R)
+                   Assert.Equal(New Size(32, 16), frm.imgMain.Image.Size)
+                   Assert.Equal(clrCrop, CType(frm.imgMain.Image, Bitmap).GetPixel(0, 0))
+                   Ui.Key(usr, Keys.ControlKey, Keys.A)
+                   Ui.Raise(frm.scbRotateG, "Click", EventArgs.Empty)
+                   Assert.Equal(New Size(16, 32), bmpCropBitmap.Size)
+                   Assert.Same(bmpCropBitmap, frm.imgResult.Image)
                End Sub)
     End Sub
 

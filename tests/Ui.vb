@@ -94,4 +94,46 @@ Public Module Ui
         End If
         Return frmStarted
     End Function
+
+    'A 64x48 source with a horizontal and vertical gradient, loaded as the program loads one,
+    'with every generator off
+    Public Function LoadSource() As CalsaVel.frmMain
+        Dim frm = MainForm()
+        Run(Sub()
+                Dim srv As New CalsaVel.MainServices
+                srv.TurnHybridOff()
+                If frm.lblFlip.BorderStyle = BorderStyle.Fixed3D Then srv.WallpaperMode()
+                Dim bmp As New Bitmap(64, 48)
+                For y = 0 To 47 : For x = 0 To 63 : bmp.SetPixel(x, y, Color.FromArgb(x * 4, y * 5, 100)) : Next : Next
+                frm.imgMain.Image = bmp
+                CalsaVel.bmpResizeX = bmp.Clone
+                CalsaVel.booIsSomethingLoaded = True
+                CalsaVel.ResetUndoStorage()
+                srv.AfterLoad()
+            End Sub)
+        Return frm
+    End Function
+
+    'A left-button drag on the source image, as the mouse events give it
+    Public Sub Drag(ByVal usr As CalsaVel.UserInteract, ByVal ptrFrom As Point, ByVal ptrTo As Point)
+        usr.Mouse_Down(New MouseEventArgs(MouseButtons.Left, 1, ptrFrom.X, ptrFrom.Y, 0))
+        usr.MouseLocChange(New MouseEventArgs(MouseButtons.Left, 1, ptrTo.X, ptrTo.Y, 0))
+        usr.Mouse_Up(New MouseEventArgs(MouseButtons.Left, 1, ptrTo.X, ptrTo.Y, 0))
+    End Sub
+
+    Public Sub Key(ByVal usr As CalsaVel.UserInteract, ByVal ParamArray keyList() As Keys)
+        For Each k In keyList
+            usr.KeyManipulator(New KeyEventArgs(k))
+        Next
+        CalsaVel.booCtrlDown = False : CalsaVel.booShiftDown = False
+    End Sub
+
+    Public Function Crop(ByVal frm As CalsaVel.frmMain) As Rectangle
+        Return New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight)
+    End Function
+
+    'Raises a control's protected event as a real click or move would
+    Public Sub Raise(ByVal ctl As Control, ByVal strEvent As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod("On" & strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
+    End Sub
 End Module
