@@ -133,6 +133,11 @@ Public Class SelectTests
                    Ui.Raise(frm.lblUndo, "Click", EventArgs.Empty)
                    Ui.Raise(frm.lblUndo, "Click", EventArgs.Empty)
                    Assert.Equal(bmpBefore.GetPixel(40, 30), CType(frm.imgMain.Image, Bitmap).GetPixel(40, 30))
+                   'Brightness correction shifts the cloned patch's channels (FilterGen.OffsetMatrix)
+                   frm.chkDodge.Checked = True : frm.nudExposure.Value = 250
+                   usr.Mouse_Down(New MouseEventArgs(MouseButtons.Right, 1, 20, 20, 0))
+                   Assert.True(bmpPatch.GetPixel(5, 5).G > bmpBefore.GetPixel(13, 13).G + 80)
+                   frm.chkDodge.Checked = False : frm.nudExposure.Value = 0
                    frm.chkSmudge.Checked = False
                End Sub)
     End Sub
