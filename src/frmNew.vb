@@ -27,7 +27,7 @@ Public Class frmNew
         If booVisualStyles = False Then Panel1.BackgroundImage = Nothing Else Panel1.BackgroundImage = frmMain.panInstant.BackgroundImage
     End Sub
     '============================================================
-    Private Sub imgTexFill_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub imgTexFill_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles imgTexFill.MouseUp
         Me.Cursor = Cursors.Default
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Select Case booShowGrid

@@ -37,7 +37,7 @@ Public Module Ui
                           evtDone.Set()
                       End Try
                   End Sub)
-        If Not evtDone.Wait(120000) Then Throw New TimeoutException("UI work did not finish")
+        If Not evtDone.Wait(60000) Then Throw New TimeoutException("UI work did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & If(f.Modal, "*", ""))) & "; last answered: " & String.Join(" | ", Seen.Skip(Math.Max(0, Seen.Count - 4))))
         If exOut IsNot Nothing Then Throw New Exception("UI work failed", exOut)
     End Sub
 
@@ -55,8 +55,8 @@ Public Module Ui
 
     'Presses the next answer's button in the topmost modal dialog
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Not frm.Modal OrElse Not frm.Visible Then Continue For
+        'The topmost dialog is the last one opened
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).Reverse.Take(1)
             Dim objAnswer As Object = Nothing
             If Not Answers.TryDequeue(objAnswer) Then Return
             SyncLock Seen
@@ -64,12 +64,16 @@ Public Module Ui
                 Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                 Seen.Add(frm.Text & ": " & If(fldText IsNot Nothing, CStr(fldText.GetValue(frm)), String.Join(" ", AllControls(frm).OfType(Of Label).Select(Function(l) l.Text))))
             End SyncLock
-            If TypeOf objAnswer Is Action(Of Form) Then
-                DirectCast(objAnswer, Action(Of Form))(frm)
-            Else
-                Dim btn = AllControls(frm).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = CStr(objAnswer))
-                btn.PerformClick()
-            End If
+            'Answered after this Tick returns: the answer may open the next dialog, and Mono's
+            'timer does not tick again inside its own handler
+            Dim frmAnswered = frm
+            frm.BeginInvoke(New Action(Sub()
+                                           If TypeOf objAnswer Is Action(Of Form) Then
+                                               DirectCast(objAnswer, Action(Of Form))(frmAnswered)
+                                           Else
+                                               AllControls(frmAnswered).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = CStr(objAnswer)).PerformClick()
+                                           End If
+                                       End Sub))
             Return
         Next
     End Sub
@@ -121,9 +125,13 @@ Public Module Ui
         usr.Mouse_Up(New MouseEventArgs(MouseButtons.Left, 1, ptrTo.X, ptrTo.Y, 0))
     End Sub
 
+    'Key presses in order; a key after Ctrl or Shift comes with that modifier, as KeyDown gives it
     Public Sub Key(ByVal usr As CalsaVel.UserInteract, ByVal ParamArray keyList() As Keys)
+        Dim keyMods As Keys = Keys.None
         For Each k In keyList
-            usr.KeyManipulator(New KeyEventArgs(k))
+            usr.KeyManipulator(New KeyEventArgs(k Or keyMods))
+            If k = Keys.ControlKey Then keyMods = keyMods Or Keys.Control
+            If k = Keys.ShiftKey Then keyMods = keyMods Or Keys.Shift
         Next
         CalsaVel.booCtrlDown = False : CalsaVel.booShiftDown = False
     End Sub
@@ -132,8 +140,16 @@ Public Module Ui
         Return New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight)
     End Function
 
+    'Answers a file dialog (Mono's own form) with a path
+    Public Function FileAnswer(ByVal strPath As String) As Action(Of Form)
+        Return Sub(frm)
+                   AllControls(frm).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strPath
+                   AllControls(frm).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+               End Sub
+    End Function
+
     'Raises a control's protected event as a real click or move would
     Public Sub Raise(ByVal ctl As Control, ByVal strEvent As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod("On" & strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
+        ctl.GetType.GetMethod("On" & strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
     End Sub
 End Module
