@@ -41,9 +41,19 @@ Public Class FilterGen
         ApplyMatrix(imgTarget, New ColorMatrix(New Single()() {New Single() {-1, 0, 0, 0, 0}, New Single() {0, -1, 0, 0, 0}, New Single() {0, 0, -1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {1, 1, 1, 0, 1}}))
     End Sub
 
-    'Shifts the channels in place (1 = the full range of a channel)
-    Public Sub OffsetMatrix(ByVal imgTarget As Image, ByVal sngR As Single, ByVal sngG As Single, ByVal sngB As Single)
-        ApplyMatrix(imgTarget, New ColorMatrix(New Single()() {New Single() {1, 0, 0, 0, 0}, New Single() {0, 1, 0, 0, 0}, New Single() {0, 0, 1, 0, 0}, New Single() {0, 0, 0, 1, 0}, New Single() {sngR, sngG, sngB, 0, 1}}))
+    'Shifts the channels in place (1 = the full range of a channel), each kept within 0..255
+    Public Sub OffsetMatrix(ByVal bmpTarget As Bitmap, ByVal sngR As Single, ByVal sngG As Single, ByVal sngB As Single)
+        Dim bmdTarget As BitmapData = bmpTarget.LockBits(New Rectangle(0, 0, bmpTarget.Width, bmpTarget.Height), ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
+        Dim bytPixels(bmdTarget.Stride * bmpTarget.Height - 1) As Byte
+        Runtime.InteropServices.Marshal.Copy(bmdTarget.Scan0, bytPixels, 0, bytPixels.Length)
+        Dim intOffset() As Integer = {CInt(sngB * 255), CInt(sngG * 255), CInt(sngR * 255)}
+        For i = 0 To bytPixels.Length - 4 Step 4
+            For c = 0 To 2
+                bytPixels(i + c) = CByte(Math.Max(0, Math.Min(255, bytPixels(i + c) + intOffset(c))))
+            Next
+        Next
+        Runtime.InteropServices.Marshal.Copy(bytPixels, 0, bmdTarget.Scan0, bytPixels.Length)
+        bmpTarget.UnlockBits(bmdTarget)
     End Sub
 #End Region
 

@@ -17,4 +17,15 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    'Mono leaves the other windows disabled when a dialog is disposed instead of closed, as most
+    'of this program's dialogs are: once no dialog is open, they are enabled again
+    Private Sub frmMain_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
+        AddHandler Application.Idle, Sub()
+                                         If Application.OpenForms.Cast(Of Form).Any(Function(frm) frm.Modal And frm.Visible) Then Return
+                                         For Each frm As Form In Application.OpenForms
+                                             If Not frm.Enabled Then frm.Enabled = True
+                                         Next
+                                     End Sub
+    End Sub
+
 End Class
