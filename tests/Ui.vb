@@ -8,8 +8,10 @@ Imports System.Threading
 ''' modal dialogs (MsgBox, ShowDialog) that the code under test opens.
 ''' </summary>
 Public Module Ui
-    Private ReadOnly qWork As New BlockingCollection(Of Action)
     Private thrUi As Thread
+    'Work is posted through this control to the UI thread's message loop
+    Private ctlHost As Control
+    Private ReadOnly evtReady As New ManualResetEventSlim
     'Button texts to press in the next dialogs, in order; a form's own answer may be a Sub
     Public ReadOnly Answers As New ConcurrentQueue(Of Object)
     'Texts of every dialog answered
@@ -22,21 +24,22 @@ Public Module Ui
             thrUi.SetApartmentState(ApartmentState.STA)
             thrUi.IsBackground = True
             thrUi.Start()
+            evtReady.Wait()
             'Once the runner has written its summary the process ends at once: Mono's WinForms
             'finalizers and X11 driver can throw or hang at shutdown (run-tests.sh reads the summary)
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Process.GetCurrentProcess.Kill()
         End If
         Dim exOut As Exception = Nothing
         Dim evtDone As New ManualResetEventSlim
-        qWork.Add(Sub()
-                      Try
-                          actWork()
-                      Catch ex As Exception
-                          exOut = ex
-                      Finally
-                          evtDone.Set()
-                      End Try
-                  End Sub)
+        ctlHost.BeginInvoke(New Action(Sub()
+                                           Try
+                                               actWork()
+                                           Catch ex As Exception
+                                               exOut = ex
+                                           Finally
+                                               evtDone.Set()
+                                           End Try
+                                       End Sub))
         If Not evtDone.Wait(60000) Then Throw New TimeoutException("UI work did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & If(f.Modal, "*", ""))) & "; last answered: " & String.Join(" | ", Seen.Skip(Math.Max(0, Seen.Count - 4))))
         If exOut IsNot Nothing Then Throw New Exception("UI work failed", exOut)
     End Sub
@@ -47,10 +50,11 @@ Public Module Ui
         Dim tmrAnswer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler tmrAnswer.Tick, AddressOf Answer
         tmrAnswer.Start()
-        For Each actWork In qWork.GetConsumingEnumerable
-            actWork()
-            Application.DoEvents()
-        Next
+        ctlHost = New Control
+        ctlHost.CreateControl()
+        evtReady.Set()
+        'A message loop as the program's own, so Application.Idle comes as it does there
+        Application.Run()
     End Sub
 
     'Presses the next answer's button in the topmost modal dialog
