@@ -41,6 +41,7 @@ Public Module Ui
                                            End Try
                                        End Sub))
         If Not evtDone.Wait(60000) Then Throw New TimeoutException("UI work did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & If(f.Modal, "*", ""))) & "; last answered: " & String.Join(" | ", Seen.Skip(Math.Max(0, Seen.Count - 4))))
+        If exOut Is Nothing Then exOut = exDialog : exDialog = Nothing
         If exOut IsNot Nothing Then Throw New Exception("UI work failed", exOut)
     End Sub
 
@@ -142,6 +143,20 @@ Public Module Ui
 
     Public Function Crop(ByVal frm As CalsaVel.frmMain) As Rectangle
         Return New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight)
+    End Function
+
+    'An answer that works in a dialog of the program: a failure is kept for Run to throw, and
+    'the dialog is closed so that the work can end
+    Private exDialog As Exception
+    Public Function Within(Of T As Form)(ByVal actAnswer As Action(Of T)) As Action(Of Form)
+        Return Sub(frm)
+                   Try
+                       actAnswer(CType(frm, T))
+                   Catch ex As Exception
+                       exDialog = ex
+                       frm.Close()
+                   End Try
+               End Sub
     End Function
 
     'Answers a file dialog (Mono's own form) with a path
