@@ -9,6 +9,7 @@ Public Class PreviewTests
                    Dim usr As New UserInteract
                    Ui.Drag(usr, New Point(4, 4), New Point(36, 36))
                    'Space: tile preview mode, everything but the preview and its buttons hidden
+                   Assert.True(frm.tbbShowHide.CanSelect, "cannot select: " & frm.tbbShowHide.Visible & frm.tbbShowHide.Enabled & frm.Enabled & frm.tbbShowHide.BackColor.ToString & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & f.Enabled)))
                    Ui.Key(usr, Keys.Space)
                    Assert.Equal(Color.Gold, frm.tbbShowHide.BackColor)
                    Assert.False(frm.grpSource.Visible)

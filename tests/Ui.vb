@@ -89,7 +89,8 @@ Public Module Ui
 
     'The program's own main window, started as My.Application starts it, behind the trial prompt
     Private frmStarted As CalsaVel.frmMain
-    Public StartImageSize As Size
+    'What the main window showed right after the start
+    Public StartImageSize As Size, StartControlBoxShown, StartMagnifierShown As Boolean
     Public Function MainForm() As CalsaVel.frmMain
         If frmStarted Is Nothing Then
             Run(Sub()
@@ -99,6 +100,8 @@ Public Module Ui
                     frmStarted.Show()
                     Application.DoEvents()
                     StartImageSize = frmStarted.imgMain.Image.Size
+                    StartControlBoxShown = CalsaVel.My.MyProject.Forms.frmControlBox.Visible
+                    StartMagnifierShown = CalsaVel.My.MyProject.Forms.frmMagnifier.Visible
                 End Sub)
         End If
         Return frmStarted
@@ -119,6 +122,8 @@ Public Module Ui
                 CalsaVel.booIsSomethingLoaded = True
                 CalsaVel.ResetUndoStorage()
                 srv.AfterLoad()
+                'As the message loop would before the user's next step
+                Application.RaiseIdle(EventArgs.Empty)
             End Sub)
         Return frm
     End Function
