@@ -347,7 +347,7 @@ Partial Public Class frmMain
     ''' Gold on btnSwitch marks the separate tile preview as open. Turning it off disposes that
     ''' form.
     ''' </summary>
-    Private Sub btnSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSwitch.Click
+    Private Sub btnSwitch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSwitch.Click, SendTextureTilePreviewWindowToTheNextMonitorToolStripMenuItem.Click
         If btnSwitch.BackColor = Color.Gold Then
             btnSwitch.BackColor = Color.Silver
             frmSeparatePreview.Dispose()

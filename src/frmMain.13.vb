@@ -18,12 +18,12 @@ Partial Public Class frmMain
     End Sub
 
     'Mono leaves the other windows disabled when a dialog is disposed instead of closed, as most
-    'of this program's dialogs are: once no dialog is open, they are enabled again
+    'of this program's dialogs are: the dialog still open on top, or else every window, is enabled again
     Private Sub frmMain_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
         AddHandler Application.Idle, Sub()
-                                         If Application.OpenForms.Cast(Of Form).Any(Function(frm) frm.Modal And frm.Visible) Then Return
+                                         Dim frmTop As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm.Modal And frm.Visible)
                                          For Each frm As Form In Application.OpenForms
-                                             If Not frm.Enabled Then frm.Enabled = True
+                                             If Not frm.Enabled And (frmTop Is Nothing Or frm Is frmTop) Then frm.Enabled = True
                                          Next
                                      End Sub
     End Sub

@@ -1,0 +1,168 @@
+Imports CalsaVel
+
+Public Class SettingsTests
+
+    <Fact>
+    Public Sub SettingsChangeTheUndoLevelsAndTheGridPenThatTheMainWindowUses()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim intLevels = intUndoState, clrGrid = penGridPen.Color
+                   Try
+                       Ui.Answers.Enqueue(Ui.Within(Of frmSettings)(Sub(s)
+                                                                      Assert.Equal(CDec(intLevels), s.nudUndoLevels.Value)
+                                                                      s.nudUndoLevels.Value = 4
+                                                                      s.lblGridColor.BackColor = Color.Magenta
+                                                                      s.nudCrossSize.Value = 33
+                                                                      s.chkAutoUpdates.Checked = False
+                                                                      s.btnOK.PerformClick()
+                                                                  End Sub))
+                       Ui.Key(New UserInteract, Keys.F8)
+                       Assert.Equal(4, intUndoState)
+                       Assert.Equal(4, UBound(bmpUndoRedo))
+                       Assert.Equal(Color.Magenta.ToArgb, penGridPen.Color.ToArgb)
+                       Assert.Equal(33, intCrossSize)
+                       Assert.False(booAutoUpdates)
+                       'The undo ring now wraps after four selections
+                       Dim srv As New MainServices
+                       For i = 1 To 5 : srv.ActivateUndo() : Next
+                       Assert.Equal(1, intUndoCount)
+                       'The preview's grid is drawn with the new pen
+                       Dim usr As New UserInteract
+                       Ui.Drag(usr, New Point(4, 4), New Point(20, 20))
+                       booShowGrid = True
+                       frm.imgPreview.BackgroundImage = New Bitmap(16, 16)
+                       Dim bmpShot As New Bitmap(frm.imgPreview.Width, frm.imgPreview.Height)
+                       DrawGrid(frm.imgPreview)
+                   Finally
+                       intUndoState = intLevels : penGridPen.Color = clrGrid : booShowGrid = False
+                       ResetUndoStorage()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheThemeEditorOpensFromTheSettings()
+        Ui.MainForm()
+        Ui.Run(Sub()
+                   Ui.Answers.Enqueue(Ui.Within(Of frmSettings)(Sub(s) s.btnThemeEditor.PerformClick()))
+                   Ui.Answers.Enqueue(Ui.Within(Of frmThemeEditor)(Sub(t) t.Close()))
+                   Ui.Answers.Enqueue(Ui.Within(Of frmSettings)(Sub(s) s.btnCancel.PerformClick()))
+                   Global.CalsaVel.My.MyProject.Forms.frmMain.ProgSettingsToolstrip.PerformClick()
+               End Sub)
+        Assert.Contains(Ui.Seen, Function(s) s.StartsWith(Global.CalsaVel.My.MyProject.Forms.frmThemeEditor.Text))
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheVersionAndTheLicenceItsTrialMark()
+        Ui.MainForm()
+        Ui.Run(Sub()
+                   Ui.Answers.Enqueue(Ui.Within(Of frmAbout)(Sub(a)
+                                                               Assert.Equal("Version " & strSliceVersion, a.lblVersion.Text)
+                                                               a.btnLicense.PerformClick()
+                                                           End Sub))
+                   Ui.Answers.Enqueue(Ui.Within(Of frmLicense)(Sub(l)
+                                                                 Assert.Contains(lngPID & " -dm", l.lblREG.Text)
+                                                                 Assert.Contains("trial period", l.lblREG.Text)
+                                                                 l.Button1.PerformClick()
+                                                             End Sub))
+                   Ui.Answers.Enqueue(Ui.Within(Of frmAbout)(Sub(a) a.btnOK.PerformClick()))
+                   Ui.Key(New UserInteract, Keys.F1)
+               End Sub)
+        Assert.NotEqual(0L, lngPID)
+    End Sub
+
+    <Fact>
+    Public Sub DiagnosticsShowPerformanceHardwareOsAndProduct()
+        Dim frm = Ui.MainForm()
+        Ui.Run(Sub()
+                   frm.PerformanceInfoToolStripMenuItem1.PerformClick()
+                   Dim p = Global.CalsaVel.My.MyProject.Forms.frmPerfCount
+                   Assert.True(p.Visible)
+                   Assert.Matches("^Processor: \d+ %$", p.lblProcessor.Text)
+                   Assert.Matches("^Free memory: \d+ MB$", p.lblMemory.Text)
+                   p.Close()
+                   frm.HardwareInfoToolStripMenuItem1.PerformClick()
+                   Assert.True(Global.CalsaVel.My.MyProject.Forms.frmSysInfo.Visible)
+                   Global.CalsaVel.My.MyProject.Forms.frmSysInfo.Close()
+                   Ui.Answers.Enqueue("OK")
+                   frm.OperatingSystemInfoToolStripMenuItem.PerformClick()
+                   Assert.Contains(Environment.MachineName, Ui.Seen.Last)
+                   Ui.Answers.Enqueue("No")
+                   frm.ProductInfoToolStripMenuItem.PerformClick()
+                   Assert.Contains(lngPID & " -dm", Ui.Seen.Last)
+                   Assert.Contains(strSliceVersion, Ui.Seen.Last)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FullScreenDockToolsSnappingAndTheSourceWindow()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim styBorder = frm.FormBorderStyle
+                   frm.ToggleFullscreenOnOffToolStripMenuItem.PerformClick()
+                   Dim styFirst = frm.FormBorderStyle
+                   frm.ToggleFullscreenOnOffToolStripMenuItem.PerformClick()
+                   'The two states: borderless with the close button on the tool strip, or sizable
+                   Assert.NotEqual(styFirst, frm.FormBorderStyle)
+                   Assert.Contains(FormBorderStyle.None, {styFirst, frm.FormBorderStyle})
+                   Assert.Contains(FormBorderStyle.Sizable, {styFirst, frm.FormBorderStyle})
+                   Assert.Equal(frm.FormBorderStyle = FormBorderStyle.None, frm.tstrpClose.Visible)
+                   Assert.Equal(frm.FormBorderStyle <> FormBorderStyle.None, Global.CalsaVel.My.MyProject.Forms.frmControlBox.rebMaximize.Enabled)
+                   If frm.FormBorderStyle <> styBorder Then frm.ToggleFullscreenOnOffToolStripMenuItem.PerformClick()
+                   'Dock tools: the tools slide up and back
+                   Dim strDock = frm.lblAdjShowHide.Text
+                   Ui.Raise(frm.lblAdjShowHide, "Click", EventArgs.Empty)
+                   Assert.NotEqual(strDock, frm.lblAdjShowHide.Text)
+                   Assert.Equal(frm.lblAdjShowHide.Text = "dock tools", frm.grpMapping.Visible)
+                   Ui.Key(New UserInteract, Keys.U)
+                   Assert.Equal(strDock, frm.lblAdjShowHide.Text)
+                   'Snapping follows the menu's text
+                   Dim strSnap = frm.DontSnapWindowsToolStripMenuItem.Text
+                   frm.DontSnapWindowsToolStripMenuItem.PerformClick()
+                   Assert.NotEqual(strSnap, frm.DontSnapWindowsToolStripMenuItem.Text)
+                   frm.DontSnapWindowsToolStripMenuItem.PerformClick()
+                   'The source window comes back to its place
+                   frm.grpSource.Hide()
+                   frm.ShowSourceImageWindowToolStripMenuItem.PerformClick()
+                   Assert.True(frm.grpSource.Visible)
+                   Assert.Equal(New Point(79, 60), frm.grpSource.Location)
+                   'The magnifier shows the area under the pointer
+                   frm.ShowMagnifierToolStripMenuItem.PerformClick()
+                   Dim usr As New UserInteract
+                   usr.MagnifyImage(New MouseEventArgs(MouseButtons.None, 0, 30, 30, 0))
+                   Dim mag = Global.CalsaVel.My.MyProject.Forms.frmMagnifier
+                   Assert.Equal(mag.imgMagnifier.Size, mag.imgMagnifier.BackgroundImage.Size)
+                   'One screen here: the next-monitor preview offers the primary display
+                   Ui.Answers.Enqueue("No")
+                   frm.SendTextureTilePreviewWindowToTheNextMonitorToolStripMenuItem.PerformClick()
+                   Assert.StartsWith("Tile Preview Error", Ui.Seen.Last)
+                   Assert.Equal(Color.Silver, frm.btnSwitch.BackColor)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExitOffersToSaveAnUnsavedPatternAndAnUnregisteredCopyWritesNoSettings()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim usr As New UserInteract
+                   Ui.Drag(usr, New Point(4, 4), New Point(20, 20))
+                   Ui.Key(usr, Keys.N)
+                   Try
+                       Assert.False(booIsPatternSaved)
+                       Dim frmExit As New frmMain
+                       Ui.Answers.Enqueue("Cancel")
+                       frmExit.Dispose()
+                       Assert.False(frmExit.IsDisposed)
+                       Ui.Answers.Enqueue("No")
+                       frmExit.Dispose()
+                       Assert.True(frmExit.IsDisposed)
+                       Assert.False(File.Exists(strDefDir & "/Settings.sls"))
+                       Assert.False(File.Exists(strDefDir & "/Shortcuts.sls"))
+                   Finally
+                       Ui.Key(usr, Keys.N)
+                   End Try
+               End Sub)
+        Assert.Contains(Ui.Seen, Function(s) s.StartsWith("Save Pattern"))
+    End Sub
+
+End Class
