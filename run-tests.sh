@@ -8,7 +8,9 @@ if [ -z "$DISPLAY" ]; then
   Xvfb :97 -screen 0 1600x1000x24 >/dev/null 2>&1 &
   XVFB=$!; trap 'kill $XVFB' EXIT; export DISPLAY=:97; sleep 1
 fi
-export MONO_IOMAP=all MONO_REGISTRY_PATH="$(mktemp -d)"
+export MONO_IOMAP=all MONO_REGISTRY_PATH="$(mktemp -d)" CALSAVEL_OPENED="$(mktemp)"
+# Addresses and files the program opens go to the browser stand-in, which records them
+export PATH="$PWD/stubs/bin:$PATH"
 mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
   tests/bin/Debug/net48/CalsaVel.Tests.dll -noshadow -noappdomain "$@" | tee /tmp/calsavel-tests.log || true
 # The result is xunit's summary (Mono may still stumble on WinForms finalizers after it), and the

@@ -85,9 +85,9 @@ Public Class BatchProcessing
 
         ' Uses the same 0 / 1 / folder coding as SaveTexture.
         Select Case strBatchArgs(6)
-            Case 0
+            Case "0"
                 strLog = strLog & vbNewLine & "> File Options: Rewrite Source File"
-            Case 1
+            Case "1"
                 strLog = strLog & vbNewLine & "> File Options: Create New File: File Name + " & strBatchArgs(7)
             Case Else
                 strLog = strLog & vbNewLine & "> File Options: Write To Specific Location: " & strBatchArgs(6)
@@ -409,9 +409,9 @@ Public Class BatchProcessing
         ' 0 overwrites the source, 1 appends the strBatchArgs(7) suffix to the file name, and any
         ' other value is taken as the output folder.
         Select Case strBatchArgs(6)
-            Case 0
+            Case "0"
                 UsrInteract.ImageStreamWrite(strFilename, bmpBitmap, MainServ.ReturnImageFormat(strExt))
-            Case 1
+            Case "1"
                 UsrInteract.ImageStreamWrite(strPath & strFName & strBatchArgs(7) & strExt, bmpBitmap, MainServ.ReturnImageFormat(strExt))
             Case Else
                 strPath = strBatchArgs(6) & "\" & strFName & strExt

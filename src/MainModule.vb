@@ -730,10 +730,14 @@ Module MainModule
 
         ' A revert value of 0 returns the window's menu for changing rather than restoring the
         ' default one.
-        sysmenu = GetSystemMenu(form.Handle.ToInt32, 0)
+        ' user32 is Windows' own: where it can't be loaded, the Close item stays as it is.
+        Try
+            sysmenu = GetSystemMenu(form.Handle.ToInt32, 0)
 
-        'this will determine if you want to disable or enable the X
-        intState = EnableMenuItem(sysmenu, SC_CLOSE, MF_GRAYED)
+            'this will determine if you want to disable or enable the X
+            intState = EnableMenuItem(sysmenu, SC_CLOSE, MF_GRAYED)
+        Catch ex As TypeLoadException
+        End Try
 
 
         'just in case for error checking

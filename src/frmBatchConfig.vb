@@ -202,6 +202,7 @@ Partial Public Class frmBatchConfig
                 ' The flag "True" is replaced by the text form, e.g. W 512 and H 256 give "New
                 ' Size: W: 512H: 256".
                 strBatchArgs(9) = "New Size: W: " & Me.nudWidth.Value & "H: " & Me.nudHeight.Value
+                szeNewBatchSize = New Size(Me.nudWidth.Value, Me.nudHeight.Value)
                 strBatchInfoText(9) = "New Size: W: " & Me.nudWidth.Value & "H: " & Me.nudHeight.Value
             Case Is = "Nothing"
                 strBatchArgs(9) = "Nothing"

@@ -1,8 +1,8 @@
 Public Class frmBatchInfo
     Dim BatchProcessor As BatchProcessing
     Dim objNewThread As Threading.Thread
-    Dim MainServ As MainServices
-    Dim UsrInteract As UserInteract
+    Dim MainServ As New MainServices
+    Dim UsrInteract As New UserInteract
 
     Private Sub frmBatchInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If booTooltip = False Then
@@ -10,6 +10,8 @@ Public Class frmBatchInfo
         End If
         ' A background thread never keeps the process alive after the windows close. objNewThread
         ' must already hold an unstarted thread.
+        BatchProcessor = New BatchProcessing(0, Me)
+        objNewThread = New Threading.Thread(AddressOf BatchProcessor.StartThread)
         objNewThread.IsBackground = True
         Me.objNewThread.Start()
         Me.Location = New Point((frmMain.Right - (Me.Width + 20)), (frmMain.Top + 30))
@@ -88,11 +90,11 @@ Public Class frmBatchInfo
         ' 0 keeps the name, 1 adds the suffix in strBatchArgs(7), and any other value is used as
         ' the output folder.
         Select Case strBatchArgs(6)
-            Case 0
+            Case "0"
                 Dim strNewFilename As String = strFilename
                 lstFiles.Items.Add(strNewFilename)
 
-            Case 1
+            Case "1"
                 Dim strNewFilename As String = strPath & strFile & strBatchArgs(7) & strType
                 lstFiles.Items.Add(strNewFilename)
             Case Else
