@@ -58,7 +58,12 @@ Public Class IconXtractor
         Else
             flags += 0
         End If
-        SHGetFileInfo(Path, 256, ico1, BiggerIcon, flags)
+        ' shell32 is Windows' own: where it can't be loaded, the framework gives the file's icon.
+        Try
+            SHGetFileInfo(Path, 256, ico1, BiggerIcon, flags)
+        Catch ex As TypeLoadException
+            Return Icon.ExtractAssociatedIcon(Path)
+        End Try
         ' If no icon is found, hIcon keeps the IntPtr.Zero set by the constructor.
         Dim Bitty = Icon.FromHandle(ico1.hIcon)
         Return Bitty

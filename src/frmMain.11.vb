@@ -497,7 +497,7 @@ Partial Public Class frmMain
         Else
             Try
 
-                bmpCropBitmap.Save(psImage)
+                UsrInteract.ImageStreamWrite(psImage, bmpCropBitmap, Imaging.ImageFormat.Png)
                 MainServ.SendToPS(psImage)
             Catch ex As Exception
                 MsgBox(ex.ToString)

@@ -62,7 +62,7 @@ Public Class frmSendToReachEd
                 ' SelectedItem is the string "16", "24" or "32"; the shared bitmap is replaced by
                 ' the converted one.
                 MainModule.bmpCropBitmap = SetBmpBitdepth(MainModule.bmpCropBitmap, comBitdepth.SelectedItem)
-                MainModule.bmpCropBitmap.Save(MainModule.strDefDir & "\TMP.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                Call New UserInteract().ImageStreamWrite(MainModule.strDefDir & "\TMP.bmp", MainModule.bmpCropBitmap, System.Drawing.Imaging.ImageFormat.Bmp)
                 ' GDI+ needs the source stream open for as long as an image read from it is in
                 ' use.
                 Dim MyFile As New System.IO.FileStream(MainModule.strDefDir & "\TMP.bmp", IO.FileMode.Open)

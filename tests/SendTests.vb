@@ -1,0 +1,105 @@
+Imports CalsaVel
+
+Public Class SendTests
+
+    <Fact>
+    Public Sub AQuickLaunchSlotLoadsItsImageAndAMiddleClickEmptiesIt()
+        Dim frm = Ui.LoadSource()
+        Dim strPng = Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & ".png")
+        Dim bmp As New Bitmap(12, 9)
+        bmp.Save(strPng, Imaging.ImageFormat.Png)
+        Ui.Run(Sub()
+                   Dim objSaved = objPath.Clone
+                   Try
+                       objPath(3) = strPng : objPath(13) = New Bitmap(4, 4)
+                       frm.panQL_3.BackgroundImage = CType(objPath(13), Bitmap)
+                       booIsPattern(3) = False
+                       Ui.Raise(frm.panQL_3, "MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0))
+                       Assert.Equal(New Size(12, 9), frm.imgMain.Image.Size)
+                       intButtonIndex = 3
+                       Ui.Raise(frm.panQL_3, "MouseClick", New MouseEventArgs(MouseButtons.Middle, 1, 2, 2, 0))
+                       Assert.Null(frm.panQL_3.BackgroundImage)
+                       Assert.Null(objPath(13))
+                       'Q puts the pattern in the first free slot
+                       Dim usr As New UserInteract
+                       Ui.Drag(usr, New Point(4, 4), New Point(10, 10))
+                       Dim pan = {frm.panQL_0, frm.panQL_1, frm.panQL_2, frm.panQL_3}.First(Function(p) p.BackgroundImage Is Nothing)
+                       Ui.Key(usr, Keys.Q)
+                       Assert.Same(bmpCropBitmap, pan.BackgroundImage)
+                       pan.BackgroundImage = Nothing
+                   Finally
+                       objPath = objSaved
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SavedShortcutsKeepOnlyPrograms()
+        Dim objSaved = objPath.Clone
+        Try
+            objPath = New Object(20) {}
+            objPath(0) = "/opt/tools/paint.exe" : objPath(10) = "icon"
+            objPath(1) = "/tmp/picture.png" : objPath(11) = "image"
+            SaveShortcuts()
+            Dim objRead(20) As Object
+            BinSerW.Deserialize(strDefDir & "/Shortcuts.sls", objRead)
+            Assert.Equal("/opt/tools/paint.exe", objRead(0))
+            Assert.Equal("icon", objRead(10))
+            Assert.Null(objRead(1))
+            Assert.Null(objRead(11))
+        Finally
+            objPath = objSaved
+            File.Delete(strDefDir & "/Shortcuts.sls")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SendToPhotoshopHandsItTheWrittenPattern()
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Dim usr As New UserInteract
+                   Ui.Drag(usr, New Point(4, 4), New Point(20, 14))
+                   Photoshop.ApplicationClass.OpenedFiles.Clear()
+                   Ui.Key(usr, Keys.S)
+                   Dim strPs = strDefDir & "\TMP\TMP_PS.png"
+                   Assert.Equal({strPs}, Photoshop.ApplicationClass.OpenedFiles)
+                   Using bmpSent As New Bitmap(strDefDir & "/TMP/TMP_PS.png")
+                       Assert.Equal(New Size(16, 10), bmpSent.Size)
+                   End Using
+                   'MS Paint lives at a Windows path: the code's own message
+                   Ui.Answers.Enqueue("OK")
+                   Ui.Key(usr, Keys.P)
+                   Assert.StartsWith("Send Error", Ui.Seen.Last)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ActivationRefusesEveryCodeAndWritesNothing()
+        Ui.MainForm()
+        Ui.Run(Sub()
+                   Ui.Answers.Enqueue(Ui.Within(Of frmAct)(Sub(a)
+                                                             a.txtCode.Text = "not a number"
+                                                             a.tbbActivate.PerformClick()
+                                                         End Sub))
+                   Ui.Answers.Enqueue("OK")
+                   Global.CalsaVel.My.MyProject.Forms.frmAct.ShowDialog()
+                   Assert.Contains("Invalid Activation Code!", Ui.Seen.Last)
+                   Ui.Answers.Enqueue(Ui.Within(Of frmAct)(Sub(a)
+                                                             Assert.Equal(CStr(lngPID), a.txtID.Text)
+                                                             a.txtCode.Text = "123456789"
+                                                             a.tbbActivate.PerformClick()
+                                                         End Sub))
+                   Ui.Answers.Enqueue("OK")
+                   Global.CalsaVel.My.MyProject.Forms.frmAct.ShowDialog()
+                   Assert.Contains("Activation Failed!", Ui.Seen.Last)
+                   Assert.Throws(Of NullReferenceException)(Function() New UserInteract().RegGet("D_ENTRY\KEY"))
+                   Assert.False(File.Exists(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "/MSD/MS_ILL.sys"))
+                   Assert.False(booIsRegistered)
+                   'Updates are for registered copies only
+                   Ui.Answers.Enqueue("OK")
+                   Global.CalsaVel.My.MyProject.Forms.frmMain.CheckForUpdatesToolStripMenuItem.PerformClick()
+                   Assert.StartsWith("Slice Update: This service is unavailable in trial mode!", Ui.Seen.Last)
+               End Sub)
+    End Sub
+
+End Class
