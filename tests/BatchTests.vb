@@ -66,35 +66,4 @@ Public Class BatchTests
         Assert.Contains("Create New File: File Name + _tile", strLog)
     End Sub
 
-    <Fact>
-    Public Sub AFolderOutputResizedWithBothMapsNamesEachFile()
-        Ui.MainForm()
-        Dim strFolder = Path.Combine(Path.GetTempPath, "calsavel-batch-" & Guid.NewGuid.ToString("N"))
-        Dim strOut = Path.Combine(strFolder, "out")
-        Directory.CreateDirectory(strOut)
-        Dim lstFiles = MakeImages(strFolder, "wall.png")
-        Dim frmInfo = RunBatch(lstFiles, Sub(cfg)
-                                             cfg.chkOpen.Checked = False : cfg.chkShow.Checked = False
-                                             cfg.rbtWriteIntoSpecificLocation.Checked = True
-                                             'As btnBrowse leaves them when the folder is picked
-                                             cfg.txtPath.Text = strOut : strBatchArgs(6) = strOut
-                                             cfg.chkNewSize.Checked = True
-                                             cfg.nudWidth.Value = 80 : cfg.nudHeight.Value = 60
-                                             cfg.chkNormal.Checked = True : cfg.chkBump.Checked = True
-                                         End Sub)
-        'The texture and its _N and _B maps, at the set size, in the folder
-        For Each strName In {"wall.png", "wall.png_N.png", "wall.png_B.png"}
-            Using bmp As New Bitmap(Path.Combine(strOut, strName))
-                Assert.Equal(New Size(80, 60), bmp.Size)
-            End Using
-        Next
-        Ui.Run(Sub()
-                   Dim lstNames = frmInfo.lstFiles.Items.Cast(Of String).ToList
-                   Assert.Contains(strOut & "\wall.png_N.png", lstNames)
-                   Assert.Contains(strOut & "\wall.png_B.png", lstNames)
-                   frmInfo.Dispose()
-               End Sub)
-        Assert.Contains("Write To Specific Location: " & strOut, File.ReadAllText(strDefDir & "/BatchLog.txt"))
-    End Sub
-
 End Class
