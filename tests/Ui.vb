@@ -113,6 +113,8 @@ Public Module Ui
         Dim frm = MainForm()
         Run(Sub()
                 Dim srv As New CalsaVel.MainServices
+                'Out of the tile and 3D previews, and every generator off
+                Call New CalsaVel.UserInteract().ShowMenus()
                 srv.TurnHybridOff()
                 If frm.lblFlip.BorderStyle = BorderStyle.Fixed3D Then srv.WallpaperMode()
                 Dim bmp As New Bitmap(64, 48)
