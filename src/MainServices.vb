@@ -783,9 +783,9 @@ Public Class MainServices
     End Sub
 
     ''' <summary>
-    ''' Mirrors bmpCropBitmap in place with RotateFlip, so the shared bitmap is left flipped
-    ''' afterwards. DrawPattern replaces it with a clone of the result. When neither flag is set, no
-    ''' case matches and Nothing is returned.
+    ''' Mirrors copies of bmpCropBitmap with RotateFlip, a fresh copy for each mirror (libgdiplus
+    ''' does not mirror a bitmap that has been drawn). DrawPattern replaces bmpCropBitmap with a
+    ''' clone of the result. When neither flag is set, no case matches and Nothing is returned.
     ''' </summary>
     Public Function WallpaperDraw(ByVal booX As Boolean, ByVal booY As Boolean) As Bitmap
         Try
@@ -795,14 +795,14 @@ Public Class MainServices
                     Dim bmpMerged As New Bitmap(bmpCropBitmap.Width * 2, bmpCropBitmap.Height * 2)
                     Dim grpMerged As Graphics = Graphics.FromImage(bmpMerged)
                     grpMerged.DrawImage(bmpImage, 0, 0, bmpImage.Width, bmpImage.Height)
-                    bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     grpMerged.DrawImage(bmpImage, bmpImage.Width, 0, bmpImage.Width, bmpImage.Height)
                     ' Rotate180FlipX equals a vertical flip. Applied to the X-flipped image it
                     ' gives the 180-degree tile at bottom right. The next FlipX leaves a
                     ' vertically mirrored tile for bottom left.
-                    bmpImage.RotateFlip(RotateFlipType.Rotate180FlipX)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.Rotate180FlipX)
                     grpMerged.DrawImage(bmpImage, bmpImage.Width, bmpImage.Height, bmpImage.Width, bmpImage.Height)
-                    bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     grpMerged.DrawImage(bmpImage, 0, bmpImage.Height, bmpImage.Width, bmpImage.Height)
 
                     Return bmpMerged
@@ -811,7 +811,7 @@ Public Class MainServices
                     Dim bmpMerged As New Bitmap(bmpCropBitmap.Width * 2, bmpCropBitmap.Height)
                     Dim grpMerged As Graphics = Graphics.FromImage(bmpMerged)
                     grpMerged.DrawImage(bmpImage, 0, 0, bmpImage.Width, bmpImage.Height)
-                    bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     grpMerged.DrawImage(bmpImage, bmpImage.Width, 0, bmpImage.Width, bmpImage.Height)
                     Return bmpMerged
                 Case Not booX And booY
@@ -820,9 +820,9 @@ Public Class MainServices
                     ' vertically, the right one is rotated 180 degrees.
                     Dim bmpMerged As New Bitmap(bmpCropBitmap.Width * 2, bmpCropBitmap.Height)
                     Dim grpMerged As Graphics = Graphics.FromImage(bmpMerged)
-                    bmpImage.RotateFlip(RotateFlipType.Rotate180FlipX)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.Rotate180FlipX)
                     grpMerged.DrawImage(bmpImage, 0, 0, bmpImage.Width, bmpImage.Height)
-                    bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     grpMerged.DrawImage(bmpImage, bmpImage.Width, 0, bmpImage.Width, bmpImage.Height)
                     Return bmpMerged
             End Select

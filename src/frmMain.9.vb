@@ -154,7 +154,8 @@ Partial Public Class frmMain
         Select Case intImageMode
             Case 0
                 grpSource.Show()
-                imgMain.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                ' A fresh copy: libgdiplus does not mirror a bitmap that has been drawn
+                imgMain.Image = imgMain.Image.Clone : imgMain.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
                 imgMain.Refresh()
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
@@ -167,9 +168,9 @@ Partial Public Class frmMain
             Case 0
                 grpSource.Show()
                 ' Rotate180FlipX gives the same result as RotateNoneFlipY, a top-to-bottom mirror.
-                ' RotateFlip changes the bitmap in place, so the PictureBox has to be refreshed to
-                ' show it.
-                imgMain.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
+                ' RotateFlip changes the bitmap in place, a fresh copy, since libgdiplus does not
+                ' mirror a bitmap that has been drawn.
+                imgMain.Image = imgMain.Image.Clone : imgMain.Image.RotateFlip(RotateFlipType.Rotate180FlipX)
                 imgMain.Refresh()
             Case 1
                 MsgBox("Unable to complete the requested operation - source image is in 'Normal Map' mode!", MsgBoxStyle.Exclamation, "Normal Map Is On")
@@ -394,11 +395,11 @@ Partial Public Class frmMain
                 Case 0
                     ' If no pattern has been generated, bmpCropBitmap is Nothing, and the
                     ' exception lands in the Catch below as the "No Pattern" message. RotateFlip
-                    ' changes the bitmap itself, so the preview is given the bitmap again and both
-                    ' views are repainted.
-                    bmpCropBitmap.RotateFlip(RotateFlipType.RotateNoneFlipX)
+                    ' changes a fresh copy (libgdiplus does not mirror a bitmap that has been
+                    ' drawn), so both views are given the new bitmap and repainted.
+                    bmpCropBitmap = bmpCropBitmap.Clone : bmpCropBitmap.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     imgPreview.BackgroundImage = bmpCropBitmap
-                    imgResult.Refresh()
+                    imgResult.Image = bmpCropBitmap : imgResult.Refresh()
                     imgPreview.Refresh()
                     ' A Gold back colour on tbb3D marks the 3D view as active; in that case the
                     ' refresh button redraws it with the flipped pattern.
@@ -421,10 +422,11 @@ Partial Public Class frmMain
             Select Case intImageMode
                 Case 0
                     ' Same top-to-bottom mirror as the source image flip, applied to the generated
-                    ' pattern in place.
-                    bmpCropBitmap.RotateFlip(RotateFlipType.Rotate180FlipX)
+                    ' pattern.
+                    ' A fresh copy: libgdiplus does not mirror a bitmap that has been drawn
+                    bmpCropBitmap = bmpCropBitmap.Clone : bmpCropBitmap.RotateFlip(RotateFlipType.Rotate180FlipX)
                     imgPreview.BackgroundImage = bmpCropBitmap
-                    imgResult.Refresh()
+                    imgResult.Image = bmpCropBitmap : imgResult.Refresh()
                     imgPreview.Refresh()
                     ' Gold on tbb3D means the 3D view is active and has to be redrawn from the
                     ' flipped pattern.

@@ -40,6 +40,8 @@ Public Class ModesTests
                    'Loop mode mirrors the pattern across X and Y
                    Ui.Raise(frm.lblFlip, "Click", EventArgs.Empty)
                    Assert.Equal(New Size(128, 96), bmpCropBitmap.Size)
+                   'The right half mirrors the left
+                   Assert.Equal(bmpCropBitmap.GetPixel(0, 10), bmpCropBitmap.GetPixel(127, 10))
                    Assert.True(Global.CalsaVel.My.MyProject.Forms.frmControlBox.chkWallX.Enabled)
                    frm.chkWallY.Checked = False
                    Assert.Equal(New Size(128, 48), bmpCropBitmap.Size)

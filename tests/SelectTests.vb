@@ -147,11 +147,12 @@ Public Class SelectTests
         Dim frm = Ui.LoadSource()
         Ui.Run(Sub()
                    Dim usr As New UserInteract
-                   'A bitmap that nothing has drawn from yet: libgdiplus leaves one that has unflipped
-                   frm.imgMain.Image = CType(frm.imgMain.Image, Bitmap).Clone
+                   frm.imgMain.Refresh()
                    Dim clrCorner = CType(frm.imgMain.Image, Bitmap).GetPixel(0, 0)
                    Ui.Raise(frm.scbFlipH, "Click", EventArgs.Empty)
                    Assert.Equal(clrCorner, CType(frm.imgMain.Image, Bitmap).GetPixel(63, 0))
+                   Ui.Raise(frm.scbFlipV, "Click", EventArgs.Empty)
+                   Assert.Equal(clrCorner, CType(frm.imgMain.Image, Bitmap).GetPixel(63, 47))
                    Ui.Raise(frm.scbRotate, "Click", EventArgs.Empty)
                    Assert.Equal(New Size(48, 64), frm.imgMain.Image.Size)
                    Ui.Drag(usr, New Point(14, 9), New Point(46, 25))
@@ -162,6 +163,12 @@ Public Class SelectTests
                    Ui.Key(usr, Keys.ControlKey, Keys.A)
                    Ui.Raise(frm.scbRotateG, "Click", EventArgs.Empty)
                    Assert.Equal(New Size(16, 32), bmpCropBitmap.Size)
+                   Assert.Same(bmpCropBitmap, frm.imgResult.Image)
+                   Dim clrPattern = bmpCropBitmap.GetPixel(0, 0)
+                   Ui.Raise(frm.scbFlipGH, "Click", EventArgs.Empty)
+                   Assert.Equal(clrPattern, bmpCropBitmap.GetPixel(15, 0))
+                   Ui.Raise(frm.scbFlipGV, "Click", EventArgs.Empty)
+                   Assert.Equal(clrPattern, bmpCropBitmap.GetPixel(15, 31))
                    Assert.Same(bmpCropBitmap, frm.imgResult.Image)
                End Sub)
     End Sub
