@@ -165,4 +165,44 @@ Public Class SettingsTests
         Assert.Contains(Ui.Seen, Function(s) s.StartsWith("Save Pattern"))
     End Sub
 
+    <Fact>
+    Public Sub LoadAppliesTheSeventeenEntriesOfSettingsSls()
+        Ui.MainForm()
+        Ui.Run(Sub()
+                   Dim usr As New UserInteract
+                   Dim strCount = usr.RegGet("D_ENT\RY")
+                   Dim objBefore As Object() = {intUndoState, penGridPen.Color, intCrossSize, booUseSliceControlBox, booTooltip, booPreserveZoomLVL, booAutoUpdates, itpInterpolation}
+                   Dim frmLoaded As frmMain = Nothing
+                   Try
+                       BinSerW.Serialize(strDefDir & "\Settings", New Object() {Color.Lime, Drawing2D.DashStyle.Dot, "Snap Windows", Drawing2D.InterpolationMode.Bilinear, 7, Color.Navy, Color.Olive, 3.0F, 2.0F, True, False, "Real Time Texture Generating\On", 44, True, True, False, False}, ".sls")
+                       frmLoaded = New frmMain
+                       Ui.Answers.Enqueue("No") : Ui.Answers.Enqueue("Start With The Sample Image")
+                       frmLoaded.Show()
+                       Assert.Equal(Color.Lime, frmLoaded.penMyPen.Color)
+                       Assert.Equal(Color.Lime, frmLoaded.pobCenter.BackColor)
+                       Assert.Equal(Drawing2D.DashStyle.Dot, frmLoaded.penMyPen.DashStyle)
+                       Assert.Equal("Snap Windows", frmLoaded.DontSnapWindowsToolStripMenuItem.Text)
+                       Assert.Equal(Drawing2D.InterpolationMode.Bilinear, itpInterpolation)
+                       Assert.Equal(7, intUndoState)
+                       Assert.Equal(Color.Navy, penGridPen.Color)
+                       Assert.Equal(Color.Olive, frmLoaded.penRegionPen.Color)
+                       Assert.Equal(3.0F, frmLoaded.penRegionPen.Width)
+                       Assert.Equal(2.0F, frmLoaded.penMyPen.Width)
+                       Assert.Equal(DockStyle.Right, frmLoaded.panQuickLaunch.Dock)
+                       Assert.Equal("Real Time Texture Generating\On", frmLoaded.mnuRtm.Text)
+                       Assert.Equal(44, intCrossSize)
+                       Assert.False(booPreserveZoomLVL)
+                       Assert.Equal("Preserve Zoom Level", frmLoaded.mnusPreserveZoomLVL.Text)
+                       Assert.False(booAutoUpdates)
+                   Finally
+                       File.Delete(strDefDir & "/Settings.sls")
+                       intUndoState = objBefore(0) : penGridPen.Color = objBefore(1) : intCrossSize = objBefore(2) : booUseSliceControlBox = objBefore(3)
+                       booTooltip = objBefore(4) : booPreserveZoomLVL = objBefore(5) : booAutoUpdates = objBefore(6) : itpInterpolation = objBefore(7)
+                       ResetUndoStorage()
+                       usr.RegSet("D_ENT\RY", strCount)
+                       If frmLoaded IsNot Nothing Then frmLoaded.Hide()
+                   End Try
+               End Sub)
+    End Sub
+
 End Class
