@@ -82,7 +82,7 @@ Public Class ImageToolsTests
     <Fact>
     Public Sub RectangleFilledWithTextureTilesThePattern()
         Dim frm = Ui.LoadSource()
-        Dim strBmp = Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & ".bmp")
+        Dim strBmp = Ui.TempFile(".bmp")
         Ui.Run(Sub()
                    Dim usr As New UserInteract
                    Ui.Drag(usr, New Point(4, 4), New Point(14, 14))
@@ -107,7 +107,7 @@ Public Class ImageToolsTests
     <Fact>
     Public Sub InsertImageFromFile()
         Dim frm = Ui.LoadSource()
-        Dim strPng = Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & ".png")
+        Dim strPng = Ui.TempFile(".png")
         Dim bmpBlue As New Bitmap(6, 6)
         For y = 0 To 5 : For x = 0 To 5 : bmpBlue.SetPixel(x, y, Color.Blue) : Next : Next
         bmpBlue.Save(strPng, Imaging.ImageFormat.Png)

@@ -2,10 +2,6 @@ Imports CalsaVel
 
 Public Class LoadSaveTests
 
-    Private Function TempFile(ByVal strExt As String) As String
-        Return Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & strExt)
-    End Function
-
     'A 20x10 picture: red rises to the right, green down
     Private Function Picture() As Bitmap
         Dim bmp As New Bitmap(20, 10)
@@ -16,7 +12,7 @@ Public Class LoadSaveTests
     <Fact>
     Public Sub OpenDropAndReloadAnImage()
         Dim frm = Ui.LoadSource()
-        Dim strPng = TempFile(".png")
+        Dim strPng = Ui.TempFile(".png")
         Picture.Save(strPng, Imaging.ImageFormat.Png)
         Ui.Run(Sub()
                    Dim usr As New UserInteract
@@ -30,7 +26,7 @@ Public Class LoadSaveTests
                    Ui.Key(usr, Keys.F2)
                    Assert.Equal(New Size(20, 10), frm.imgMain.Image.Size)
                    'Dropped on the source image
-                   Dim strTga = TempFile(".tga")
+                   Dim strTga = Ui.TempFile(".tga")
                    File.WriteAllBytes(strTga, TgaTests.Tga(24, False, False))
                    Dim objDrop As New DataObject(DataFormats.FileDrop, New String() {strTga})
                    usr.DragNdrop(New DragEventArgs(objDrop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
@@ -45,7 +41,7 @@ Public Class LoadSaveTests
     <Fact>
     Public Sub FilesOverThreeMillionBytesAskFirst()
         Dim frm = Ui.LoadSource()
-        Dim strBig = TempFile(".bmp")
+        Dim strBig = Ui.TempFile(".bmp")
         Dim bmpBig As New Bitmap(1000, 1001, Imaging.PixelFormat.Format24bppRgb)
         bmpBig.Save(strBig, Imaging.ImageFormat.Bmp)
         Assert.True(New FileInfo(strBig).Length > 3000000)
@@ -66,7 +62,7 @@ Public Class LoadSaveTests
     <Fact>
     Public Sub TestTexturePatternShowsAFileTiled()
         Dim frm = Ui.LoadSource()
-        Dim strPng = TempFile(".png")
+        Dim strPng = Ui.TempFile(".png")
         Picture.Save(strPng, Imaging.ImageFormat.Png)
         Ui.Run(Sub()
                    Ui.Answers.Enqueue(Ui.FileAnswer(strPng))
@@ -141,11 +137,11 @@ Public Class LoadSaveTests
                    Dim usr As New UserInteract
                    Ui.Drag(usr, New Point(4, 4), New Point(24, 14))
                    'libgdiplus can neither draw into nor write a 16-bit bitmap: the code's own error path
-                   Ui.Answers.Enqueue("16 bit bitmap") : Ui.Answers.Enqueue(Ui.FileAnswer(TempFile(".bmp"))) : Ui.Answers.Enqueue("OK")
+                   Ui.Answers.Enqueue("16 bit bitmap") : Ui.Answers.Enqueue(Ui.FileAnswer(Ui.TempFile(".bmp"))) : Ui.Answers.Enqueue("OK")
                    Ui.Key(usr, Keys.ControlKey, Keys.S)
                    Assert.StartsWith("Nothing To Save", Ui.Seen.Last)
                    For Each p In {New With {.Btn = "24 bit bitmap", .Fmt = Imaging.PixelFormat.Format24bppRgb}, New With {.Btn = "32 bit bitmap", .Fmt = Imaging.PixelFormat.Format32bppRgb}}
-                       Dim strBmp = TempFile(".bmp")
+                       Dim strBmp = Ui.TempFile(".bmp")
                        Ui.Answers.Enqueue(p.Btn) : Ui.Answers.Enqueue(Ui.FileAnswer(strBmp))
                        Ui.Key(usr, Keys.ControlKey, Keys.S)
                        Using bmpRead As New Bitmap(strBmp)
@@ -153,14 +149,14 @@ Public Class LoadSaveTests
                            Assert.Equal(p.Fmt, bmpRead.PixelFormat)
                        End Using
                    Next
-                   Dim strPng = TempFile(".png")
+                   Dim strPng = Ui.TempFile(".png")
                    Ui.Answers.Enqueue(Ui.FileAnswer(strPng))
                    frm.BitPortableNetworkGraphicspngToolStripMenuItem.PerformClick()
                    Using bmpRead As New Bitmap(strPng)
                        Assert.Equal(Imaging.ImageFormat.Png, bmpRead.RawFormat)
                        Assert.Equal(New Size(20, 10), bmpRead.Size)
                    End Using
-                   Dim strSrc = TempFile(".bmp")
+                   Dim strSrc = Ui.TempFile(".bmp")
                    Ui.Answers.Enqueue(Ui.FileAnswer(strSrc))
                    frm.SaveSourceImageAsToolStripMenuItem.PerformClick()
                    Using bmpRead As New Bitmap(strSrc)
@@ -172,7 +168,7 @@ Public Class LoadSaveTests
     <Fact>
     Public Sub ProtectedFileOpensWithItsPasswordOnly()
         Dim frm = Ui.LoadSource()
-        Dim strSlc = TempFile(".slc")
+        Dim strSlc = Ui.TempFile(".slc")
         Ui.Run(Sub()
                    Dim usr As New UserInteract
                    Ui.Drag(usr, New Point(14, 9), New Point(34, 29))

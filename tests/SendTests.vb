@@ -5,7 +5,7 @@ Public Class SendTests
     <Fact>
     Public Sub AQuickLaunchSlotLoadsItsImageAndAMiddleClickEmptiesIt()
         Dim frm = Ui.LoadSource()
-        Dim strPng = Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & ".png")
+        Dim strPng = Ui.TempFile(".png")
         Dim bmp As New Bitmap(12, 9)
         bmp.Save(strPng, Imaging.ImageFormat.Png)
         Ui.Run(Sub()

@@ -36,7 +36,7 @@ Public Class TgaTests
     End Function
 
     Private Function Load(ByVal bytFile() As Byte) As Bitmap
-        Dim strPath = Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & ".tga")
+        Dim strPath = Ui.TempFile(".tga")
         File.WriteAllBytes(strPath, bytFile)
         Dim bmp = FR.TargaImage.LoadTargaImage(strPath)
         File.Delete(strPath)
@@ -76,7 +76,7 @@ Public Class TgaTests
 
     <Fact>
     Public Sub TheFileIsLeftFreeAndABadOneThrows()
-        Dim strPath = Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & ".tga")
+        Dim strPath = Ui.TempFile(".tga")
         File.WriteAllBytes(strPath, Tga(24, False, False))
         FR.TargaImage.LoadTargaImage(strPath)
         File.Delete(strPath)

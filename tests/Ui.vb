@@ -166,6 +166,11 @@ Public Module Ui
                End Sub
     End Function
 
+    'A new file name in the temporary folder
+    Public Function TempFile(ByVal strExt As String) As String
+        Return Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & strExt)
+    End Function
+
     'Answers a file dialog (Mono's own form) with a path
     Public Function FileAnswer(ByVal strPath As String) As Action(Of Form)
         Return Sub(frm)
