@@ -751,4 +751,14 @@ Module MainModule
 
     End Sub
 
+    ''' Opens a web address or a document with the desktop's program. This Mono's shell-execute never
+    ''' starts its handler (xdg-open), so there the target is handed to xdg-open itself.
+    Public Sub OpenWithShell(ByVal strTarget As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & strTarget.Replace("\", "/") & """")
+        Else
+            Process.Start(strTarget)
+        End If
+    End Sub
+
 End Module

@@ -2047,10 +2047,10 @@ Partial Public Class UserInteract
 
         Select Case CBool(booSearchType)
             Case False_
-                System.Diagnostics.Process.Start("http://google.com/search?q=" & strSearch.Replace(" ", "+"))
+                OpenWithShell("http://google.com/search?q=" & strSearch.Replace(" ", "+"))
 
             Case True_
-                System.Diagnostics.Process.Start("http://www.google.com/images?hl=en&q=" & strSearch.Replace(" ", "+"))
+                OpenWithShell("http://www.google.com/images?hl=en&q=" & strSearch.Replace(" ", "+"))
 
         End Select
 

@@ -74,7 +74,7 @@ Public Class frmAct
 
     Private Sub tbbPurchase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbbPurchase.Click
         Try
-            System.Diagnostics.Process.Start("http://www.vendor.example/buy-slice.html")
+            OpenWithShell("http://www.vendor.example/buy-slice.html")
         Catch ex As Exception
             MsgBox("System cannot establish communication with 'Vendor software' server!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Network Connection Failed")
         Finally

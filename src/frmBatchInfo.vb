@@ -49,11 +49,11 @@ Public Class frmBatchInfo
             ' Mode 0 opens both the log and the output folder, 2 opens only the log, and 1 opens
             ' only the folder.
             If CDbl(strBatchArgs(8)) = 0 Or CDbl(strBatchArgs(8)) = 2 Then
-                Process.Start(strDefDir & "\BatchLog.txt")
+                OpenWithShell(strDefDir & "\BatchLog.txt")
             End If
             If CDbl(strBatchArgs(8)) = 0 Or CDbl(strBatchArgs(8)) = 1 Then
                 ' The folder comes from the first listed item, so the list must not be empty here.
-                Process.Start(System.IO.Path.GetDirectoryName(CStr(Me.lstFiles.Items(0))))
+                OpenWithShell(System.IO.Path.GetDirectoryName(CStr(Me.lstFiles.Items(0))))
             End If
         End If
     End Sub

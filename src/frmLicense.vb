@@ -50,7 +50,7 @@ Public Class frmLicense
     Private Sub imgLogo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles imgLogo.Click
         Try
             'Start the vendor's web site
-            Process.Start("http://www.brarora.example/")
+            OpenWithShell("http://www.brarora.example/")
         Catch ex As Exception
             ' Any failure to open the browser is caught here.
             MsgBox("System cannot establish communication with " & _

@@ -185,32 +185,32 @@ Partial Public Class frmMain
 	    ''' network one, shows the same connection message, and nothing is retried.
 	    ''' </summary>
 	    Private Sub InstantTextureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstantTextureToolStripMenuItem.Click
-		    Try : System.Diagnostics.Process.Start("http://www.youtube.com/watch?v=YwgBj8uaOo0&feature=relmfu")
+		    Try : OpenWithShell("http://www.youtube.com/watch?v=YwgBj8uaOo0&feature=relmfu")
 		    Catch ex As Exception : MsgBox("System cannot establish communication with 'Brarora software' server!", MsgBoxStyle.Exclamation, "Network Connection Failed") : End Try
 	    End Sub
 
 	    Private Sub InstantMergeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstantMergeToolStripMenuItem.Click
-		    Try : System.Diagnostics.Process.Start("http://www.youtube.com/watch?v=eX1RVK9AQlA&feature=relmfu")
+		    Try : OpenWithShell("http://www.youtube.com/watch?v=eX1RVK9AQlA&feature=relmfu")
 		    Catch ex As Exception : MsgBox("System cannot establish communication with 'Brarora software' server!", MsgBoxStyle.Exclamation, "Network Connection Failed") : End Try
 	    End Sub
 
 	    Private Sub InstantDiagonalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstantDiagonalToolStripMenuItem.Click
-		    Try : System.Diagnostics.Process.Start("http://www.youtube.com/watch?v=S0HLsq0_hUM&feature=relmfu")
+		    Try : OpenWithShell("http://www.youtube.com/watch?v=S0HLsq0_hUM&feature=relmfu")
 		    Catch ex As Exception : MsgBox("System cannot establish communication with 'Brarora software' server!", MsgBoxStyle.Exclamation, "Network Connection Failed") : End Try
 	    End Sub
 
 	    Private Sub HybridModeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HybridModeToolStripMenuItem.Click
-		    Try : System.Diagnostics.Process.Start("http://www.youtube.com/watch?v=QmtmwLnOl5w")
+		    Try : OpenWithShell("http://www.youtube.com/watch?v=QmtmwLnOl5w")
 		    Catch ex As Exception : MsgBox("System cannot establish communication with 'Brarora software' server!", MsgBoxStyle.Exclamation, "Network Connection Failed") : End Try
 	    End Sub
 
 	    Private Sub LoopModeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoopModeToolStripMenuItem.Click
-		    Try : System.Diagnostics.Process.Start("http://www.youtube.com/watch?v=9Th_M7tg_fs")
+		    Try : OpenWithShell("http://www.youtube.com/watch?v=9Th_M7tg_fs")
 		    Catch ex As Exception : MsgBox("System cannot establish communication with 'Brarora software' server!", MsgBoxStyle.Exclamation, "Network Connection Failed") : End Try
 	    End Sub
 
 	    Private Sub BatchProcessingToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchProcessingToolStripMenuItem1.Click
-		    Try : System.Diagnostics.Process.Start("http://www.youtube.com/watch?v=h_d-SSAW4jU")
+		    Try : OpenWithShell("http://www.youtube.com/watch?v=h_d-SSAW4jU")
 		    Catch ex As Exception : MsgBox("System cannot establish communication with 'Brarora software' server!", MsgBoxStyle.Exclamation, "Network Connection Failed") : End Try
 	    End Sub
 

@@ -80,7 +80,7 @@ InitializeAndLoadBars:
                     Try
                         ' Opens the PDF with its associated viewer. Any failure here shows the
                         ' same message as a missing file.
-                        Process.Start(strDefDir & "\UserManual.pdf")
+                        OpenWithShell(strDefDir & "\UserManual.pdf")
                     Catch ex As Exception
                         MsgBox("User Manual is corrupted or missing!", MsgBoxStyle.Exclamation, "Read I/O Error")
                     End Try

@@ -365,14 +365,14 @@ Partial Public Class frmMain
         Try
             ' Process.Start with a URL opens the default browser. Any failure to launch it is
             ' reported with the network message.
-            System.Diagnostics.Process.Start("http://www.texture-tools.example/tutorials.html")
+            OpenWithShell("http://www.texture-tools.example/tutorials.html")
         Catch ex As Exception
             MsgBox("System cannot establish communication with 'Texture Tools' server!", MsgBoxStyle.Exclamation, "Network Connection Failed")
         End Try
     End Sub
     Private Sub FAQFrequentlyAskedQuestionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FAQFrequentlyAskedQuestionsToolStripMenuItem.Click
         Try
-            System.Diagnostics.Process.Start("http://www.texture-tools.example/faq.html")
+            OpenWithShell("http://www.texture-tools.example/faq.html")
         Catch ex As Exception
             MsgBox("System cannot establish communication with 'Texture Tools' server!", MsgBoxStyle.Exclamation, "Network Connection Failed")
         End Try
@@ -528,7 +528,7 @@ Partial Public Class frmMain
         ' A missing file and a failed launch both produce the same message.
         If File.Exists(strDefDir & "\UserManual.pdf") = True Then
             Try
-                System.Diagnostics.Process.Start(strDefDir & "\UserManual.pdf")
+                OpenWithShell(strDefDir & "\UserManual.pdf")
             Catch ex As Exception
                 MsgBox("User Manual is corrupted or missing!", MsgBoxStyle.Exclamation, "Read I/O Error")
             End Try

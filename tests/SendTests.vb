@@ -102,4 +102,24 @@ Public Class SendTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub WebSearchHandsTheBrowserBothAddressesOfTheTypedWords()
+        Dim frm = Ui.MainForm()
+        Dim strLog = Environment.GetEnvironmentVariable("CALSAVEL_OPENED")
+        File.WriteAllText(strLog, "")
+        Ui.Run(Sub()
+                   frm.SearchWebForImagesToolStripMenuItem.PerformClick()
+                   Dim web = Global.CalsaVel.My.MyProject.Forms.frmWebSearch
+                   web.txtGoogleIt.Text = "brick wall"
+                   web.rbtSearch.Checked = True
+                   Ui.Raise(web.btnGo, "Click", EventArgs.Empty)
+                   web.rbtImages.Checked = True
+                   Ui.Raise(web.btnGo, "Click", EventArgs.Empty)
+                   web.Close()
+               End Sub)
+        Dim datEnd = Now.AddSeconds(10)
+        While File.ReadAllLines(strLog).Length < 2 AndAlso Now < datEnd : Threading.Thread.Sleep(100) : End While
+        Assert.Equal({"http://google.com/search?q=brick+wall", "http://www.google.com/images?hl=en&q=brick+wall"}, File.ReadAllLines(strLog).OrderBy(Function(l) l.Length))
+    End Sub
+
 End Class
