@@ -22,7 +22,7 @@ Partial Public Class frmMain
     Private Sub frmMain_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
         AddHandler Application.Idle, Sub()
                                          Dim frmTop As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm.Modal And frm.Visible)
-                                         For Each frm As Form In Application.OpenForms
+                                         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
                                              If Not frm.Enabled And (frmTop Is Nothing Or frm Is frmTop) Then frm.Enabled = True
                                          Next
                                      End Sub

@@ -15,7 +15,8 @@ Public Class BatchTests
         Return lstPaths
     End Function
 
-    'Starts the run from frmBatchConfig as F9 opens it, and waits for frmBatchInfo to finish
+    'Starts the run from frmBatchConfig as F9 opens it, and waits for frmBatchInfo to finish. F9 is
+    'posted, not awaited: under Mono the dialog's ShowDialog may not return once it disposes itself
     Private Function RunBatch(ByVal lstFiles As List(Of String), ByVal actSetUp As Action(Of frmBatchConfig)) As frmBatchInfo
         Dim frmInfo As frmBatchInfo = Nothing
         Ui.Run(Sub()
@@ -25,18 +26,18 @@ Public Class BatchTests
                                                                      cfg.btnStart.PerformClick()
                                                                  End Sub))
                    Ui.Answers.Enqueue("Yes")
-                   Ui.Key(New UserInteract, Keys.F9)
-                   frmInfo = Global.CalsaVel.My.MyProject.Forms.frmBatchInfo
                    Ui.Answers.Enqueue("OK")
-                   'The run's thread reports each file as it starts it; it ends after the last
-                   Dim thrRun = CType(GetType(frmBatchInfo).GetField("objNewThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmInfo), Threading.Thread)
-                   Dim datEnd = Now.AddSeconds(30)
-                   Do While thrRun.IsAlive And Now < datEnd
-                       Application.DoEvents() : Threading.Thread.Sleep(20)
-                   Loop
-                   Assert.False(thrRun.IsAlive)
-                   Assert.Equal("Finish", frmInfo.btnAbort.Text)
-               End Sub)
+                   Ui.Key(New UserInteract, Keys.F9)
+               End Sub, False)
+        Dim datEnd = Now.AddSeconds(30)
+        Do While frmInfo Is Nothing And Now < datEnd
+            Threading.Thread.Sleep(100)
+            Ui.Run(Sub() frmInfo = Application.OpenForms.OfType(Of frmBatchInfo).FirstOrDefault)
+        Loop
+        'The run's thread reports each file as it starts it; it ends after the last
+        Dim thrRun = CType(GetType(frmBatchInfo).GetField("objNewThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmInfo), Threading.Thread)
+        Assert.True(thrRun.Join(30000))
+        Ui.Run(Sub() Assert.Equal("Finish", frmInfo.btnAbort.Text))
         Return frmInfo
     End Function
 
@@ -48,7 +49,7 @@ Public Class BatchTests
         Dim frmInfo = RunBatch(lstFiles, Sub(cfg)
                                              cfg.rbtNewFile.Checked = True
                                              cfg.txtNewSuffix.Text = "_tile"
-                                             cfg.chkOpen.Checked = False : cfg.chkShow.Checked = False
+                                             cfg.chkOpen.Checked = False : cfg.chkShow.Checked = True
                                          End Sub)
         For Each strName In {"rock_tile.png", "sand_tile.png"}
             Using bmp As New Bitmap(Path.Combine(strFolder, strName))
@@ -64,6 +65,51 @@ Public Class BatchTests
         Assert.Contains(lstFiles(0), strLog)
         Assert.Contains(lstFiles(1), strLog)
         Assert.Contains("Create New File: File Name + _tile", strLog)
+        'Show Conversion Log hands the log to the desktop's program
+        Assert.Contains(strDefDir.Replace("\", "/") & "/BatchLog.txt", File.ReadAllLines(Environment.GetEnvironmentVariable("CALSAVEL_OPENED")))
+    End Sub
+
+    <Fact>
+    Public Sub AFolderOutputWithResizeAndMapsAndARewriteNameTheirFiles()
+        Ui.MainForm()
+        Dim strFolder = Path.Combine(Path.GetTempPath, "calsavel-batch-" & Guid.NewGuid.ToString("N"))
+        Dim strOut = Path.Combine(strFolder, "out")
+        Directory.CreateDirectory(strOut)
+        Dim lstFiles = MakeImages(strFolder, "wall.png")
+        Dim frmInfo = RunBatch(lstFiles, Sub(cfg)
+                                             cfg.chkOpen.Checked = False : cfg.chkShow.Checked = False
+                                             cfg.rbtWriteIntoSpecificLocation.Checked = True
+                                             'As btnBrowse leaves them when the folder is picked
+                                             cfg.txtPath.Text = strOut : strBatchArgs(6) = strOut
+                                             cfg.chkNewSize.Checked = True
+                                             cfg.nudWidth.Value = 80 : cfg.nudHeight.Value = 60
+                                             cfg.chkNormal.Checked = True : cfg.chkBump.Checked = True
+                                         End Sub)
+        'The texture and its _N and _B maps, at the set size, in the folder
+        For Each strName In {"wall.png", "wall.png_N.png", "wall.png_B.png"}
+            Using bmp As New Bitmap(Path.Combine(strOut, strName))
+                Assert.Equal(New Size(80, 60), bmp.Size)
+            End Using
+        Next
+        Ui.Run(Sub()
+                   Dim lstNames = frmInfo.lstFiles.Items.Cast(Of String).ToList
+                   Assert.Contains(strOut & "\wall.png_N.png", lstNames)
+                   Assert.Contains(strOut & "\wall.png_B.png", lstNames)
+                   frmInfo.Dispose()
+               End Sub)
+        Assert.Contains("Write To Specific Location: " & strOut, File.ReadAllText(strDefDir & "/BatchLog.txt"))
+        'Rewrite replaces the source file with its texture
+        Dim bytSource = File.ReadAllBytes(lstFiles(0))
+        frmInfo = RunBatch(lstFiles, Sub(cfg)
+                                         cfg.chkOpen.Checked = False : cfg.chkShow.Checked = False
+                                         cfg.rbtRewriteFile.Checked = True
+                                     End Sub)
+        Ui.Run(Sub() frmInfo.Dispose())
+        Assert.NotEqual(bytSource, File.ReadAllBytes(lstFiles(0)))
+        Using bmp As New Bitmap(lstFiles(0))
+            Assert.Equal(New Size(40, 30), bmp.Size)
+        End Using
+        Assert.Equal({lstFiles(0)}, Directory.GetFiles(strFolder, "wall*"))
     End Sub
 
 End Class

@@ -18,7 +18,8 @@ Public Module Ui
     Public ReadOnly Seen As New List(Of String)
     Public ReadOnly DefDir As String = Path.Combine(Path.GetTempPath, "calsavel-tests-" & Process.GetCurrentProcess.Id)
 
-    Public Sub Run(ByVal actWork As Action)
+    'booWait False posts the work and returns at once (work whose dialog may never return under Mono)
+    Public Sub Run(ByVal actWork As Action, Optional ByVal booWait As Boolean = True)
         If thrUi Is Nothing Then
             thrUi = New Thread(AddressOf Loop_)
             thrUi.SetApartmentState(ApartmentState.STA)
@@ -40,6 +41,7 @@ Public Module Ui
                                                evtDone.Set()
                                            End Try
                                        End Sub))
+        If Not booWait Then Return
         If Not evtDone.Wait(60000) Then Throw New TimeoutException("UI work did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & If(f.Modal, "*", ""))) & "; last answered: " & String.Join(" | ", Seen.Skip(Math.Max(0, Seen.Count - 4))))
         If exOut Is Nothing Then exOut = exDialog : exDialog = Nothing
         If exOut IsNot Nothing Then Throw New Exception("UI work failed", exOut)
