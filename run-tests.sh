@@ -4,6 +4,7 @@
 set -eo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/CalsaVel.Tests.vbproj -nologo -v q
+dotnet build stubs/ReachEd/ReachEd.vbproj -nologo -v q
 if [ -z "$DISPLAY" ]; then
   Xvfb :97 -screen 0 1600x1000x24 >/dev/null 2>&1 &
   XVFB=$!; trap 'kill $XVFB' EXIT; export DISPLAY=:97; sleep 1

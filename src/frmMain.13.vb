@@ -18,7 +18,8 @@ Partial Public Class frmMain
     End Sub
 
     'Mono leaves the other windows disabled when a dialog is disposed instead of closed, as most
-    'of this program's dialogs are: the dialog still open on top, or else every window, is enabled again
+    'of this program's dialogs are (its modal loop does not end): the dialog still open on top, or
+    'else every window, is enabled again
     Private Sub frmMain_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
         AddHandler Application.Idle, Sub()
                                          Dim frmTop As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frm) frm.Modal And frm.Visible)

@@ -122,4 +122,33 @@ Public Class SendTests
         Assert.Equal({"http://google.com/search?q=brick+wall", "http://www.google.com/images?hl=en&q=brick+wall"}, File.ReadAllLines(strLog).OrderBy(Function(l) l.Length))
     End Sub
 
+    <Fact>
+    Public Sub SendToReachEdHandsTheStandInTheTextureOnItsRequest()
+        Dim frm = Ui.LoadSource()
+        'The stand-in runs as a process named ReachEd and asks by making Temp/Del
+        Dim prcReachEd = Process.Start(New ProcessStartInfo("ReachEd", """" & strDefDir & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim ReadLine = Function()
+                           Dim tskLine = prcReachEd.StandardOutput.ReadLineAsync
+                           Return If(tskLine.Wait(20000), tskLine.Result, "(nothing)")
+                       End Function
+        Try
+            Dim datEnd = Now.AddSeconds(20)
+            Do Until Directory.Exists(strDefDir & "/Temp/Del") Or Now > datEnd : Threading.Thread.Sleep(100) : Loop
+            Ui.Run(Sub()
+                       Ui.Drag(New UserInteract, New Point(4, 4), New Point(20, 14))
+                       Ui.Answers.Enqueue(Ui.Within(Of frmSendToReachEd)(Sub(snd)
+                                                                             snd.txtFileName.Text = "brick wall"
+                                                                             Ui.Raise(snd.ReachEdButton1, "Click", EventArgs.Empty)
+                                                                         End Sub))
+                       Ui.Raise(frm.rbtSend, "Click", EventArgs.Empty)
+                   End Sub, False)
+            Assert.Equal("ReachEd stand-in: waiting for a texture in " & strDefDir, ReadLine())
+            Assert.Equal("ReachEd stand-in: received texture 'brickwall' of {Width=16, Height=10}", ReadLine())
+            'The program closes once the texture is sent
+            Ui.Run(Sub() Assert.True(frm.IsDisposed))
+        Finally
+            prcReachEd.Kill()
+        End Try
+    End Sub
+
 End Class

@@ -94,7 +94,7 @@ Public Module Ui
     'What the main window showed right after the start
     Public StartImageSize As Size, StartControlBoxShown, StartMagnifierShown As Boolean
     Public Function MainForm() As CalsaVel.frmMain
-        If frmStarted Is Nothing Then
+        If frmStarted Is Nothing OrElse frmStarted.IsDisposed Then
             Run(Sub()
                     Answers.Enqueue("No")
                     Answers.Enqueue("Start With The Sample Image")
