@@ -15,28 +15,40 @@ Public Class BatchTests
         Return lstPaths
     End Function
 
-    'Starts the run from frmBatchConfig as F9 opens it, and waits for frmBatchInfo to finish. F9 is
-    'posted, not awaited: under Mono the dialog's ShowDialog may not return once it disposes itself
-    Private Function RunBatch(ByVal lstFiles As List(Of String), ByVal actSetUp As Action(Of frmBatchConfig)) As frmBatchInfo
+    'Sets up frmBatchConfig (modeless: under Mono the ShowDialog of a dialog that disposes itself
+    'may not return, README) and presses Start. With booThread, Yes starts frmBatchInfo and its
+    'thread, and the test waits for it; else No, and BatchProcessing runs on the UI thread, where
+    'libgdiplus can't meet the windows' painting of another thread (README)
+    Private Function RunBatch(ByVal lstFiles As List(Of String), ByVal actSetUp As Action(Of frmBatchConfig), Optional ByVal booThread As Boolean = True) As frmBatchInfo
         Dim frmInfo As frmBatchInfo = Nothing
         Ui.Run(Sub()
-                   Ui.Answers.Enqueue(Ui.Within(Of frmBatchConfig)(Sub(cfg)
-                                                                     lstFiles.ForEach(Sub(f) cfg.lstFileList.Items.Add(f))
-                                                                     actSetUp(cfg)
-                                                                     cfg.btnStart.PerformClick()
-                                                                 End Sub))
-                   Ui.Answers.Enqueue("Yes")
+                   Dim cfg = Global.CalsaVel.My.MyProject.Forms.frmBatchConfig
+                   cfg.Show()
+                   lstFiles.ForEach(Sub(f) cfg.lstFileList.Items.Add(f))
+                   actSetUp(cfg)
+                   Ui.Answers.Enqueue(If(booThread, "Yes", "No"))
                    Ui.Answers.Enqueue("OK")
-                   Ui.Key(New UserInteract, Keys.F9)
-               End Sub, False)
-        Dim datEnd = Now.AddSeconds(30)
-        Do While frmInfo Is Nothing And Now < datEnd
-            Threading.Thread.Sleep(100)
-            Ui.Run(Sub() frmInfo = Application.OpenForms.OfType(Of frmBatchInfo).FirstOrDefault)
-        Loop
-        'The run's thread reports each file as it starts it; it ends after the last
-        Dim thrRun = CType(GetType(frmBatchInfo).GetField("objNewThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmInfo), Threading.Thread)
-        Assert.True(thrRun.Join(30000))
+                   cfg.btnStart.PerformClick()
+                   If booThread Then
+                       frmInfo = Global.CalsaVel.My.MyProject.Forms.frmBatchInfo
+                   Else
+                       cfg.Dispose()
+                       strBatchFileCollection = lstFiles.Concat({Nothing}).ToArray
+                       frmInfo = New frmBatchInfo
+                       Dim hdlInfo = frmInfo.Handle
+                       Try
+                           Call New BatchProcessing(0, frmInfo).StartThread()
+                       Catch ex As Threading.ThreadAbortException
+                           'The run ends by aborting its own thread
+                           Threading.Thread.ResetAbort()
+                       End Try
+                   End If
+               End Sub)
+        If booThread Then
+            'The run's thread reports each file as it starts it; it ends after the last
+            Dim thrRun = CType(GetType(frmBatchInfo).GetField("objNewThread", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmInfo), Threading.Thread)
+            Assert.True(thrRun.Join(30000))
+        End If
         Ui.Run(Sub() Assert.Equal("Finish", frmInfo.btnAbort.Text))
         Return frmInfo
     End Function
@@ -84,7 +96,7 @@ Public Class BatchTests
                                              cfg.chkNewSize.Checked = True
                                              cfg.nudWidth.Value = 80 : cfg.nudHeight.Value = 60
                                              cfg.chkNormal.Checked = True : cfg.chkBump.Checked = True
-                                         End Sub)
+                                         End Sub, False)
         'The texture and its _N and _B maps, at the set size, in the folder
         For Each strName In {"wall.png", "wall.png_N.png", "wall.png_B.png"}
             Using bmp As New Bitmap(Path.Combine(strOut, strName))
@@ -103,7 +115,7 @@ Public Class BatchTests
         frmInfo = RunBatch(lstFiles, Sub(cfg)
                                          cfg.chkOpen.Checked = False : cfg.chkShow.Checked = False
                                          cfg.rbtRewriteFile.Checked = True
-                                     End Sub)
+                                     End Sub, False)
         Ui.Run(Sub() frmInfo.Dispose())
         Assert.NotEqual(bytSource, File.ReadAllBytes(lstFiles(0)))
         Using bmp As New Bitmap(lstFiles(0))

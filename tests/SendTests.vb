@@ -134,19 +134,25 @@ Public Class SendTests
         Try
             Dim datEnd = Now.AddSeconds(20)
             Do Until Directory.Exists(strDefDir & "/Temp/Del") Or Now > datEnd : Threading.Thread.Sleep(100) : Loop
+            'The program closes once the texture is sent: a second main window stands in for the one
+            'the tests use. The dialog is shown modeless, as it disposes itself (README)
+            Dim frmClosing As frmMain = Nothing
             Ui.Run(Sub()
                        Ui.Drag(New UserInteract, New Point(4, 4), New Point(20, 14))
-                       Ui.Answers.Enqueue(Ui.Within(Of frmSendToReachEd)(Sub(snd)
-                                                                             snd.txtFileName.Text = "brick wall"
-                                                                             Ui.Raise(snd.ReachEdButton1, "Click", EventArgs.Empty)
-                                                                         End Sub))
-                       Ui.Raise(frm.rbtSend, "Click", EventArgs.Empty)
-                   End Sub, False)
+                       frmClosing = New frmMain
+                       Global.CalsaVel.My.MyProject.Forms.m_frmMain = frmClosing
+                       Dim snd = Global.CalsaVel.My.MyProject.Forms.frmSendToReachEd
+                       snd.Show()
+                       snd.txtFileName.Text = "brick wall"
+                       Ui.Raise(snd.ReachEdButton1, "Click", EventArgs.Empty)
+                   End Sub)
             Assert.Equal("ReachEd stand-in: waiting for a texture in " & strDefDir, ReadLine())
             Assert.Equal("ReachEd stand-in: received texture 'brickwall' of {Width=16, Height=10}", ReadLine())
-            'The program closes once the texture is sent
-            Ui.Run(Sub() Assert.True(frm.IsDisposed))
+            Ui.Run(Sub() Assert.True(frmClosing.IsDisposed))
         Finally
+            'Back to the tests' main window, with the TMP folder that the closing one removed
+            Ui.Run(Sub() Global.CalsaVel.My.MyProject.Forms.m_frmMain = frm)
+            Directory.CreateDirectory(strDefDir & "/TMP")
             prcReachEd.Kill()
         End Try
     End Sub

@@ -18,8 +18,7 @@ Public Module Ui
     Public ReadOnly Seen As New List(Of String)
     Public ReadOnly DefDir As String = Path.Combine(Path.GetTempPath, "calsavel-tests-" & Process.GetCurrentProcess.Id)
 
-    'booWait False posts the work and returns at once (work whose dialog may never return under Mono)
-    Public Sub Run(ByVal actWork As Action, Optional ByVal booWait As Boolean = True)
+    Public Sub Run(ByVal actWork As Action)
         If thrUi Is Nothing Then
             thrUi = New Thread(AddressOf Loop_)
             thrUi.SetApartmentState(ApartmentState.STA)
@@ -41,7 +40,6 @@ Public Module Ui
                                                evtDone.Set()
                                            End Try
                                        End Sub))
-        If Not booWait Then Return
         If Not evtDone.Wait(60000) Then Throw New TimeoutException("UI work did not finish; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Text & If(f.Modal, "*", ""))) & "; last answered: " & String.Join(" | ", Seen.Skip(Math.Max(0, Seen.Count - 4))))
         If exOut Is Nothing Then exOut = exDialog : exDialog = Nothing
         If exOut IsNot Nothing Then Throw New Exception("UI work failed", exOut)
@@ -94,7 +92,7 @@ Public Module Ui
     'What the main window showed right after the start
     Public StartImageSize As Size, StartControlBoxShown, StartMagnifierShown As Boolean
     Public Function MainForm() As CalsaVel.frmMain
-        If frmStarted Is Nothing OrElse frmStarted.IsDisposed Then
+        If frmStarted Is Nothing Then
             Run(Sub()
                     Answers.Enqueue("No")
                     Answers.Enqueue("Start With The Sample Image")
