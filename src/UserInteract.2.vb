@@ -26,11 +26,10 @@ Partial Public Class UserInteract
     Public Sub Mouse_Up(ByVal e As MouseEventArgs)
         If e.Button <> MouseButtons.Left Then Return
         If booShiftDown = True Then
-            ''Clone Region Stroke Done
-            If frmMain.chkSmudge.CheckState = CheckState.Checked Then
-                AddMainToUndo()
-                booIsPatternSaved = False
-            End If
+            ''Clone Region Stroke Done (one stamp at the release point without Continuous)
+            If frmMain.chkSmudge.CheckState = CheckState.Unchecked Then PaintOnSrcImage(e)
+            AddMainToUndo()
+            booIsPatternSaved = False
         ElseIf frmMain.intCropWidth > 0 And frmMain.intCropHeight > 0 Then
             ''Selection Done
             MainServ.DrawPattern()

@@ -149,7 +149,7 @@ Partial Public Class UserInteract
         End If
 
         ''Hybrid Function Toggle
-        If e.KeyCode = Keys.Y Then
+        If e.KeyCode = Keys.Y And booCtrlDown = False And booShiftDown = False Then
             MainServ.HybridMode()
         End If
 

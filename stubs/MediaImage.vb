@@ -77,7 +77,7 @@ Namespace Utilities.Media.Image
             Dim p = Copy()
             For y = 0 To H - 1
                 For x = 0 To W - 1
-                    Dim r0, g0, b0 As Double
+                    Dim r0 As Double = 0, g0 As Double = 0, b0 As Double = 0
                     For j = -1 To 1
                         For i = -1 To 1
                             Dim xx = Math.Max(0, Math.Min(W - 1, x + i)), yy = Math.Max(0, Math.Min(H - 1, y + j))

@@ -41,6 +41,27 @@ Public Class FxTests
     End Sub
 
     <Fact>
+    Public Sub EmbossAndLaplaceOfAnEvenGradientAreFlatInside()
+        'The source steps 4 in red a column and 5 in green a row
+        Dim frm = Ui.LoadSource()
+        Ui.Run(Sub()
+                   Ui.Answers.Enqueue(Ui.Within(Of frmFX)(Sub(fx)
+                                                              For Each strFilter In {"Emboss", "Laplace Edge Detect"}
+                                                                  fx.ListBox1.SelectedItem = strFilter
+                                                                  Ui.Raise(fx.tbbApply, "Click", EventArgs.Empty)
+                                                                  Dim bmp = CType(frm.imgMain.Image, Bitmap)
+                                                                  'Each pixel's sum starts anew: Emboss gives mid grey plus the diagonal step, Laplace black
+                                                                  Dim clrFlat = If(strFilter = "Emboss", Color.FromArgb(127 + 8, 127 + 10, 127), Color.Black)
+                                                                  For y = 1 To 46 : For x = 1 To 62 : Assert.Equal(clrFlat.ToArgb, bmp.GetPixel(x, y).ToArgb) : Next : Next
+                                                                  fx.tbbReset.PerformClick()
+                                                              Next
+                                                              Ui.Raise(fx.tbbCancel, "Click", EventArgs.Empty)
+                                                          End Sub))
+                   Ui.Key(New UserInteract, Keys.F)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GaussianBlurGreysTheEdgeAndSaveKeepsIt()
         Dim frm = LoadEdge()
         Ui.Run(Sub()

@@ -19,8 +19,10 @@ Public Class SelectTests
                    usr.KeyManipulator(New KeyEventArgs(Keys.Z))
                    booCtrlDown = False
                    Assert.Equal(New Rectangle(10, 10, 32, 28), New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight))
-                   frm.RedoState()
+                   'Ctrl+Y redoes the selection and leaves Hybrid mode alone
+                   Ui.Key(usr, Keys.ControlKey, Keys.Y)
                    Assert.Equal(New Rectangle(20, 12, 10, 8), New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight))
+                   Assert.Equal(BorderStyle.FixedSingle, frm.lblHybrid.BorderStyle)
                End Sub)
     End Sub
 
@@ -133,7 +135,17 @@ Public Class SelectTests
                    Ui.Raise(frm.lblUndo, "Click", EventArgs.Empty)
                    Ui.Raise(frm.lblUndo, "Click", EventArgs.Empty)
                    Assert.Equal(bmpBefore.GetPixel(40, 30), CType(frm.imgMain.Image, Bitmap).GetPixel(40, 30))
+                   'Without Continuous a Shift-click stamps the patch once where it is released
+                   frm.chkSmudge.Checked = False
+                   ResetUndoStorage()
+                   booShiftDown = True
+                   usr.Mouse_Down(New MouseEventArgs(MouseButtons.Left, 1, 50, 40, 0))
+                   usr.Mouse_Up(New MouseEventArgs(MouseButtons.Left, 1, 50, 40, 0))
+                   Assert.True(CType(frm.imgMain.Image, Bitmap).GetPixel(40, 30).R < bmpBefore.GetPixel(40, 30).R)
+                   Ui.Key(usr, Keys.ShiftKey, Keys.Z, Keys.Z)
+                   Assert.Equal(bmpBefore.GetPixel(40, 30), CType(frm.imgMain.Image, Bitmap).GetPixel(40, 30))
                    'Brightness correction shifts the cloned patch's channels (FilterGen.OffsetMatrix)
+                   frm.chkSmudge.Checked = True
                    frm.chkDodge.Checked = True : frm.nudExposure.Value = 250
                    usr.Mouse_Down(New MouseEventArgs(MouseButtons.Right, 1, 20, 20, 0))
                    Assert.True(bmpPatch.GetPixel(5, 5).G > bmpBefore.GetPixel(13, 13).G + 80)
