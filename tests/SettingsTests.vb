@@ -82,8 +82,17 @@ Public Class SettingsTests
                    Assert.Matches("^Free memory: \d+ MB$", p.lblMemory.Text)
                    p.Close()
                    frm.HardwareInfoToolStripMenuItem1.PerformClick()
-                   Assert.True(Global.CalsaVel.My.MyProject.Forms.frmSysInfo.Visible)
-                   Global.CalsaVel.My.MyProject.Forms.frmSysInfo.Close()
+                   Dim si = Global.CalsaVel.My.MyProject.Forms.frmSysInfo
+                   Assert.True(si.Visible)
+                   'Hardware Info answers from this machine (the WMI stand-in)
+                   Ui.Answers.Enqueue("No")
+                   si.lstChips.SelectedIndex = 0
+                   Dim strModel = File.ReadAllLines("/proc/cpuinfo").First(Function(l) l.StartsWith("model name")).Split(":"c)(1).Trim
+                   Assert.Equal("CPU Name: " & strModel & vbCrLf & vbCrLf & "Search Google for this product?", Ui.Seen.Last)
+                   Ui.Answers.Enqueue("OK")
+                   si.lstChips.SelectedIndex = 1
+                   Assert.True(Val(Ui.Seen.Last.Split(":"c)(1)) > 0 AndAlso Ui.Seen.Last.EndsWith(" MB"), Ui.Seen.Last)
+                   si.Close()
                    Ui.Answers.Enqueue("OK")
                    frm.OperatingSystemInfoToolStripMenuItem.PerformClick()
                    Assert.Contains(Environment.MachineName, Ui.Seen.Last)
