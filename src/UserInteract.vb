@@ -71,6 +71,9 @@ Partial Public Class UserInteract
             txtFileName = Replace(txtFileName, "0", "")
         Next
 
+        ''Replace gives Nothing for an empty string, and Mono raises TextChanged again when an empty
+        ''TextBox's Text is set to Nothing: the callers' TextChanged handlers would call this without end
+        If txtFileName Is Nothing Then txtFileName = ""
         Return txtFileName
     End Function
 

@@ -513,6 +513,11 @@ Partial Public Class frmMain
     End Sub
     Private Sub rbtSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtSend.Click
         frmSendToReachEd.ShowDialog()
+        ' A send disposes this window from inside the dialog. Under Mono the dialog's loop takes the
+        ' quit that this brings (the framework hands it on), and a quit asked for now goes to this
+        ' destroyed window, so the process would stay without one: the main loop is ended here, with
+        ' the window let go first, as File > Exit ends it.
+        If IsDisposed Then My.Application.ApplicationContext.MainForm = Nothing : My.Application.ApplicationContext.ExitThread()
     End Sub
     ''' <summary>
     ''' Tiles bmpSource from the origin across a new bitmap of szeSize, cutting off partial tiles at

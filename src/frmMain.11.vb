@@ -475,13 +475,13 @@ Partial Public Class frmMain
         If booIsRegistered = False Then
             Dim msgTrial As MsgBoxResult = MsgBox("This computer program is in trial period!" & vbNewLine & "Product ID:" & vbNewLine & strProdMsg & vbNewLine & vbNewLine & "Product Version: " & vbNewLine & strSliceVersion & vbNewLine & vbNewLine & "Visit us online on: product.example ?", MsgBoxStyle.YesNo, "Product Info")
             If msgTrial = MsgBoxResult.Yes Then
-                Start("http://www.product.example/")
+                OpenWithShell("http://www.product.example/")
             End If
         Else
             If booIsRegistered = True Then
                 Dim msgTrial As MsgBoxResult = MsgBox("This computer program is licensed to: " & vbNewLine & My.User.Name & vbNewLine & vbNewLine & "Product ID: " & vbNewLine & strProdMsg & vbNewLine & vbNewLine & "Product Version: " & vbNewLine & strSliceVersion & vbNewLine & vbNewLine & "Visit us online on: product.example ?", MsgBoxStyle.YesNo, "Product Info")
                 If msgTrial = MsgBoxResult.Yes Then
-                    Start("http://www.product.example/")
+                    OpenWithShell("http://www.product.example/")
                 End If
             End If
         End If

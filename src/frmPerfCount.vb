@@ -1,10 +1,9 @@
 ''' <summary>
-''' Processor and memory use, read from the framework's performance counters every second while
+''' Processor use (the framework's performance counter) and free memory, read every second while
 ''' the window is open.
 ''' </summary>
 Public Class frmPerfCount
     Dim pfcProcessor As New PerformanceCounter("Processor", "% Processor Time", "_Total")
-    Dim pfcMemory As New PerformanceCounter("Memory", "Available MBytes")
 
     Private Sub frmPerfCount_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tmrRefresh.Start()
@@ -15,7 +14,7 @@ Public Class frmPerfCount
         Dim sngProcessor As Single = pfcProcessor.NextValue
         lblProcessor.Text = "Processor: " & Math.Round(sngProcessor) & " %"
         prbProcessor.Value = Math.Max(0, Math.Min(100, CInt(sngProcessor)))
-        lblMemory.Text = "Free memory: " & Math.Round(pfcMemory.NextValue) & " MB"
+        lblMemory.Text = "Free memory: " & Math.Round(My.Computer.Info.AvailablePhysicalMemory / 1024 / 1024) & " MB"
     End Sub
 
     Private Sub frmPerfCount_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

@@ -18,6 +18,10 @@ Public Class frmSendToReachEd
     End Sub
 
     Sub RemoveForbidden(ByVal txtFileName As TextBox)
+        ' Replace gives Nothing for an empty string, and Mono raises TextChanged again when an empty
+        ' TextBox's Text is set to Nothing: an empty name is left as it is, or this and
+        ' txtFileName_TextChanged would call each other without end.
+        If txtFileName.Text = "" Then Exit Sub
         ' Dots and spaces are stripped too, so the name can carry neither an extension nor a path.
         For i As Integer = 0 To txtFileName.Text.Length
             txtFileName.Text = Replace(txtFileName.Text, "?", "")

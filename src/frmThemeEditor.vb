@@ -267,7 +267,7 @@ Public Class frmThemeEditor
 
         Try
 
-            strSkinFilename = strDefDir & "\Slice_Skins\" & lstSkins.SelectedItem.ToString
+            strSkinFilename = strDefDir & "\Slice_Skins\" & lstSkins.SelectedItem.Name
             BinSerW.Deserialize(strSkinFilename, SkinCargo)
 
             frmMain.grpFine.BackColor = SkinCargo(0)

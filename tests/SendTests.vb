@@ -123,7 +123,7 @@ Public Class SendTests
     End Sub
 
     <Fact>
-    Public Sub SendToReachEdHandsTheStandInTheTextureOnItsRequest()
+    Public Sub SendToReachEdHandsTheStandInTheTextureOnItsRequestAndTheProgramEnds()
         Dim frm = Ui.LoadSource()
         'The stand-in runs as a process named ReachEd and asks by making Temp/Del
         Dim prcReachEd = Process.Start(New ProcessStartInfo("ReachEd", """" & strDefDir & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
@@ -134,27 +134,55 @@ Public Class SendTests
         Try
             Dim datEnd = Now.AddSeconds(20)
             Do Until Directory.Exists(strDefDir & "/Temp/Del") Or Now > datEnd : Threading.Thread.Sleep(100) : Loop
-            'The program closes once the texture is sent: a second main window stands in for the one
-            'the tests use. The dialog is shown modeless, as it disposes itself (README)
-            Dim frmClosing As frmMain = Nothing
-            Ui.Run(Sub()
-                       Ui.Drag(New UserInteract, New Point(4, 4), New Point(20, 14))
-                       frmClosing = New frmMain
-                       Global.CalsaVel.My.MyProject.Forms.m_frmMain = frmClosing
-                       Dim snd = Global.CalsaVel.My.MyProject.Forms.frmSendToReachEd
-                       snd.Show()
-                       snd.txtFileName.Text = "brick wall"
-                       Ui.Raise(snd.ReachEdButton1, "Click", EventArgs.Empty)
-                   End Sub)
+            'The program as My.Application runs it, its main window in its main loop, in a domain of
+            'its own: there the windows, and the window that Mono posts a quit to, are the program's
+            Dim domProgram = AppDomain.CreateDomain("program", Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(GetType(SendTests).Assembly.Location)})
+            Ui.Run(Sub() domProgram.DoCallBack(AddressOf RunTheProgramAndSend))
+            Assert.True(CBool(domProgram.GetData("ended")), "the program's main loop goes on after the send")
+            Assert.Contains("Data Transfer: Invalid Texture Name!", CStr(domProgram.GetData("seen")))
             Assert.Equal("ReachEd stand-in: waiting for a texture in " & strDefDir, ReadLine())
             Assert.Equal("ReachEd stand-in: received texture 'brickwall' of {Width=16, Height=10}", ReadLine())
-            Ui.Run(Sub() Assert.True(frmClosing.IsDisposed))
         Finally
-            'Back to the tests' main window, with the TMP folder that the closing one removed
-            Ui.Run(Sub() Global.CalsaVel.My.MyProject.Forms.m_frmMain = frm)
+            'The TMP folder that the closing program removed
             Directory.CreateDirectory(strDefDir & "/TMP")
             prcReachEd.Kill()
         End Try
+        Ui.Run(Sub() Assert.False(frm.IsDisposed))
+    End Sub
+
+    'In the program's domain: the main loop, which answers the dialogs; the send comes once the
+    'main window's own Load is over, and a loop that the send leaves running is ended after 40 s
+    Private Shared Sub RunTheProgramAndSend()
+        Dim frmProgram = Global.CalsaVel.My.MyProject.Forms.frmMain
+        Dim ctxProgram = Global.CalsaVel.My.MyProject.Application.ApplicationContext
+        AddHandler frmProgram.Load, Sub() frmProgram.BeginInvoke(New Action(Sub()
+                                                                                Ui.Drag(New UserInteract, New Point(4, 4), New Point(20, 14))
+                                                                                Ui.Raise(frmProgram.rbtSend, "Click", EventArgs.Empty)
+                                                                            End Sub))
+        Ui.Answers.Enqueue("No") : Ui.Answers.Enqueue("Start With The Sample Image")
+        Ui.Answers.Enqueue(Ui.Within(Of frmSendToReachEd)(Sub(snd)
+                                                              'An emptied name is the mistake the dialog checks for
+                                                              snd.txtFileName.Text = "x" : snd.txtFileName.Text = ""
+                                                              Ui.Raise(snd.ReachEdButton1, "Click", EventArgs.Empty)
+                                                              snd.txtFileName.Text = "brick wall"
+                                                              Ui.Raise(snd.ReachEdButton1, "Click", EventArgs.Empty)
+                                                          End Sub))
+        Ui.Answers.Enqueue("OK")
+        Dim tmrAnswer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tmrAnswer.Tick, AddressOf Ui.Answer
+        tmrAnswer.Start()
+        Dim booTimedOut As Boolean
+        Dim tmrLimit As New System.Windows.Forms.Timer With {.Interval = 40000}
+        AddHandler tmrLimit.Tick, Sub()
+                                      booTimedOut = True
+                                      ctxProgram.MainForm = Nothing
+                                      ctxProgram.ExitThread()
+                                  End Sub
+        tmrLimit.Start()
+        ctxProgram.MainForm = frmProgram
+        Application.Run(ctxProgram)
+        AppDomain.CurrentDomain.SetData("ended", Not booTimedOut)
+        AppDomain.CurrentDomain.SetData("seen", String.Join(" | ", Ui.Seen))
     End Sub
 
 End Class

@@ -45,7 +45,23 @@ Public Class SettingsTests
         Ui.MainForm()
         Ui.Run(Sub()
                    Ui.Answers.Enqueue(Ui.Within(Of frmSettings)(Sub(s) s.btnThemeEditor.PerformClick()))
-                   Ui.Answers.Enqueue(Ui.Within(Of frmThemeEditor)(Sub(t) t.Close()))
+                   'A skin saved in the editor and chosen from its list recolours the panels
+                   Ui.Answers.Enqueue(Ui.Within(Of frmThemeEditor)(Sub(t)
+                                                                     Dim frm = Global.CalsaVel.My.MyProject.Forms.frmMain
+                                                                     Dim clrBar = frm.txtStatusBar.BackColor
+                                                                     Try
+                                                                         frm.txtStatusBar.BackColor = Color.Orange
+                                                                         t.txtSkinName.Text = "Sunset"
+                                                                         t.Button4.PerformClick()
+                                                                         frm.txtStatusBar.BackColor = Color.Green
+                                                                         t.lstSkins.SelectedIndex = t.lstSkins.Items.Cast(Of FileInfo).ToList.FindIndex(Function(f) f.Name = "Sunset.slt")
+                                                                         Assert.Equal(Color.Orange.ToArgb, frm.txtStatusBar.BackColor.ToArgb)
+                                                                     Finally
+                                                                         frm.txtStatusBar.BackColor = clrBar
+                                                                         File.Delete(strDefDir & "/Slice_Skins/Sunset.slt")
+                                                                     End Try
+                                                                     t.Close()
+                                                                 End Sub))
                    Ui.Answers.Enqueue(Ui.Within(Of frmSettings)(Sub(s) s.btnCancel.PerformClick()))
                    Global.CalsaVel.My.MyProject.Forms.frmMain.ProgSettingsToolstrip.PerformClick()
                End Sub)
@@ -79,7 +95,7 @@ Public Class SettingsTests
                    Dim p = Global.CalsaVel.My.MyProject.Forms.frmPerfCount
                    Assert.True(p.Visible)
                    Assert.Matches("^Processor: \d+ %$", p.lblProcessor.Text)
-                   Assert.Matches("^Free memory: \d+ MB$", p.lblMemory.Text)
+                   Assert.Matches("^Free memory: [1-9]\d* MB$", p.lblMemory.Text)
                    p.Close()
                    frm.HardwareInfoToolStripMenuItem1.PerformClick()
                    Dim si = Global.CalsaVel.My.MyProject.Forms.frmSysInfo
@@ -96,11 +112,16 @@ Public Class SettingsTests
                    Ui.Answers.Enqueue("OK")
                    frm.OperatingSystemInfoToolStripMenuItem.PerformClick()
                    Assert.Contains(Environment.MachineName, Ui.Seen.Last)
-                   Ui.Answers.Enqueue("No")
+                   'Yes visits the product's page
+                   File.WriteAllText(Environment.GetEnvironmentVariable("CALSAVEL_OPENED"), "")
+                   Ui.Answers.Enqueue("Yes")
                    frm.ProductInfoToolStripMenuItem.PerformClick()
                    Assert.Contains(lngPID & " -dm", Ui.Seen.Last)
                    Assert.Contains(strSliceVersion, Ui.Seen.Last)
                End Sub)
+        Dim datEnd = Now.AddSeconds(10)
+        While File.ReadAllText(Environment.GetEnvironmentVariable("CALSAVEL_OPENED")) = "" AndAlso Now < datEnd : Threading.Thread.Sleep(100) : End While
+        Assert.Equal({"http://www.product.example/"}, File.ReadAllLines(Environment.GetEnvironmentVariable("CALSAVEL_OPENED")))
     End Sub
 
     <Fact>

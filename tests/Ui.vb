@@ -58,8 +58,8 @@ Public Module Ui
         Application.Run()
     End Sub
 
-    'Presses the next answer's button in the topmost modal dialog
-    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+    'Presses the next answer's button in the topmost modal dialog (a timer on each thread with windows)
+    Public Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         'The topmost dialog is the last one opened
         For Each frm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).Reverse.Take(1)
             Dim objAnswer As Object = Nothing

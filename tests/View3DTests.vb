@@ -46,11 +46,13 @@ Public Class View3DTests
                        Assert.Equal(Color.White, dev.Lights(0).Diffuse)
                        Assert.Equal(Color.FromArgb(255, 64, 64, 64), dev.RenderState.Ambient)
                        Assert.Equal(Color.LightSteelBlue, dev.ClearColor)
-                       frm.imgPalette.Image = New Bitmap(10, 10)
-                       CType(frm.imgPalette.Image, Bitmap).SetPixel(3, 3, Color.Red)
-                       Ui.Raise(frm.imgPalette, "MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 3, 3, 0))
+                       'The palette gives the colour under the pointer: two places, two colours
+                       Ui.Raise(frm.imgPalette, "MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0))
+                       Dim clrFirst = frm.lbllightColour.BackColor
+                       Ui.Raise(frm.imgPalette, "MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 120, 10, 0))
+                       Assert.NotEqual(clrFirst.ToArgb, frm.lbllightColour.BackColor.ToArgb)
                        frm.Render()
-                       Assert.Equal(Color.Red.ToArgb, dev.Lights(0).Diffuse.ToArgb)
+                       Assert.Equal(frm.lbllightColour.BackColor.ToArgb, dev.Lights(0).Diffuse.ToArgb)
                        Ui.Raise(frm.btnLightBright, "Click", EventArgs.Empty)
                        Assert.Equal(Color.White, frm.lbllightColour.BackColor)
                        Ui.Raise(frm.btnGrid, "Click", EventArgs.Empty)
