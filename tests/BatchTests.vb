@@ -78,7 +78,7 @@ Public Class BatchTests
         Assert.Contains(lstFiles(1), strLog)
         Assert.Contains("Create New File: File Name + _tile", strLog)
         'Show Conversion Log hands the log to the desktop's program
-        Assert.Contains(strDefDir.Replace("\", "/") & "/BatchLog.txt", File.ReadAllLines(Environment.GetEnvironmentVariable("CALSAVEL_OPENED")))
+        Assert.Contains(strDefDir.Replace("\", "/") & "/BatchLog.txt", File.ReadAllLines(Ui.OpenedLog))
     End Sub
 
     <Fact>

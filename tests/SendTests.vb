@@ -105,8 +105,7 @@ Public Class SendTests
     <Fact>
     Public Sub WebSearchHandsTheBrowserBothAddressesOfTheTypedWords()
         Dim frm = Ui.MainForm()
-        Dim strLog = Environment.GetEnvironmentVariable("CALSAVEL_OPENED")
-        File.WriteAllText(strLog, "")
+        File.WriteAllText(Ui.OpenedLog, "")
         Ui.Run(Sub()
                    frm.SearchWebForImagesToolStripMenuItem.PerformClick()
                    Dim web = Global.CalsaVel.My.MyProject.Forms.frmWebSearch
@@ -117,9 +116,7 @@ Public Class SendTests
                    Ui.Raise(web.btnGo, "Click", EventArgs.Empty)
                    web.Close()
                End Sub)
-        Dim datEnd = Now.AddSeconds(10)
-        While File.ReadAllLines(strLog).Length < 2 AndAlso Now < datEnd : Threading.Thread.Sleep(100) : End While
-        Assert.Equal({"http://google.com/search?q=brick+wall", "http://www.google.com/images?hl=en&q=brick+wall"}, File.ReadAllLines(strLog).OrderBy(Function(l) l.Length))
+        Assert.Equal({"http://google.com/search?q=brick+wall", "http://www.google.com/images?hl=en&q=brick+wall"}, Ui.Opened(2).OrderBy(Function(l) l.Length))
     End Sub
 
     <Fact>

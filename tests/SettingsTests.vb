@@ -113,15 +113,13 @@ Public Class SettingsTests
                    frm.OperatingSystemInfoToolStripMenuItem.PerformClick()
                    Assert.Contains(Environment.MachineName, Ui.Seen.Last)
                    'Yes visits the product's page
-                   File.WriteAllText(Environment.GetEnvironmentVariable("CALSAVEL_OPENED"), "")
+                   File.WriteAllText(Ui.OpenedLog, "")
                    Ui.Answers.Enqueue("Yes")
                    frm.ProductInfoToolStripMenuItem.PerformClick()
                    Assert.Contains(lngPID & " -dm", Ui.Seen.Last)
                    Assert.Contains(strSliceVersion, Ui.Seen.Last)
                End Sub)
-        Dim datEnd = Now.AddSeconds(10)
-        While File.ReadAllText(Environment.GetEnvironmentVariable("CALSAVEL_OPENED")) = "" AndAlso Now < datEnd : Threading.Thread.Sleep(100) : End While
-        Assert.Equal({"http://www.product.example/"}, File.ReadAllLines(Environment.GetEnvironmentVariable("CALSAVEL_OPENED")))
+        Assert.Equal({"http://www.product.example/"}, Ui.Opened(1))
     End Sub
 
     <Fact>

@@ -179,6 +179,16 @@ Public Module Ui
                End Sub
     End Function
 
+    'The browser stand-in's record of the addresses and files it was asked to open
+    Public ReadOnly OpenedLog As String = Environment.GetEnvironmentVariable("CALSAVEL_OPENED")
+
+    'The record, once it holds intCount entries or 10 s have gone (the stand-in runs on its own)
+    Public Function Opened(ByVal intCount As Integer) As String()
+        Dim datEnd = Now.AddSeconds(10)
+        While File.ReadAllLines(OpenedLog).Length < intCount AndAlso Now < datEnd : Threading.Thread.Sleep(100) : End While
+        Return File.ReadAllLines(OpenedLog)
+    End Function
+
     'Raises a control's protected event as a real click or move would
     Public Sub Raise(ByVal ctl As Control, ByVal strEvent As String, ByVal e As EventArgs)
         ctl.GetType.GetMethod("On" & strEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctl, {e})
