@@ -58,6 +58,7 @@ Public Class BatchTests
         Ui.MainForm()
         Dim strFolder = Path.Combine(Path.GetTempPath, "calsavel-batch-" & Guid.NewGuid.ToString("N"))
         Dim lstFiles = MakeImages(strFolder, "rock.png", "sand.png")
+        File.WriteAllText(Ui.OpenedLog, "")
         Dim frmInfo = RunBatch(lstFiles, Sub(cfg)
                                              cfg.rbtNewFile.Checked = True
                                              cfg.txtNewSuffix.Text = "_tile"
@@ -78,7 +79,7 @@ Public Class BatchTests
         Assert.Contains(lstFiles(1), strLog)
         Assert.Contains("Create New File: File Name + _tile", strLog)
         'Show Conversion Log hands the log to the desktop's program
-        Assert.Contains(strDefDir.Replace("\", "/") & "/BatchLog.txt", File.ReadAllLines(Ui.OpenedLog))
+        Assert.Equal({strDefDir.Replace("\", "/") & "/BatchLog.txt"}, Ui.Opened(1))
     End Sub
 
     <Fact>
