@@ -171,9 +171,19 @@ Public Module Ui
         Return Path.Combine(Path.GetTempPath, "calsavel-" & Guid.NewGuid.ToString("N") & strExt)
     End Function
 
-    'Answers a file dialog (Mono's own form) with a path
+    'Answers a file dialog (Mono's own form) with a path. Mono's file view makes thumbnails of
+    'the folder's images on a thread that holds a lock while it waits for this thread, and Save
+    'waits for that lock: the maker is told to stop, and the name given once it has let go
     Public Function FileAnswer(ByVal strPath As String) As Action(Of Form)
         Return Sub(frm)
+                   Dim flgField = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                   Dim objMaker = AllControls(frm).OfType(Of ListView).Select(Function(v) v.GetType.GetField("thumbCreator", flgField)?.GetValue(v)).FirstOrDefault(Function(o) o IsNot Nothing)
+                   If objMaker IsNot Nothing Then
+                       objMaker.GetType.GetField("stopped", flgField).SetValue(objMaker, True)
+                       Dim objLock = objMaker.GetType.GetField("lockobject", flgField).GetValue(objMaker)
+                       If Not Monitor.TryEnter(objLock) Then frm.BeginInvoke(New Action(Sub() FileAnswer(strPath)(frm))) : Return
+                       Monitor.Exit(objLock)
+                   End If
                    AllControls(frm).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strPath
                    AllControls(frm).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
                End Sub
