@@ -20,7 +20,8 @@ Public Class BatchInstantTexture
         gr.PixelOffsetMode = System.Drawing.Drawing2D.PixelOffsetMode.HighQuality
         gr.CompositingQuality = System.Drawing.Drawing2D.CompositingQuality.HighQuality
 
-        gr.DrawImage(bmpSource, 0, 0, rect, GraphicsUnit.Pixel)
+        ' The target rectangle keeps the copy pixel for pixel whatever the source's resolution
+        gr.DrawImage(bmpSource, New Rectangle(0, 0, intCrpW, intCrpH), rect, GraphicsUnit.Pixel)
         gr.Dispose()
         Return bmpCropPattern
     End Function
@@ -86,6 +87,7 @@ Public Class BatchInstantTexture
         End Try
         gr.DrawImage(imageOne, 0, 0)
         gr.Dispose()
+        imageOne.Dispose()
 
         Return bmpTaken
     End Function
@@ -133,8 +135,8 @@ Public Class BatchInstantTexture
             bmpCrop(0) = GenerateAlphaGradient(0, bmpCrop(0))
             bmpCrop(1) = GenerateAlphaGradient(1, bmpCrop(1))
 
-            ' The left half lands one column right of the midpoint. For width 10, x is 6.
-            Dim ptrPoint As New Point(bmpSource.Width \ 2 + 1, 0)
+            ' The left half lands at the midpoint. For width 10, x is 5.
+            Dim ptrPoint As New Point(bmpSource.Width \ 2, 0)
             bmpClone = DrawSlices(bmpClone, bmpCrop(0), ptrPoint)
 
             ptrPoint = New Point(0, 0)
@@ -157,6 +159,8 @@ Public Class BatchInstantTexture
         Dim gr As Graphics = Graphics.FromImage(bmpCanvas)
 
         gr.DrawImage(bmpClone, 0, 0, bmpClone.Width, bmpClone.Height)
+        gr.Dispose()
+        bmpClone.Dispose()
 
         Dim grTMPX As Graphics = Graphics.FromImage(bmpCanvas)
 
@@ -218,6 +222,8 @@ Public Class BatchInstantTexture
         Dim gr As Graphics = Graphics.FromImage(bmpCanvas)
 
         gr.DrawImage(bmpClone, 0, 0, bmpClone.Width, bmpClone.Height)
+        gr.Dispose()
+        bmpClone.Dispose()
 
         Dim grTMPX As Graphics = Graphics.FromImage(bmpCanvas)
         grTMPX.DrawImage(bmpSlice1, ptrLocation)
@@ -263,9 +269,9 @@ Public Class BatchInstantTexture
         Dim bmpDouble As New Bitmap(bmpSource.Width, bmpSource.Height * 2)
         Dim grTMP As Graphics = Graphics.FromImage(bmpDouble)
         Dim bmpTMP2 As New Bitmap(bmpSource, bmpSource.Width, bmpSource.Height * 2)
-        ' Same corner order as the horizontal variant. Here the upper-right corner sits at (0,
-        ' Height+2) and the lower-left at (Width, Height).
-        Dim destPoints() As Point = {New Point(0, 0), New Point(0, bmpSource.Height + 2), New Point(bmpSource.Width, bmpSource.Height)}
+        ' Same corner order as the horizontal variant. Here the upper-right corner sits at (Width,
+        ' Height), shearing the right side down, and the lower-left at (0, Height+2).
+        Dim destPoints() As Point = {New Point(0, 0), New Point(bmpSource.Width, bmpSource.Height), New Point(0, bmpSource.Height + 2)}
         grTMP.DrawImage(bmpTMP2, destPoints)
         grTMP.Dispose()
 

@@ -106,7 +106,7 @@ Public Class BatchProcessing
                 ' A fresh array is made for each call, so the UI thread never sees a later write
                 ' to the values.
                 m_Args = New Object(1) {}
-                m_Args(0) = i
+                m_Args(0) = m_ThreadIndex
                 m_Args(1) = i
 
                 Try
@@ -152,6 +152,9 @@ Public Class BatchProcessing
                                       System.Drawing.GraphicsUnit.Pixel)
 
                         bmpBatchBuffer = CType(bmpResizeTarget.Clone, Bitmap)
+                        myGraph.Dispose()
+                        bmpResizeBuffer.Dispose()
+                        bmpResizeTarget.Dispose()
 
                         ' In mode 4 (no maps) the resized image is not saved here. It is saved
                         ' once at the end, after tiling.
@@ -162,6 +165,9 @@ Public Class BatchProcessing
 
                     End If
                 Catch ex As Exception
+                    ' The file goes on unresized; the log tells why
+                    strLog = strLog & vbNewLine & "> Resizing Failed: " & ex.Message
+                    booError = True
                 End Try
 
 
@@ -406,11 +412,11 @@ Public Class BatchProcessing
             strExt = ".bmp"
         End If
 
-        ' 0 overwrites the source, 1 appends the strBatchArgs(7) suffix to the file name, and any
-        ' other value is taken as the output folder.
+        ' 0 overwrites the source (a TGA source gets its BMP beside it), 1 appends the
+        ' strBatchArgs(7) suffix to the file name, and any other value is taken as the output folder.
         Select Case strBatchArgs(6)
             Case "0"
-                UsrInteract.ImageStreamWrite(strFilename, bmpBitmap, MainServ.ReturnImageFormat(strExt))
+                UsrInteract.ImageStreamWrite(strPath & strFName & strExt, bmpBitmap, MainServ.ReturnImageFormat(strExt))
             Case "1"
                 UsrInteract.ImageStreamWrite(strPath & strFName & strBatchArgs(7) & strExt, bmpBitmap, MainServ.ReturnImageFormat(strExt))
             Case Else

@@ -23,13 +23,18 @@ Public Class IconXtractor
 
     End Function
 
-    <StructLayout(LayoutKind.Sequential)> _
+    <DllImport("user32", SetLastError:=True)> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
+    ' The two names are inline buffers of MAX_PATH and 80 characters, in the function's CharSet
+    <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Auto)> _
     Private Structure SHFILEINFO
         Public hIcon As IntPtr
         Public iIcon As Integer
         Public dwAttributes As Integer
-        <MarshalAs(UnmanagedType.LPStr)> Public szDisplayName As String
-        <MarshalAs(UnmanagedType.LPStr)> Public szTypeName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> Public szDisplayName As String
+        <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> Public szTypeName As String
 
         Public Sub New(ByVal B As Boolean)
             hIcon = IntPtr.Zero
@@ -64,8 +69,10 @@ Public Class IconXtractor
         Catch ex As TypeLoadException
             Return Icon.ExtractAssociatedIcon(Path)
         End Try
-        ' If no icon is found, hIcon keeps the IntPtr.Zero set by the constructor.
-        Dim Bitty = Icon.FromHandle(ico1.hIcon)
+        ' If no icon is found, hIcon keeps the IntPtr.Zero set by the constructor. The returned
+        ' icon is a copy that owns its handle; the shell's handle is destroyed here.
+        Dim Bitty = CType(Icon.FromHandle(ico1.hIcon).Clone, Icon)
+        DestroyIcon(ico1.hIcon)
         Return Bitty
     End Function
     Public Enum IconType As Integer

@@ -98,6 +98,7 @@ Public Class InstantSliceTexture
         ' If a pixel call throws, the copy is returned faded only up to that pixel.
         g.DrawImage(bmpClone, 0, 0)
         g.Dispose()
+        bmpClone.Dispose()
         Return bmpTmp
     End Function
 
@@ -174,6 +175,7 @@ Public Class InstantSliceTexture
         ' beneath.
         gMerge.DrawImage(bmpX_Left, frmMain.hsbX.Value, 0, bmpX_Left.Width, bmpX_Left.Height)
         gMerge.DrawImage(bmpX_Right, -bmpX_Right.Width + frmMain.hsbX.Value, 0, bmpX_Right.Width, bmpX_Right.Height)
+        gMerge.Dispose()
         ' The vertical pass works on a copy taken after the horizontal pass, so it merges the
         ' shifted image. bmpSource itself stays changed by the horizontal pass.
         Dim bmpTmp As Bitmap = CType(bmpSource.Clone, Bitmap)
@@ -286,9 +288,9 @@ Public Class InstantSliceTexture
         bmpTMP2 = New Bitmap(bmpSource.Width, bmpSource.Height * 2)
         g = Graphics.FromImage(bmpTMP2)
         bmpTMP1 = New Bitmap(bmpSource, bmpSource.Width, bmpSource.Height * 2)
-        ' Here the top edge of the stretched copy runs straight down over H+2 pixels, and its left
-        ' edge runs toward (W,H).
-        Dim destPara() As Point = {New Point(0, 0), New Point(0, bmpSource.Height + 2), New Point(bmpSource.Width, bmpSource.Height)}
+        ' The same shear turned on its side: the double-height copy's top edge runs toward (W,H),
+        ' pushing its right side H pixels down, and its left edge is squeezed to H+2 pixels.
+        Dim destPara() As Point = {New Point(0, 0), New Point(bmpSource.Width, bmpSource.Height), New Point(0, bmpSource.Height + 2)}
         g.DrawImage(bmpTMP1, destPara)
         g.Dispose()
         bmpTMP(0) = CropPattern(0, bmpSource.Height, bmpSource.Width, bmpSource.Height, bmpTMP2)

@@ -230,6 +230,7 @@ Module MainModule
         bshTexture = New TextureBrush(bmpSource)
         grXX.FillRectangle(bshTexture, 0, 0, szeSize.Width, szeSize.Height)
         grXX.Dispose()
+        bshTexture.Dispose()
         Return bmpResize
     End Function
 
@@ -280,7 +281,9 @@ Module MainModule
                 ' 0, 128, 256 and 384. A missing background image or a zero-width tile throws, and
                 ' no lines appear.
                 For i = 0 To imgPreviewX.Width \ imgPreviewX.BackgroundImage.Width Step 1
-                    imgPreviewX.CreateGraphics.DrawLine(penGridPen, (i * imgPreviewX.BackgroundImage.Width), 0, (i * imgPreviewX.BackgroundImage.Width), imgPreviewX.Height)
+                    Using grcGrid As Graphics = imgPreviewX.CreateGraphics
+                        grcGrid.DrawLine(penGridPen, (i * imgPreviewX.BackgroundImage.Width), 0, (i * imgPreviewX.BackgroundImage.Width), imgPreviewX.Height)
+                    End Using
                 Next
             Catch ex As Exception
             End Try
@@ -288,7 +291,9 @@ Module MainModule
             ' failed.
             Try
                 For ii = 0 To imgPreviewX.Height \ imgPreviewX.BackgroundImage.Height
-                    imgPreviewX.CreateGraphics.DrawLine(penGridPen, 0, ii * imgPreviewX.BackgroundImage.Height, imgPreviewX.Width, (ii * imgPreviewX.BackgroundImage.Height))
+                    Using grcGrid As Graphics = imgPreviewX.CreateGraphics
+                        grcGrid.DrawLine(penGridPen, 0, ii * imgPreviewX.BackgroundImage.Height, imgPreviewX.Width, (ii * imgPreviewX.BackgroundImage.Height))
+                    End Using
                 Next
             Catch ex As Exception
             End Try
@@ -463,43 +468,43 @@ Module MainModule
         'Destroy trash
         Try
             ' An empty slot fails this test too. Path and icon are always cleared together.
-            If Not Path.GetExtension(objPath(0)) = ".exe" Then objPath(0) = Nothing : objPath(10) = Nothing
+            If Not LCase(Path.GetExtension(objPath(0))) = ".exe" Then objPath(0) = Nothing : objPath(10) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(1)) = ".exe" Then objPath(1) = Nothing : objPath(11) = Nothing
+            If Not LCase(Path.GetExtension(objPath(1))) = ".exe" Then objPath(1) = Nothing : objPath(11) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(2)) = ".exe" Then objPath(2) = Nothing : objPath(12) = Nothing
+            If Not LCase(Path.GetExtension(objPath(2))) = ".exe" Then objPath(2) = Nothing : objPath(12) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(3)) = ".exe" Then objPath(3) = Nothing : objPath(13) = Nothing
+            If Not LCase(Path.GetExtension(objPath(3))) = ".exe" Then objPath(3) = Nothing : objPath(13) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(4)) = ".exe" Then objPath(4) = Nothing : objPath(14) = Nothing
+            If Not LCase(Path.GetExtension(objPath(4))) = ".exe" Then objPath(4) = Nothing : objPath(14) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(5)) = ".exe" Then objPath(5) = Nothing : objPath(15) = Nothing
+            If Not LCase(Path.GetExtension(objPath(5))) = ".exe" Then objPath(5) = Nothing : objPath(15) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(6)) = ".exe" Then objPath(6) = Nothing : objPath(16) = Nothing
+            If Not LCase(Path.GetExtension(objPath(6))) = ".exe" Then objPath(6) = Nothing : objPath(16) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(7)) = ".exe" Then objPath(7) = Nothing : objPath(17) = Nothing
+            If Not LCase(Path.GetExtension(objPath(7))) = ".exe" Then objPath(7) = Nothing : objPath(17) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(8)) = ".exe" Then objPath(8) = Nothing : objPath(18) = Nothing
+            If Not LCase(Path.GetExtension(objPath(8))) = ".exe" Then objPath(8) = Nothing : objPath(18) = Nothing
         Catch
         End Try
         Try
-            If Not Path.GetExtension(objPath(9)) = ".exe" Then objPath(9) = Nothing : objPath(19) = Nothing
+            If Not LCase(Path.GetExtension(objPath(9))) = ".exe" Then objPath(9) = Nothing : objPath(19) = Nothing
         Catch
         End Try
 
@@ -621,11 +626,12 @@ Module MainModule
                                        New Rectangle(0, 0, bmpX.Width, bmpX.Height), GraphicsUnit.Pixel)
                     ' Only the enlarging branch trims transparent edges with ZoomCorrect. The
                     ' shrinking branch uses the drawn bitmap as it is.
-                    bmpZoomed = ZoomCorrect(bmpZoomed).Clone
-                    imgBoxPreview.BackgroundImage = bmpZoomed.Clone
+                    Dim bmpTrimmed As Bitmap = ZoomCorrect(bmpZoomed)
+                    imgBoxPreview.BackgroundImage = bmpTrimmed.Clone
                     grphZoom.Dispose()
                     bmpX.Dispose()
                     bmpZoomed.Dispose()
+                    bmpTrimmed.Dispose()
                 Catch
                 End Try
             Case Is < 0
@@ -699,6 +705,8 @@ Module MainModule
         Dim grphCropper As Graphics = Graphics.FromImage(bmpCropped)
         grphCropper.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor
         grphCropper.DrawImage(bmpX, 0, 0, rctCrp, GraphicsUnit.Pixel)
+        grphCropper.Dispose()
+        bmpX.Dispose()
 
         Return bmpCropped
     End Function

@@ -55,9 +55,8 @@ Public Class MainServices
                                 frmQuickBrowser.ShowDialog()
                             Else
                                 Try
-                                    ' The extension test is case-sensitive, so ".EXE" takes the
-                                    ' image-loading branch below.
-                                    If System.IO.Path.GetExtension(objPath(intSubscript)) = ".exe" Then
+                                    ' The extension is lower-cased, so ".EXE" also starts the program.
+                                    If LCase(System.IO.Path.GetExtension(objPath(intSubscript))) = ".exe" Then
                                         Process.Start(objPath(intSubscript))
                                         frmMain.WindowState = FormWindowState.Minimized
                                         If bmpCropBitmap Is Nothing Then
@@ -70,7 +69,7 @@ Public Class MainServices
                                 End Try
                                 ' This runs after the launch attempt even if it failed. Every
                                 ' non-.exe path is loaded as an image.
-                                If System.IO.Path.GetExtension(objPath(intSubscript)) <> ".exe" Then
+                                If LCase(System.IO.Path.GetExtension(objPath(intSubscript))) <> ".exe" Then
                                     frmMain.grpSource.Show()
                                     booIsSomethingLoaded = True
                                     Dim objStream As New UserInteract
@@ -701,6 +700,8 @@ Public Class MainServices
         gphX.PixelOffsetMode = PixelOffsetMode.HighQuality
         gphX.CompositingQuality = CompositingQuality.HighQuality
         gphX.DrawImage(bmpX, 0, 0, rectX, GraphicsUnit.Pixel)
+        gphX.Dispose()
+        bmpX.Dispose()
         Return bmpPatch
     End Function
 
@@ -737,6 +738,8 @@ Public Class MainServices
             gphGraph.PixelOffsetMode = PixelOffsetMode.HighQuality
             gphGraph.CompositingQuality = CompositingQuality.HighQuality
             gphGraph.DrawImage(bmpBase, 0, 0, rectCrop, GraphicsUnit.Pixel)
+            gphGraph.Dispose()
+            bmpBase.Dispose()
             Select Case frmMain.lblInstant.BorderStyle
                 Case BorderStyle.Fixed3D
                     If frmMain.chk2x2.CheckState = CheckState.Checked Then
@@ -804,6 +807,7 @@ Public Class MainServices
                     grpMerged.DrawImage(bmpImage, bmpImage.Width, bmpImage.Height, bmpImage.Width, bmpImage.Height)
                     bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     grpMerged.DrawImage(bmpImage, 0, bmpImage.Height, bmpImage.Width, bmpImage.Height)
+                    grpMerged.Dispose()
 
                     Return bmpMerged
                 Case booX And Not booY
@@ -813,17 +817,17 @@ Public Class MainServices
                     grpMerged.DrawImage(bmpImage, 0, 0, bmpImage.Width, bmpImage.Height)
                     bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
                     grpMerged.DrawImage(bmpImage, bmpImage.Width, 0, bmpImage.Width, bmpImage.Height)
+                    grpMerged.Dispose()
                     Return bmpMerged
                 Case Not booX And booY
                     Dim bmpImage As Bitmap = bmpCropBitmap
-                    ' This result is only as high as the source. The left tile is mirrored
-                    ' vertically, the right one is rotated 180 degrees.
-                    Dim bmpMerged As New Bitmap(bmpCropBitmap.Width * 2, bmpCropBitmap.Height)
+                    ' The source on top and its vertical mirror beneath it.
+                    Dim bmpMerged As New Bitmap(bmpCropBitmap.Width, bmpCropBitmap.Height * 2)
                     Dim grpMerged As Graphics = Graphics.FromImage(bmpMerged)
-                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.Rotate180FlipX)
                     grpMerged.DrawImage(bmpImage, 0, 0, bmpImage.Width, bmpImage.Height)
-                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                    grpMerged.DrawImage(bmpImage, bmpImage.Width, 0, bmpImage.Width, bmpImage.Height)
+                    bmpImage = bmpImage.Clone : bmpImage.RotateFlip(RotateFlipType.Rotate180FlipX)
+                    grpMerged.DrawImage(bmpImage, 0, bmpImage.Height, bmpImage.Width, bmpImage.Height)
+                    grpMerged.Dispose()
                     Return bmpMerged
             End Select
         Catch ex As Exception
@@ -928,12 +932,12 @@ Public Class MainServices
     Private Sub ThreadedUpdate()
         If booIsRegistered = True Then
             Try
-                Dim objFtpBase As New Brarora.FTP_CON.FTPclient("ftp.texture-updates.example", "updateuser", "<FTP_PASSWORD>")
+                Dim objFtpBase As New Brarora.FTP_CON.FTPclient("ftp.texture-updates.example", Configuration.ConfigurationManager.AppSettings("UpdateCheckFtpUser"), Configuration.ConfigurationManager.AppSettings("UpdateCheckFtpPassword"))
                 objFtpBase.Download("/Slice_Update/UPDT.txt", strDefDir & "\TMP\UPDT.txt", True)
                 Dim strDesciriptor As String = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllText(strDefDir & "\TMP\UPDT.txt")
-                ' Versions are compared as strings, character by character, so "1.10" sorts before
-                ' "1.9". The inequality test adds nothing beyond the greater-than test.
-                Select Case Not strDesciriptor = strSliceVersion And strDesciriptor > strSliceVersion
+                ' Versions are compared part by part, so "1.10" is newer than "1.9". The inequality
+                ' test adds nothing beyond the greater-than test.
+                Select Case Not strDesciriptor = strSliceVersion And New Version(strDesciriptor.Trim) > New Version(strSliceVersion)
                     Case True
                         MsgBox("SLICE UPDATE NOTIFICATION: New Update " & strDesciriptor & " Available  " & vbNewLine & vbNewLine & "To install update go to:" & vbNewLine & "Help > Check For Updates, a message box will appear, click 'Yes' ", MsgBoxStyle.Information, "")
                 End Select
@@ -957,10 +961,10 @@ Public Class MainServices
     ''' </summary>
     Public Sub UpdateMe(ByVal booManualTrigger As Boolean)
         Try
-            Dim objFtpBase As New Brarora.FTP_CON.FTPclient("ftp.texture-updates.example", "updateuser", "<FTP_PASSWORD>")
+            Dim objFtpBase As New Brarora.FTP_CON.FTPclient("ftp.texture-updates.example", Configuration.ConfigurationManager.AppSettings("UpdateCheckFtpUser"), Configuration.ConfigurationManager.AppSettings("UpdateCheckFtpPassword"))
             objFtpBase.Download("/Slice_Update/UPDT.txt", strDefDir & "\TMP\UPDT.txt", True)
             Dim strDesciriptor As String = Microsoft.VisualBasic.FileIO.FileSystem.ReadAllText(strDefDir & "\TMP\UPDT.txt")
-            Select Case Not strDesciriptor = strSliceVersion And strDesciriptor > strSliceVersion
+            Select Case Not strDesciriptor = strSliceVersion And New Version(strDesciriptor.Trim) > New Version(strSliceVersion)
                 Case True
                     Select Case MsgBox("New Update Available. Install update '" & strDesciriptor & "' now?", vbYesNo, "Slice Update")
                         Case MsgBoxResult.Yes

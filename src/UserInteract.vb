@@ -68,7 +68,7 @@ Partial Public Class UserInteract
             txtFileName = Replace(txtFileName, """", "")
             txtFileName = Replace(txtFileName, " ", "")
             txtFileName = Replace(txtFileName, ",", "")
-            txtFileName = Replace(txtFileName, "0", "")
+            txtFileName = Replace(txtFileName, vbNullChar, "")
         Next
 
         ''Replace gives Nothing for an empty string, and Mono raises TextChanged again when an empty
@@ -604,7 +604,7 @@ Partial Public Class UserInteract
 
         If e.X > frmMain.ptrSelectionFixedPoint.X And e.Y < frmMain.ptrSelectionFixedPoint.Y Then
             frmMain.intCropX = frmMain.ptrSelectionFixedPoint.X
-            frmMain.intCropWidth = frmMain.intCropHeight
+            frmMain.intCropWidth = frmMain.ptrSelectionFixedPoint.Y - e.Y
             frmMain.intCropY = e.Y
             frmMain.intCropHeight = frmMain.ptrSelectionFixedPoint.Y - e.Y
 
@@ -823,7 +823,10 @@ Partial Public Class UserInteract
 
                 intUndoPos = intUndoPos + 1
             Else
+                ' Past the last slot the buffer starts again at slot 0, which takes this image
                 intUndoPos = 0
+                bmpUndoRedo(intUndoPos) = DirectCast(frmMain.imgMain.Image.Clone, Bitmap)
+                intUndoPos = intUndoPos + 1
             End If
 
         Catch ex As Exception
@@ -894,6 +897,8 @@ Partial Public Class UserInteract
 
             grcGraphic.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.NearestNeighbor
             grcGraphic.DrawImage(bmpCloneImage, New Rectangle(0, 0, intWidth, intHeight), New Rectangle(0, 0, bmpCloneImage.Width, bmpCloneImage.Height), GraphicsUnit.Pixel)
+            grcGraphic.Dispose()
+            bmpCloneImage.Dispose()
 
             Return bmpResized
 
@@ -915,10 +920,17 @@ Partial Public Class UserInteract
 
             grcGraphic.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
             grcGraphic.DrawImage(bmpBitmap, 4, 4, intPixelSample, GraphicsUnit.Pixel)
+            grcGraphic.Dispose()
+            bmpBitmap.Dispose()
 
+            ' The sample, and the picture shown before, are released once replaced
+            Dim bmpSample As Bitmap = bmpNewBitmap
+            Dim imgShown As Image = frmMagnifier.imgMagnifier.BackgroundImage
             bmpNewBitmap = BmpRes(bmpNewBitmap, frmMagnifier.imgMagnifier.Width, frmMagnifier.imgMagnifier.Height)
+            bmpSample.Dispose()
 
             frmMagnifier.imgMagnifier.BackgroundImage = bmpNewBitmap
+            If imgShown IsNot Nothing Then imgShown.Dispose()
 
         Catch ex As Exception
 
@@ -995,9 +1007,8 @@ Partial Public Class UserInteract
                 frmSave.Title = "Save Generated Pattern"
                 If frmSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     bmpCropBitmap.Save(frmSave.FileName, System.Drawing.Imaging.ImageFormat.Png)
+                    booIsPatternSaved = True
                 End If
-
-                booIsPatternSaved = True
 
             Catch ex As Exception
                 MsgBox("Could not perform the requested operation! There is nothing to save!", MsgBoxStyle.Exclamation, "Nothing To Save")
@@ -1020,9 +1031,8 @@ Partial Public Class UserInteract
                 If frmSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     bmpCropBitmap = SetBmpBitdepth(bmpCropBitmap, 16)
                     bmpCropBitmap.Save(frmSave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+                    booIsPatternSaved = True
                 End If
-
-                booIsPatternSaved = True
 
             Catch ex As Exception
                 MsgBox("Could not perform the requested operation! There is nothing to save!", MsgBoxStyle.Exclamation, "Nothing To Save")
@@ -1044,9 +1054,8 @@ Partial Public Class UserInteract
                 If frmSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     bmpCropBitmap = SetBmpBitdepth(bmpCropBitmap, 24)
                     bmpCropBitmap.Save(frmSave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+                    booIsPatternSaved = True
                 End If
-
-                booIsPatternSaved = True
 
             Catch ex As Exception
                 MsgBox("Could not perform the requested operation! There is nothing to save!", MsgBoxStyle.Exclamation, "Nothing To Save")
@@ -1068,9 +1077,8 @@ Partial Public Class UserInteract
                 If frmSave.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     bmpCropBitmap = SetBmpBitdepth(bmpCropBitmap, 32)
                     bmpCropBitmap.Save(frmSave.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+                    booIsPatternSaved = True
                 End If
-
-                booIsPatternSaved = True
 
             Catch ex As Exception
                 MsgBox("Could not perform the requested operation! There is nothing to save!", MsgBoxStyle.Exclamation, "Nothing To Save")

@@ -85,13 +85,13 @@ Public Class frmBatchInfo
         strPath = MainServ.ExtractFromPath(strFilename, 0)
         strFile = MainServ.ExtractFromPath(strFilename, 1)
         strType = MainServ.ExtractFromPath(strFilename, 2)
-        ' Targa outputs are listed as .bmp, except when the name is kept as it is.
+        ' Targa outputs are listed as .bmp, as they are written.
         If strType.ToLower = ".tga" Then strType = ".bmp"
         ' 0 keeps the name, 1 adds the suffix in strBatchArgs(7), and any other value is used as
         ' the output folder.
         Select Case strBatchArgs(6)
             Case "0"
-                Dim strNewFilename As String = strFilename
+                Dim strNewFilename As String = strPath & strFile & strType
                 lstFiles.Items.Add(strNewFilename)
 
             Case "1"

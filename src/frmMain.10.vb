@@ -530,6 +530,7 @@ Partial Public Class frmMain
         Dim brushTexture As New TextureBrush(bmpSource)
         grapTextureBrush.FillRectangle(brushTexture, 0, 0, szeSize.Width, szeSize.Height)
         grapTextureBrush.Dispose()
+        brushTexture.Dispose()
         Return bmpNew
     End Function
     Private Sub trbZoomInOut_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trbZoomInOut.ValueChanged

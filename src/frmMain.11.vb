@@ -36,6 +36,7 @@ Partial Public Class frmMain
                 ' mark where copies of it meet.
                 g.DrawLine(penGridPen, 0, 0, 0, bmpCropBitmap.Height)
                 g.DrawLine(penGridPen, 0, 0, bmpCropBitmap.Width, 0)
+                g.Dispose()
                 bmpCropBitmap = BitmapX_Temp
 
                 ' LoadTex reads bmpCropBitmap, so the gridded bitmap has to be in place during
@@ -202,6 +203,8 @@ Partial Public Class frmMain
             dppParams.EnableAutoDepthStencil = True
             dppParams.AutoDepthStencilFormat = DepthFormat.D16
 
+            ' The device this one replaces is released first
+            If devDevice IsNot Nothing Then devDevice.Dispose()
             devDevice = New Device(0, DeviceType.Hardware, Me, _
                 CreateFlags.HardwareVertexProcessing, dppParams)
 
@@ -259,7 +262,8 @@ Partial Public Class frmMain
 
         Try
             ' The mesh is rebuilt from the current controls, which is how radius, rows and columns
-            ' changes take effect.
+            ' changes take effect. The mesh it replaces is released after.
+            Dim mshOld As Mesh = mshMeshObject
             If rbtFlat.Checked = False Then
 
                 mshMeshObject = Me. _
@@ -271,6 +275,7 @@ Partial Public Class frmMain
                     TextureEnable(Mesh.Box(devDevice,  _
                     CSng(nudRadius.Value), CSng(nudRows.Value), 0.0F))
             End If
+            If mshOld IsNot Nothing AndAlso mshOld IsNot mshMeshObject Then mshOld.Dispose()
             LoadTex()
 
             texObjectTexture = TextureLoader.FromFile(devDevice, strDefDir & "\TMP\prev.slu")
@@ -337,6 +342,8 @@ Partial Public Class frmMain
 
     Public Sub LoadTex()
         Try
+            ' The texture this one replaces is released once the new one is loaded
+            Dim texOld As Texture = texObjectTexture
             If bmpCropBitmap Is Nothing Then
                 ' TextureLoader reads from a file, so the image is written to a temporary file
                 ' that is deleted right after loading.
@@ -348,6 +355,7 @@ Partial Public Class frmMain
                 texObjectTexture = TextureLoader.FromFile(devDevice, strDefDir & "\TMP\prev.slu")
                 Microsoft.VisualBasic.FileSystem.Kill(strDefDir & "\TMP\prev.slu")
             End If
+            If texOld IsNot Nothing Then texOld.Dispose()
         Catch Ltex_Exception As Exception
             MsgBox("Unable to complete the requested operation!" & vbNewLine & "An error has occured while transfering information to the 'Z' buffer" & vbNewLine & "Make sure the loaded image format is not GIF!", MsgBoxStyle.Exclamation, "Rendering Scene Error")
         End Try
@@ -416,6 +424,9 @@ Partial Public Class frmMain
         abyFlags(0) = CInt(m.NumberFaces) * 3
         VBuffer = m.LockIndexBuffer(GetType(Short), 0, abyFlags)
         mshTexObject.IndexBuffer.SetData(VBuffer, 0, 0)
+        m.UnlockIndexBuffer()
+        ' The source mesh is no longer needed once its geometry is copied
+        m.Dispose()
 
         Return mshTexObject
     End Function
@@ -547,8 +558,8 @@ Partial Public Class frmMain
                     ZoomInOut(imgPreview, trbZoomInOut.Value)
             End Select
 
-            If btnRefresh.Text = "grid off" Then
-                btnRefresh.Text = "grid on"
+            If btnGrid.Text = "grid off" Then
+                btnGrid.Text = "grid on"
             End If
             ' Gold marks the 3D view or separate preview as active; only then is it updated.
             If tbb3D.BackColor = Color.Gold Then

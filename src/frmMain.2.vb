@@ -91,7 +91,7 @@ Partial Public Class frmMain
                                                   New Object() {grpFine.BackColor, panInstant.BackColor, panQuickLaunch.BackColor, MenuStrip1.BackColor, txtStatusBar.BackColor, booDynamicColor, booVisualStyles}, _
                                                   ".slt")
             Catch ex As Exception
-
+                MsgBox("'CalsaVel' can't access it's source files or folders!", MsgBoxStyle.Exclamation, "Save Skin Rread/Write I/O Error")
             End Try
 
             'Serializes the Settings to the Settings file in the default directory
@@ -161,9 +161,10 @@ Partial Public Class frmMain
 
                 Select Case MsgBox("Do you want to save the generated texture pattern?", MsgBoxStyle.YesNoCancel, "Save Pattern")
                     Case MsgBoxResult.Yes
-                        ' Only the PNG save runs on this path; ty keeps its False value, so
-                        ' disposal goes ahead.
+                        ' The bitmap save (Ctrl + S) runs, then the same exit work as No; ty
+                        ' keeps its False value, so disposal goes ahead.
                         PNGToolStripMenuItem.PerformClick()
+                        Kill_Me()
                     Case MsgBoxResult.No
                         Kill_Me()
                         ty = False

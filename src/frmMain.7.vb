@@ -101,6 +101,7 @@ InitializeAndLoadBars:
         Catch ex As Exception
             MsgBox("CalsaVel cannot operate on Read Only Memory(ROM) storage devices!" & vbNewLine & "Copy the program executable into HDD, SSD or other write enabled data storage device!" & vbNewLine & "The program will now shut down!", MsgBoxStyle.Exclamation, "Unsupported Device Error")
             Me.Dispose()
+            Exit Sub
         End Try
 
         'Performance Improvements(for animation)

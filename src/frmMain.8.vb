@@ -584,7 +584,7 @@ Partial Public Class frmMain
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim checkVal As Integer
-        checkVal = intCropWidth - nudStep.Value
+        checkVal = intCropWidth - nudSelStep.Value
         If checkVal > 0 Then
             MainServ.ActivateUndo()
             intCropWidth = intCropWidth - nudSelStep.Value
@@ -612,7 +612,7 @@ Partial Public Class frmMain
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim checkVal As Integer
-        checkVal = intCropWidth - nudStep.Value
+        checkVal = intCropWidth - nudSelStep.Value
         If checkVal > 0 Then
             MainServ.ActivateUndo()
             ' Shrinking from the left keeps the right edge fixed: X=100, W=50, step 10 gives
@@ -642,7 +642,7 @@ Partial Public Class frmMain
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim checkVal As Integer
-        checkVal = intCropHeight - nudStep.Value
+        checkVal = intCropHeight - nudSelStep.Value
         If checkVal > 0 Then
             MainServ.ActivateUndo()
             ' Shrinking from the top keeps the bottom edge fixed: Y=80, H=40, step 10 gives Y=90,
@@ -656,7 +656,7 @@ Partial Public Class frmMain
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         Dim checkVal As Integer
-        checkVal = intCropHeight - nudStep.Value
+        checkVal = intCropHeight - nudSelStep.Value
         If checkVal > 0 Then
             MainServ.ActivateUndo()
             intCropHeight = intCropHeight - nudSelStep.Value

@@ -493,6 +493,7 @@ Partial Public Class frmMain
                     ' displayed image.
                     Dim bmpBac As New Bitmap(imgMain.Image, imgMain.Image.Width, imgMain.Image.Height)
                     bmpTmpColor = DirectCast(bmpBac.Clone, Bitmap)
+                    bmpBac.Dispose()
                     frmColors.Show(Me)
                 Catch ex As Exception
                     MsgBox(ex.ToString)

@@ -94,6 +94,7 @@ Public Class frmNew
         Dim bTarget As Brush = New TextureBrush(bmpSource)
         gTarget.FillRectangle(bTarget, 0, 0, intWidth, intHeight)
         gTarget.Dispose()
+        bTarget.Dispose()
         imgTexFill.Location = New Point(5, 35)
         imgTexFill.Size = New Size(numUPDWN_W.Value, numUPDWN_H.Value)
         tbbOk.Enabled = True
@@ -108,91 +109,91 @@ Public Class frmNew
         ' update is checked.
         numUPDWN_W.Value = 1664
         numUPDWN_H.Value = 2368
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub AToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles AToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 1184
         numUPDWN_H.Value = 1664
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A43508X4961PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A43508X4961PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 832
         numUPDWN_H.Value = 1184
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A51748X3508PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A51748X3508PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 592
         numUPDWN_H.Value = 832
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A42480X3508PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A42480X3508PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 416
         numUPDWN_H.Value = 592
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A7ToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A7ToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 296
         numUPDWN_H.Value = 416
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A8296208PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A8296208PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 208
         numUPDWN_H.Value = 296
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A9208148PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A9208148PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 148
         numUPDWN_H.Value = 208
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A10148104PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A10148104PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 104
         numUPDWN_H.Value = 148
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A11ToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A11ToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 74
         numUPDWN_H.Value = 104
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A127452PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A127452PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 52
         numUPDWN_H.Value = 74
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A1352X37PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A1352X37PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 37
         numUPDWN_H.Value = 52
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     Private Sub A1437X26PixelsToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles A1437X26PixelsToolStripMenuItem.Click
         PortraitToolStripMenuItem.PerformClick()
         numUPDWN_W.Value = 26
         numUPDWN_H.Value = 37
-        ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
+        imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
     End Sub
 
     ''' <summary>
@@ -264,9 +265,10 @@ Public Class frmNew
                     numUPDWN_W.Value = numUPDWN_H.Value
                     numUPDWN_H.Value = intTemp1
                 Case True
-                    intTemp = numUPDWN_H.Value
-                    numUPDWN_H.Value = numUPDWN_W.Value
-                    numUPDWN_W.Value = intTemp
+                    ' Width is set first, so a height too large for it leaves both as they were.
+                    intTemp = numUPDWN_W.Value
+                    numUPDWN_W.Value = numUPDWN_H.Value
+                    numUPDWN_H.Value = intTemp
             End Select
             imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
             LandscapeToolStripMenuItem.Text = "Landscape/On"
@@ -331,11 +333,13 @@ Public Class frmNew
                 bmpGeneratedImage = New Bitmap(1, 1)
                 Dim gTarget As Graphics = Graphics.FromImage(bmpGeneratedImage)
                 gTarget.Clear(Color.Transparent)
+                gTarget.Dispose()
                 imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
             Case 0
                 bmpGeneratedImage = New Bitmap(1, 1)
                 Dim gTarget As Graphics = Graphics.FromImage(bmpGeneratedImage)
                 gTarget.Clear(tbbColor.BackColor)
+                gTarget.Dispose()
                 imgTexFill.Image = ApplyTex(numUPDWN_W.Value, numUPDWN_H.Value, bmpGeneratedImage)
         End Select
         intImageType = 1
@@ -520,6 +524,7 @@ Public Class frmNew
                 gCrop = Graphics.FromImage(bmpCrop)
                 gCrop.DrawImage(imgStripes.Image.Clone, 0, 0)
                 gCrop.DrawImage(bmpNew, imgStripes.Width - intWidthOld, 0)
+                gImage.Dispose() : gCrop.Dispose()
                 imgStripes.Image = CType(bmpCrop.Clone, Bitmap)
             End If
         End If
@@ -590,7 +595,7 @@ Public Class frmNew
             ' throw.
             numUPDWN_W.Value = bmpGeneratedImage.Width
             numUPDWN_H.Value = bmpGeneratedImage.Height
-            ApplyTex(bmpGeneratedImage.Width, bmpGeneratedImage.Height, bmpGeneratedImage)
+            imgTexFill.Image = ApplyTex(bmpGeneratedImage.Width, bmpGeneratedImage.Height, bmpGeneratedImage)
             imgTexFill.Size = bmpGeneratedImage.Size
         Catch ex As Exception
             MsgBox("Unable to complete requested operation! Image is too big!", MsgBoxStyle.Exclamation, "")

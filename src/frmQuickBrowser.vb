@@ -10,6 +10,8 @@ Public Class frmQuickBrowser
     '-------------------------------------------------------------------------------------
     Private strPath As String
     Private booIsExe As Boolean = False
+    ' The chosen file's picture, put in the slot by Add
+    Private imgPicture As Image
     Dim UsrInteract As New UserInteract
     
     '-------------------------------------------------------------------------------------
@@ -30,8 +32,7 @@ Public Class frmQuickBrowser
     '-------------------------------------------------------------------------------------
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
 
-        ' Closes without storing the path. Any picture already written to objPath during browsing
-        ' stays.
+        ' Closes without storing the path or the picture.
         Me.Dispose()
 
     End Sub
@@ -51,25 +52,22 @@ Public Class frmQuickBrowser
 
                 'exe ?
                 If strIsImage = ".exe" Then
-                    'set is executable
-                    booIsExe = True
-
-                    ' set the icon
+                    ' set the icon, then is executable (a failed icon leaves both as they were)
                     tbbBrowse.BackgroundImage = IconXtractor.GetIcon(OpenFD.FileName, IconXtractor.IconType.SmallIcon).ToBitmap
+                    booIsExe = True
                     ' Stretch scales the extracted small icon to fill the 50x50 button.
                     tbbBrowse.BackgroundImageLayout = ImageLayout.Stretch
 
                     'set the image
                     If intButtonIndex < 1 Then
 
-                        ' The image slot is written here, at browse time, before Add is pressed.
-                        ' An index below 1 maps to slot 10, the same as index 0.
-                        objPath(10) = tbbBrowse.BackgroundImage
+                        ' The picture is kept for Add, which puts it in the image slot.
+                        imgPicture = tbbBrowse.BackgroundImage
                         strPath = OpenFD.FileName
 
                     Else
 
-                        objPath(intButtonIndex + 10) = tbbBrowse.BackgroundImage
+                        imgPicture = tbbBrowse.BackgroundImage
                         strPath = OpenFD.FileName
                     End If
 
@@ -80,14 +78,11 @@ Public Class frmQuickBrowser
                         'Not Targa ?
                         If Path.GetExtension(OpenFD.FileName).ToLower <> ".tga" Then
 
-                            ' not exe
-                            booIsExe = False
-
-
                             Try
 
-                                ' set image in img slot
+                                ' set image in img slot, then not exe
                                 tbbBrowse.BackgroundImage = UsrInteract.ImageStremRead(OpenFD.FileName, tbbBrowse.BackgroundImage)
+                                booIsExe = False
                                 tbbBrowse.BackgroundImageLayout = ImageLayout.Stretch
 
                                 'set the image
@@ -95,7 +90,7 @@ Public Class frmQuickBrowser
 
                                     ' The file is read a second time for the slot rather than
                                     ' reusing the preview picture.
-                                    objPath(10) = UsrInteract.ImageStremRead(OpenFD.FileName, objPath(10))
+                                    imgPicture = UsrInteract.ImageStremRead(OpenFD.FileName, objPath(10))
                                     ' strPath is set only after the load succeeds. If the read
                                     ' throws, the catch leaves strPath as it was, so Add may store
                                     ' nothing.
@@ -103,7 +98,7 @@ Public Class frmQuickBrowser
 
                                 Else
 
-                                    objPath(intButtonIndex + 10) = UsrInteract.ImageStremRead(OpenFD.FileName, objPath(intButtonIndex + 10))
+                                    imgPicture = UsrInteract.ImageStremRead(OpenFD.FileName, objPath(intButtonIndex + 10))
                                     strPath = OpenFD.FileName
 
                                 End If
@@ -114,24 +109,22 @@ Public Class frmQuickBrowser
                             'is Targa ?
                         ElseIf Path.GetExtension(OpenFD.FileName).ToLower = ".tga" Then
 
-                            ' not exe
-                            booIsExe = False
-
                             Try
 
-                                ' set image in img slot
+                                ' set image in img slot, then not exe
                                 tbbBrowse.BackgroundImage = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
+                                booIsExe = False
                                 tbbBrowse.BackgroundImageLayout = ImageLayout.Stretch
 
                                 'set the image
                                 If intButtonIndex < 1 Then
 
-                                    objPath(10) = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
+                                    imgPicture = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
                                     strPath = OpenFD.FileName
 
                                 Else
 
-                                    objPath(intButtonIndex + 10) = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
+                                    imgPicture = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
                                     strPath = OpenFD.FileName
 
                                 End If
@@ -143,6 +136,7 @@ Public Class frmQuickBrowser
                     End If ' end not exe
                 End If ' end not = exe
             End If
+            OpenFD.Dispose()
 
         Catch ex As Exception
 
@@ -158,8 +152,9 @@ Public Class frmQuickBrowser
             'image
             If strPath <> "" Then
 
-                'set the path
+                'set the path and the picture
                 objPath(intButtonIndex) = strPath
+                objPath(intButtonIndex + 10) = imgPicture
                 booIsPattern(intButtonIndex) = False
                 'Update quicklaunch buttons
                 Select Case intButtonIndex

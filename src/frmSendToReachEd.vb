@@ -73,6 +73,9 @@ Public Class frmSendToReachEd
                 MyData(0) = txtFileName.Text
                 MyData(1) = Image.FromStream(MyFile)
                 MainModule.BinSerW.Serialize(MainModule.strDefDir & "\TKserw", MyData, ".rdt")
+                ' Once written, the image and its file are let go
+                CType(MyData(1), Image).Dispose()
+                MyFile.Close()
 
                 MainModule.booIsPatternSaved = True
                 frmMain.Dispose()

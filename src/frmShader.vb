@@ -105,6 +105,7 @@ Public Class frmShader
             frmMain.imgResult.Image = CType(bmpCropBitmap, Image)
             Dispose()
         Catch ex As Exception
+            MsgBox("Unable to create the bump map!", MsgBoxStyle.Exclamation, "Bump Map Error")
 
         End Try
 
@@ -120,6 +121,7 @@ Public Class frmShader
             frmMain.imgResult.Image = CType(bmpCropBitmap, Image)
             Dispose()
         Catch ex As Exception
+            MsgBox("Unable to create the normal map!", MsgBoxStyle.Exclamation, "Normal Map Error")
 
         End Try
 

@@ -43,7 +43,7 @@ Public Class frmThemeEditor
                 lstFileList.Items.Add(fi)
             Next
         Catch exc2 As Exception
-
+            MsgBox("Unable to read the skin folder!", MsgBoxStyle.Exclamation, "Read I/O Error")
         End Try
     End Sub
 

@@ -2,6 +2,7 @@ Imports CalsaVel.Brarora.FTP_CON
 Imports FX_LAB.Summarization
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.IO
+Imports System.Configuration.ConfigurationManager
 
 Public Class frmUpdate
 
@@ -22,6 +23,8 @@ Public Class frmUpdate
         Button3.Enabled = False
         BackupMe()
         UpdateMe()
+        ' No update was fetched: the program's files are put back from their backups
+        If booSuccess = False Then RestoreMe()
         ExecuteMe()
 
         lblStatus.Text = "Job Done! See Update Log For More Information."
@@ -40,9 +43,10 @@ Public Class frmUpdate
         Try
             rtbLog.Text = rtbLog.Text & vbCrLf & "> clear old backup files..."
             lblStatus.Text = "clear old backup files..."
-            Kill(strDefDir & "\" & "CalsaVel.BAK")
-            Kill(strDefDir & "\" & "Interop.Photoshop.dll.BAK")
-            Kill(strDefDir & "\" & "FX_LAB.dll.BAK")
+            ' File.Delete passes over a missing file, so each old backup is removed on its own
+            File.Delete(strDefDir & "\" & "CalsaVel.BAK")
+            File.Delete(strDefDir & "\" & "Interop.Photoshop.dll.BAK")
+            File.Delete(strDefDir & "\" & "FX_LAB.dll.BAK")
             Me.Refresh()
         Catch ex As Exception
             rtbLog.Text = rtbLog.Text & vbCrLf & "< old backup files not found!"
@@ -67,6 +71,18 @@ Public Class frmUpdate
             Me.Refresh()
         End Try
     End Sub
+    Private Sub RestoreMe()
+        Dim strBackups() As String = {"CalsaVel.BAK", "Interop.Photoshop.dll.BAK", "FX_LAB.dll.BAK"}
+        Dim strFiles() As String = {"CalsaVel.exe", "Interop.Photoshop.dll", "FX_LAB.dll"}
+        For i As Integer = 0 To 2
+            Try
+                My.Computer.FileSystem.RenameFile(strDefDir & "\" & strBackups(i), strFiles(i))
+            Catch ex As Exception
+            End Try
+        Next
+        rtbLog.Text = rtbLog.Text & vbCrLf & "< no update installed, backup files restored!"
+        Me.Refresh()
+    End Sub
     Private Sub UpdateMe()
 
         Try
@@ -90,7 +106,7 @@ Public Class frmUpdate
             rtbLog.Text = rtbLog.Text & vbCrLf & "> downloading files from 'Brarora software' server ..."
             lblStatus.Text = "downloading files from 'Brarora software' server ..."
             Me.Refresh()
-            Dim myftp As New FTPclient("ftp.updates.example", "YOUR_FTP_USER", "YOUR_FTP_PASSWORD") 'connect to FTP server
+            Dim myftp As New FTPclient("ftp.updates.example", AppSettings("UpdateFtpUser"), AppSettings("UpdateFtpPassword")) 'connect to FTP server
             myftp.Download("/Slice_Update/UPDT.txt", strDefDir & "\UPDT.txt", True) 'download the Update specification TXT file from the server
             strCheck = FileIO.FileSystem.ReadAllText(strDefDir & "\UPDT.txt")
             rtbLog.Text = rtbLog.Text & vbCrLf & "< file transfer complete !"
@@ -107,7 +123,7 @@ Public Class frmUpdate
             rtbLog.Text = rtbLog.Text & vbCrLf & "> reading update ID info..."
             Me.Refresh()
             If strCheck <> strOld Then 'CalsaVel.exe build version is different from current version
-                Dim myftp As New FTPclient("ftp.updates.example", "YOUR_FTP_USER", "YOUR_FTP_PASSWORD") 'connect to FTP server
+                Dim myftp As New FTPclient("ftp.updates.example", AppSettings("UpdateFtpUser"), AppSettings("UpdateFtpPassword")) 'connect to FTP server
                 myftp.Download("/Slice_Update/SLC_UPDT.exe", strDefDir & "\SLC_UPDT.exe", True) 'download the Updater file from server
                 Kill(strDefDir & "\UPDT_INFO.sls") 'removes no longer need UPDT_INFO.SLS file
                 Kill(strDefDir & "\UPDT.txt") 'removes no longer need UPDT.txt text file
@@ -140,7 +156,7 @@ Public Class frmUpdate
                 Me.Refresh()
 
                 Try
-                    Dim myftp2 As New FTPclient("ftp.updates.example", "YOUR_FTP_USER", "YOUR_FTP_PASSWORD") 'connect to FTP server
+                    Dim myftp2 As New FTPclient("ftp.updates.example", AppSettings("UpdateFtpUser"), AppSettings("UpdateFtpPassword")) 'connect to FTP server
                     myftp2.FtpCreateDirectory("/SliceUsers/" & lngPID & "/" & strSliceVersion)
                 Catch ex As Exception
                 End Try

@@ -130,6 +130,10 @@ Namespace Microsoft.DirectX.Direct3D
         Public Sub SetTexture(ByVal intStage As Integer, ByVal texTexture As Texture)
             Textures(intStage) = texTexture
         End Sub
+        Public Disposed As Boolean
+        Public Sub Dispose()
+            Disposed = True
+        End Sub
     End Class
 
     Public Class Texture
@@ -137,6 +141,9 @@ Namespace Microsoft.DirectX.Direct3D
         Public ReadOnly Image As Bitmap
         Public Sub New(ByVal bmpImage As Bitmap)
             Image = bmpImage
+        End Sub
+        Public Sub Dispose()
+            Image.Dispose()
         End Sub
     End Class
 
@@ -204,6 +211,12 @@ Namespace Microsoft.DirectX.Direct3D
 
         Public Sub DrawSubset(ByVal intSubset As Integer)
             SubsetsDrawn += 1
+        End Sub
+        Public Sub UnlockIndexBuffer()
+        End Sub
+        Public Disposed As Boolean
+        Public Sub Dispose()
+            Disposed = True
         End Sub
 
         Private Shared Function Build(ByVal devDevice As Device, ByVal lstV As List(Of CustomVertex.PositionNormal), ByVal lstI As List(Of Short)) As Mesh

@@ -123,6 +123,23 @@ Public Class BatchTests
             Assert.Equal(New Size(40, 30), bmp.Size)
         End Using
         Assert.Equal({lstFiles(0)}, Directory.GetFiles(strFolder, "wall*"))
+        'A Targa source is rewritten as a bitmap beside it, and the .tga is left as it was
+        Dim strTga = Path.Combine(strFolder, "moss.tga")
+        File.WriteAllBytes(strTga, TgaTests.Tga(24, False, True))
+        frmInfo = RunBatch({strTga}.ToList, Sub(cfg)
+                                                cfg.chkOpen.Checked = False : cfg.chkShow.Checked = False
+                                                cfg.rbtRewriteFile.Checked = True
+                                                cfg.chkNewSize.Checked = True
+                                                cfg.nudWidth.Value = 80 : cfg.nudHeight.Value = 60
+                                            End Sub, False)
+        Ui.Run(Sub()
+                   Assert.Contains(strFolder & "\moss.bmp", frmInfo.lstFiles.Items.Cast(Of String))
+                   frmInfo.Dispose()
+               End Sub)
+        Assert.Equal(TgaTests.Tga(24, False, True), File.ReadAllBytes(strTga))
+        Using bmp As New Bitmap(Path.Combine(strFolder, "moss.bmp"))
+            Assert.Equal(New Size(80, 60), bmp.Size)
+        End Using
     End Sub
 
 End Class

@@ -127,6 +127,18 @@ Public Class LoadSaveTests
                    Assert.Equal(New Size(40, 30), frm.imgMain.Image.Size)
                    Assert.Equal(Color.Teal.ToArgb, CType(frm.imgMain.Image, Bitmap).GetPixel(20, 15).ToArgb)
                    Assert.True(frmN.IsDisposed)
+                   'Without auto update, a paper size and the fill's own size each give the fill
+                   Dim usr As New UserInteract
+                   Ui.Drag(usr, New Point(4, 4), New Point(24, 14))
+                   Dim frmP As New frmNew
+                   frmP.Show()
+                   frmP.chkRealTime.Checked = False
+                   Ui.Raise(frmP.Button2, "Click", EventArgs.Empty)
+                   frmP.A7ToolStripMenuItem.PerformClick()
+                   Assert.Equal(New Size(296, 416), frmP.imgTexFill.Image.Size)
+                   frmP.SameSizeAsTheLoadedImageToolStripMenuItem.PerformClick()
+                   Assert.Equal(New Size(20, 10), frmP.imgTexFill.Image.Size)
+                   frmP.Dispose()
                End Sub)
     End Sub
 
@@ -149,6 +161,11 @@ Public Class LoadSaveTests
                            Assert.Equal(p.Fmt, bmpRead.PixelFormat)
                        End Using
                    Next
+                   'A save given up leaves the pattern unsaved
+                   booIsPatternSaved = False
+                   Ui.Answers.Enqueue("Cancel")
+                   frm.BitPortableNetworkGraphicspngToolStripMenuItem.PerformClick()
+                   Assert.False(booIsPatternSaved)
                    Dim strPng = Ui.TempFile(".png")
                    Ui.Answers.Enqueue(Ui.FileAnswer(strPng))
                    frm.BitPortableNetworkGraphicspngToolStripMenuItem.PerformClick()

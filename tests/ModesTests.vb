@@ -18,6 +18,17 @@ Public Class ModesTests
                    Assert.Equal(Color.Orange, frm.lblInstDiag.BackColor)
                    Assert.Equal(New Size(64, 48), bmpCropBitmap.Size)
                    Assert.NotEqual(bmpPlain.GetPixel(10, 40), bmpCropBitmap.GetPixel(10, 40))
+                   'The vertical one shears down: each column keeps its own red (4 a column), here
+                   'and in the batch's own
+                   frm.rbtVert.Checked = True
+                   frm.UpdateTex.PerformClick()
+                   Dim bmpBatch = New BatchInstantTexture().InstantDiagonal_vert(bmpPlain, False, 3, 2, bmpPlain)
+                   For Each bmp In {bmpCropBitmap, bmpBatch}
+                       For Each x In {16, 40} : For Each y In {8, 36}
+                               Assert.InRange(CInt(bmp.GetPixel(x, y).R), x * 4 - 12, x * 4 + 12)
+                           Next : Next
+                   Next
+                   frm.rbtHor.Checked = True
                    'Merge (M) turns Diagonal off: one mode at a time without Hybrid
                    Ui.Key(usr, Keys.M)
                    Assert.Equal(BorderStyle.FixedSingle, frm.lblInstDiag.BorderStyle)
@@ -46,6 +57,11 @@ Public Class ModesTests
                    frm.chkWallY.Checked = False
                    Assert.Equal(New Size(128, 48), bmpCropBitmap.Size)
                    frm.chkWallY.Checked = True
+                   'Y alone puts the vertical mirror beneath
+                   frm.chkWallX.Checked = False
+                   Assert.Equal(New Size(64, 96), bmpCropBitmap.Size)
+                   Assert.Equal(bmpCropBitmap.GetPixel(10, 0), bmpCropBitmap.GetPixel(10, 95))
+                   frm.chkWallX.Checked = True
                    Ui.Raise(frm.lblFlip, "Click", EventArgs.Empty)
                    Assert.Equal(New Size(64, 48), bmpCropBitmap.Size)
                    'Repeat runs Instant Texture once more over the pattern

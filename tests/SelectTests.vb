@@ -15,6 +15,13 @@ Public Class SelectTests
                    Assert.True(frm.pobCenter.Visible)
                    Ui.Drag(usr, New Point(30, 20), New Point(20, 12))
                    Assert.Equal(New Rectangle(20, 12, 10, 8), New Rectangle(frm.intCropX, frm.intCropY, frm.intCropWidth, frm.intCropHeight))
+                   'With Ctrl held the selection is square, dragged up and right as well
+                   usr.KeyManipulator(New KeyEventArgs(Keys.ControlKey))
+                   usr.Mouse_Down(New MouseEventArgs(MouseButtons.Left, 1, 30, 40, 0))
+                   usr.MouseLocChange(New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0))
+                   usr.MouseLocChange(New MouseEventArgs(MouseButtons.Left, 1, 46, 24, 0))
+                   Assert.Equal(New Rectangle(30, 24, 16, 16), Ui.Crop(frm))
+                   booCtrlDown = False : frm.chkSquare.Checked = False
                    usr.KeyManipulator(New KeyEventArgs(Keys.ControlKey))
                    usr.KeyManipulator(New KeyEventArgs(Keys.Z))
                    booCtrlDown = False
@@ -81,6 +88,14 @@ Public Class SelectTests
                    Ui.Raise(frm.btnSE, "Click", EventArgs.Empty)
                    Assert.Equal(New Rectangle(11, 6, 56, 48), Ui.Crop(frm))
                    frm.chkMoveResize.Checked = False
+                   'A shrink by a step the selection can't give up leaves it as it is
+                   Ui.Drag(usr, New Point(10, 10), New Point(18, 16))
+                   frm.nudSelStep.Value = 8
+                   For Each btn In {frm.Button2, frm.Button4, frm.Button6, frm.Button7}
+                       Ui.Raise(btn, "Click", EventArgs.Empty)
+                   Next
+                   Assert.Equal(New Rectangle(10, 10, 8, 6), Ui.Crop(frm))
+                   frm.nudSelStep.Value = 1
                End Sub)
     End Sub
 

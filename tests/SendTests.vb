@@ -27,6 +27,22 @@ Public Class SendTests
                        Ui.Key(usr, Keys.Q)
                        Assert.Same(bmpCropBitmap, pan.BackgroundImage)
                        pan.BackgroundImage = Nothing
+                       'A file browsed for a slot and given up leaves the slot as it was; Add stores both
+                       intButtonIndex = 5 : objPath(5) = Nothing : objPath(15) = Nothing
+                       Dim qb As New frmQuickBrowser
+                       qb.Show()
+                       Ui.Answers.Enqueue(Ui.FileAnswer(strPng))
+                       qb.tbbBrowse.PerformClick()
+                       qb.Button2.PerformClick()
+                       Assert.Null(objPath(15))
+                       qb = New frmQuickBrowser
+                       qb.Show()
+                       Ui.Answers.Enqueue(Ui.FileAnswer(strPng))
+                       qb.tbbBrowse.PerformClick()
+                       qb.Button1.PerformClick()
+                       Assert.Equal(strPng, objPath(5))
+                       Assert.Equal(New Size(12, 9), CType(objPath(15), Bitmap).Size)
+                       frm.panQL_5.BackgroundImage = Nothing : booIsPattern(5) = False
                    Finally
                        objPath = objSaved
                    End Try

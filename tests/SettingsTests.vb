@@ -160,6 +160,10 @@ Public Class SettingsTests
                    usr.MagnifyImage(New MouseEventArgs(MouseButtons.None, 0, 30, 30, 0))
                    Dim mag = Global.CalsaVel.My.MyProject.Forms.frmMagnifier
                    Assert.Equal(mag.imgMagnifier.Size, mag.imgMagnifier.BackgroundImage.Size)
+                   'The next move's picture takes its place, and it is let go
+                   Dim imgFirst = mag.imgMagnifier.BackgroundImage
+                   usr.MagnifyImage(New MouseEventArgs(MouseButtons.None, 0, 31, 30, 0))
+                   Assert.Throws(Of ArgumentException)(Function() imgFirst.Width)
                    'One screen here: the next-monitor preview offers the primary display
                    Ui.Answers.Enqueue("No")
                    frm.SendTextureTilePreviewWindowToTheNextMonitorToolStripMenuItem.PerformClick()

@@ -70,6 +70,11 @@ Public Class View3DTests
                        Ui.Raise(frm, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 250, 100, 0))
                        Assert.NotNull(dev.Transform.World.M)
                        Assert.NotEqual(1.0F, dev.Transform.World.M(0, 0))
+                       'A frame that fails makes a new device, and the old one is let go
+                       GetType(frmMain).GetField("texObjectTexture", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, Nothing)
+                       frm.Render()
+                       Assert.True(dev.Disposed)
+                       Assert.False(Field(Of Device)(frm, "devDevice").Disposed)
                    Finally
                        Ui.Raise(frm.tbb3D, "Click", EventArgs.Empty)
                    End Try
