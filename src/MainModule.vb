@@ -280,21 +280,21 @@ Module MainModule
                 ' control width \ tile width. A 500-wide control with 128-wide tiles gets lines at
                 ' 0, 128, 256 and 384. A missing background image or a zero-width tile throws, and
                 ' no lines appear.
-                For i = 0 To imgPreviewX.Width \ imgPreviewX.BackgroundImage.Width Step 1
-                    Using grcGrid As Graphics = imgPreviewX.CreateGraphics
+                Using grcGrid As Graphics = imgPreviewX.CreateGraphics
+                    For i = 0 To imgPreviewX.Width \ imgPreviewX.BackgroundImage.Width Step 1
                         grcGrid.DrawLine(penGridPen, (i * imgPreviewX.BackgroundImage.Width), 0, (i * imgPreviewX.BackgroundImage.Width), imgPreviewX.Height)
-                    End Using
-                Next
+                    Next
+                End Using
             Catch ex As Exception
             End Try
             ' A separate Try lets the horizontal lines be drawn even when the vertical ones
             ' failed.
             Try
-                For ii = 0 To imgPreviewX.Height \ imgPreviewX.BackgroundImage.Height
-                    Using grcGrid As Graphics = imgPreviewX.CreateGraphics
+                Using grcGrid As Graphics = imgPreviewX.CreateGraphics
+                    For ii = 0 To imgPreviewX.Height \ imgPreviewX.BackgroundImage.Height
                         grcGrid.DrawLine(penGridPen, 0, ii * imgPreviewX.BackgroundImage.Height, imgPreviewX.Width, (ii * imgPreviewX.BackgroundImage.Height))
-                    End Using
-                Next
+                    Next
+                End Using
             Catch ex As Exception
             End Try
         End If

@@ -275,7 +275,7 @@ Partial Public Class frmMain
                     TextureEnable(Mesh.Box(devDevice,  _
                     CSng(nudRadius.Value), CSng(nudRows.Value), 0.0F))
             End If
-            If mshOld IsNot Nothing AndAlso mshOld IsNot mshMeshObject Then mshOld.Dispose()
+            If mshOld IsNot Nothing Then mshOld.Dispose()
             LoadTex()
 
             texObjectTexture = TextureLoader.FromFile(devDevice, strDefDir & "\TMP\prev.slu")

@@ -58,18 +58,9 @@ Public Class frmQuickBrowser
                     ' Stretch scales the extracted small icon to fill the 50x50 button.
                     tbbBrowse.BackgroundImageLayout = ImageLayout.Stretch
 
-                    'set the image
-                    If intButtonIndex < 1 Then
-
-                        ' The picture is kept for Add, which puts it in the image slot.
-                        imgPicture = tbbBrowse.BackgroundImage
-                        strPath = OpenFD.FileName
-
-                    Else
-
-                        imgPicture = tbbBrowse.BackgroundImage
-                        strPath = OpenFD.FileName
-                    End If
+                    ' The picture is kept for Add, which puts it in the image slot.
+                    imgPicture = tbbBrowse.BackgroundImage
+                    strPath = OpenFD.FileName
 
                 Else ' no exe
 
@@ -117,17 +108,8 @@ Public Class frmQuickBrowser
                                 tbbBrowse.BackgroundImageLayout = ImageLayout.Stretch
 
                                 'set the image
-                                If intButtonIndex < 1 Then
-
-                                    imgPicture = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
-                                    strPath = OpenFD.FileName
-
-                                Else
-
-                                    imgPicture = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
-                                    strPath = OpenFD.FileName
-
-                                End If
+                                imgPicture = FR.TargaImage.LoadTargaImage(OpenFD.FileName)
+                                strPath = OpenFD.FileName
 
                             Catch ex As Exception
 
