@@ -140,7 +140,7 @@ Public Class BatchProcessing
                         Dim bmpResizeTarget As Bitmap
                         Dim myGraph As Graphics
 
-                        bmpResizeBuffer = New System.Drawing.Bitmap(CType(bmpBatchBuffer, Image))
+                        bmpResizeBuffer = New System.Drawing.Bitmap(bmpBatchBuffer)
                         bmpResizeTarget = New Bitmap(szeNewBatchSize.Width, szeNewBatchSize.Height)
 
                         myGraph = System.Drawing.Graphics.FromImage(bmpResizeTarget)

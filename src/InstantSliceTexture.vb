@@ -55,7 +55,7 @@ Public Class InstantSliceTexture
                         For Y As Integer = 0 To bmpClone.Height - 1
                             ptrGetPoint = bmpClone.GetPixel(X, Y)
                             ' The pixel's own alpha is replaced, not scaled.
-                            ptrGetPoint = Color.FromArgb(CInt(intTMP), ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
+                            ptrGetPoint = Color.FromArgb(intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
                             bmpClone.SetPixel(X, Y, ptrGetPoint)
                         Next
                     Next
@@ -65,7 +65,7 @@ Public Class InstantSliceTexture
                         intTMP = (255 * X) \ bmpClone.Width
                         For Y As Integer = 0 To bmpClone.Height - 1
                             ptrGetPoint = bmpClone.GetPixel(X, Y)
-                            ptrGetPoint = Color.FromArgb(CInt(255 - intTMP), ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
+                            ptrGetPoint = Color.FromArgb(255 - intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
                             bmpClone.SetPixel(X, Y, ptrGetPoint)
                         Next
                     Next
@@ -75,7 +75,7 @@ Public Class InstantSliceTexture
                         intTMP = (255 * Y) \ bmpClone.Height
                         For X As Integer = 0 To bmpClone.Width - 1
                             ptrGetPoint = bmpClone.GetPixel(X, Y)
-                            ptrGetPoint = Color.FromArgb(CInt(255 - intTMP), ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
+                            ptrGetPoint = Color.FromArgb(255 - intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
                             bmpClone.SetPixel(X, Y, ptrGetPoint)
                         Next
                     Next
@@ -85,7 +85,7 @@ Public Class InstantSliceTexture
                         intTMP = (255 * Y) \ bmpClone.Height
                         For X As Integer = 0 To bmpClone.Width - 1
                             ptrGetPoint = bmpClone.GetPixel(X, Y)
-                            ptrGetPoint = Color.FromArgb(CInt(intTMP), ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
+                            ptrGetPoint = Color.FromArgb(intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
                             bmpClone.SetPixel(X, Y, ptrGetPoint)
                         Next
                     Next
@@ -203,7 +203,7 @@ Public Class InstantSliceTexture
         Dim ptr As Point
         ' "Both" and "Horizontal" do the same work. Any other text leaves these edges as they are.
         Select Case frmMain.cobSeamRetouch.Text
-            Case CStr("Both")
+            Case "Both"
                 ptr = New Point(0, 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(1), ptr)
                 ' The two strips lie side by side in the source, so putting the second at the left
@@ -212,7 +212,7 @@ Public Class InstantSliceTexture
                 ' cover x 100 to 149 and 150 to 199, and they land at x 350 and x 0.
                 ptr = New Point(bmpSource.Width + 0 - CropW1(1), 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(0), ptr)
-            Case CStr("Horizontal")
+            Case "Horizontal"
                 ptr = New Point(0, 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(1), ptr)
                 ptr = New Point(bmpSource.Width + 0 - CropW1(1), 0)
@@ -227,12 +227,12 @@ Public Class InstantSliceTexture
         bmpTMP(2) = GenerateAlphaGradient(3, bmpTMP(2))
         bmpTMP(3) = GenerateAlphaGradient(2, bmpTMP(3))
         Select Case frmMain.cobSeamRetouch.Text
-            Case CStr("Both")
+            Case "Both"
                 ptr = New Point(0, bmpSource.Height + 0 - CropW1(3))
                 bmpSource = DrawSlices(bmpSource, bmpTMP(2), ptr)
                 ptr = New Point(0, 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(3), ptr)
-            Case CStr("Vertical")
+            Case "Vertical"
                 ptr = New Point(0, bmpSource.Height + 0 - CropW1(3))
                 bmpSource = DrawSlices(bmpSource, bmpTMP(2), ptr)
                 ptr = New Point(0, 0)

@@ -582,8 +582,6 @@ Partial Public Class UserInteract
 
     ''Square Select
     Private Sub SquareSelect(ByVal e As MouseEventArgs)
-        Const Equal As Boolean = True
-
         If e.X > frmMain.ptrSelectionFixedPoint.X And e.Y > frmMain.ptrSelectionFixedPoint.Y Then
             frmMain.intCropX = frmMain.ptrSelectionFixedPoint.X
             frmMain.intCropWidth = e.X - frmMain.ptrSelectionFixedPoint.X
@@ -632,7 +630,7 @@ Partial Public Class UserInteract
                 frmMain.intCropX -= intDifference
             Else
                 Select Case booXorY
-                    Case Equal
+                    Case True
                         frmMain.intCropWidth -= intDifference
                         frmMain.intCropX += intDifference
                 End Select
@@ -673,16 +671,13 @@ Partial Public Class UserInteract
         End If
 
         If frmMain.rbtAlternate.Checked = True Then
-            Const True_ As Boolean = True
-            Const False_ As Boolean = False
+            Select Case booAlternate
 
-            Select Case CBool(booAlternate)
-
-                Case False_
+                Case False
                     bmpPatch = MainServ.CreatePatch(bmpPatch, szePatchToolSize, rctPatch, False)
                     booAlternate = True
 
-                Case True_
+                Case True
                     bmpPatch = MainServ.CreatePatch(bmpPatch, szePatchToolSize, rctPatch, True)
                     booAlternate = False
             End Select
@@ -835,12 +830,9 @@ Partial Public Class UserInteract
     End Sub
 
     Public Sub UndoRedoMain(ByVal booFirstOrSecond As Boolean)
-        Const First As Boolean = True
-        Const Second As Boolean = False
-
         Select Case booFirstOrSecond
 
-            Case Second ''Main Undo
+            Case False ''Main Undo
                 Try
 
                     If bmpUndoRedo(intUndoPos) Is Nothing Then
@@ -857,7 +849,7 @@ Partial Public Class UserInteract
 
                 End Try
 
-            Case First ''Main Redo
+            Case True ''Main Redo
                 Try
 
                     If bmpUndoRedo(intUndoPos - 1) Is Nothing Then
@@ -1145,13 +1137,10 @@ Partial Public Class UserInteract
 
 #Region "*******Open Source Image*******"
 
-    Const True_ As Boolean = True
-    Const False_ As Boolean = False
-
     Public Sub ImgLoad()
-        Select Case CBool(booIsPatternSaved)
+        Select Case booIsPatternSaved
 
-            Case False_
+            Case False
                 If IsGeneratorsOn() = False Then
                     LoadImg()
                 Else
@@ -1170,7 +1159,7 @@ Partial Public Class UserInteract
                     End Select
                 End If
 
-            Case True_
+            Case True
                 LoadImg()
         End Select
     End Sub
@@ -1269,9 +1258,9 @@ Partial Public Class UserInteract
 #Region "***Load Pattern***"
 
     Public Sub SlcLoad()
-        Select Case CBool(booIsPatternSaved)
+        Select Case booIsPatternSaved
 
-            Case False_
+            Case False
                 If IsGeneratorsOn() = False Then
                     LoadSlc()
                 Else
@@ -1291,7 +1280,7 @@ Partial Public Class UserInteract
                     End Select
                 End If
 
-            Case True_
+            Case True
                 LoadSlc()
         End Select
     End Sub
@@ -1341,9 +1330,9 @@ Partial Public Class UserInteract
 #Region "***Paste From Cache***"
 
     Public Sub PasteSC()
-        Select Case CBool(booIsPatternSaved)
+        Select Case booIsPatternSaved
 
-            Case False_
+            Case False
                 If IsGeneratorsOn() = False Then
                     PasteImgSC()
                 Else
@@ -1362,7 +1351,7 @@ Partial Public Class UserInteract
                     End Select
                 End If
             
-            Case True_
+            Case True
                 PasteImgSC()
         End Select
     End Sub
@@ -1493,8 +1482,8 @@ Partial Public Class UserInteract
         Select Case intImageMode
 
             Case 0
-                Select Case CBool(booIsPatternSaved)
-                    Case False_
+                Select Case booIsPatternSaved
+                    Case False
                         If IsGeneratorsOn() = False Then
                             CropMe()
                         Else
@@ -1514,7 +1503,7 @@ Partial Public Class UserInteract
                             End Select
                         End If
 
-                    Case True_
+                    Case True
                         CropMe()
                 End Select
 
@@ -1551,9 +1540,9 @@ Partial Public Class UserInteract
 #Region "***Paste From Clipboard***"
 
     Public Sub PasteWC()
-        Select Case CBool(booIsPatternSaved)
+        Select Case booIsPatternSaved
 
-            Case False_
+            Case False
                 If IsGeneratorsOn() = False Then
                     PasteImgWC()
                 Else
@@ -1573,15 +1562,15 @@ Partial Public Class UserInteract
                     End Select
                 End If
 
-            Case True_
+            Case True
                 PasteImgWC()
         End Select
     End Sub
 
     Public Sub NewImage()
-        Select Case CBool(booIsPatternSaved)
+        Select Case booIsPatternSaved
 
-            Case False_
+            Case False
                 If IsGeneratorsOn() = False Then
                     frmNew.ShowDialog()
                 Else
@@ -1601,7 +1590,7 @@ Partial Public Class UserInteract
                     End Select
                 End If
 
-            Case True_
+            Case True
                 frmNew.ShowDialog()
         End Select
 
@@ -1719,8 +1708,8 @@ Partial Public Class UserInteract
     Private Sub Drag_N_DropImgLoad(ByVal e As System.Windows.Forms.DragEventArgs)
         Try
 
-            Dim txtFileDrop As String = CType(CType(e.Data.GetData( _
-                     DataFormats.FileDrop), System.Array).GetValue(0).ToString(), System.String)
+            Dim txtFileDrop As String = CType(e.Data.GetData( _
+                     DataFormats.FileDrop), System.Array).GetValue(0).ToString()
 
             If Path.GetExtension(txtFileDrop).ToLower = ".slc" Then
 
@@ -1810,8 +1799,8 @@ Partial Public Class UserInteract
     End Sub
 
     Public Sub DragDropTestLoad(ByVal e As System.Windows.Forms.DragEventArgs)
-        Dim txtFileDrop As String = CType(CType(e.Data.GetData( _
-            DataFormats.FileDrop), System.Array).GetValue(0).ToString(), System.String)
+        Dim txtFileDrop As String = CType(e.Data.GetData( _
+            DataFormats.FileDrop), System.Array).GetValue(0).ToString()
 
         Try
             If Path.GetExtension(txtFileDrop).ToLower = ".slc" Then
@@ -1843,9 +1832,9 @@ Partial Public Class UserInteract
 #Region "***Drag ndrop***"
 
     Public Sub DragNdrop(ByVal e As System.Windows.Forms.DragEventArgs)
-        Select Case CBool(booIsPatternSaved)
+        Select Case booIsPatternSaved
 
-            Case False_
+            Case False
                 If IsGeneratorsOn() = False Then
                     Drag_N_DropImgLoad(e)
                     frmMain.bmpDefault = DirectCast(frmMain.imgMain.Image.Clone, Bitmap)
@@ -1871,7 +1860,7 @@ Partial Public Class UserInteract
                     End Select
                 End If
 
-            Case True_
+            Case True
                 Drag_N_DropImgLoad(e)
                 frmMain.bmpDefault = DirectCast(frmMain.imgMain.Image.Clone, Bitmap)
                 frmMain.grpMapping.Enabled = True
@@ -1950,14 +1939,11 @@ Partial Public Class UserInteract
 #Region "****** OS ******"
 
     Public Sub EnableDisableVisualStyles(ByVal booIsVisualsEnabled As Boolean)
-        Const True_ As Boolean = True
-        Const False_ As Boolean = False
-
         Try
 
             Select Case booIsVisualsEnabled
 
-                Case False_
+                Case False
 
 
                     Application.VisualStyleState = VisualStyles.VisualStyleState.NonClientAreaEnabled
@@ -1968,7 +1954,7 @@ Partial Public Class UserInteract
                                        MsgBoxStyle.Information, "Disable Visual Themes")
                     End If
 
-                Case True_
+                Case True
                     Application.VisualStyleState = VisualStyles.VisualStyleState.ClientAndNonClientAreasEnabled
                     Application.EnableVisualStyles()
 
@@ -1988,14 +1974,11 @@ Partial Public Class UserInteract
     End Sub
 
     Public Sub EnableDisableVisualStylesOnLoad(ByVal booIsVisualsEnabled As Boolean)
-        Const True_ As Boolean = True
-        Const False_ As Boolean = False
-
         Try
 
             Select Case booIsVisualsEnabled
 
-                Case False_
+                Case False
 
 
                     Application.VisualStyleState = VisualStyles.VisualStyleState.NonClientAreaEnabled
@@ -2005,7 +1988,7 @@ Partial Public Class UserInteract
                     frmMain.MenuStrip1.BackgroundImage = Nothing
                     frmMain.panInstant.BackgroundImage = Nothing
                     frmMain.panQuickLaunch.BackgroundImage = Nothing
-                Case True_
+                Case True
                     Application.VisualStyleState = VisualStyles.VisualStyleState.ClientAndNonClientAreasEnabled
                     Application.EnableVisualStyles()
 
@@ -2053,14 +2036,11 @@ Partial Public Class UserInteract
 #Region "***Google Search***"
 
     Public Sub SearchGoogle(ByVal strSearch As String, ByVal booSearchType As Boolean)
-        Const False_ As Boolean = False
-        Const True_ As Boolean = True
-
-        Select Case CBool(booSearchType)
-            Case False_
+        Select Case booSearchType
+            Case False
                 OpenWithShell("http://google.com/search?q=" & strSearch.Replace(" ", "+"))
 
-            Case True_
+            Case True
                 OpenWithShell("http://www.google.com/images?hl=en&q=" & strSearch.Replace(" ", "+"))
 
         End Select

@@ -139,28 +139,28 @@ Partial Public Class frmBatchConfig
         Select Case strBatchArgs(0)
             Case Is = 2
                 Select Case strBatchArgs(1)
-                    Case Is = CStr(0)
+                    Case Is = "0"
                         strBatchInfoText(1) = "Retouch Off"
-                    Case Is = CStr(1)
+                    Case Is = "1"
                         strBatchInfoText(1) = "Retouch On"
                 End Select
             Case Else
                 strBatchInfoText(1) = "Nothing"
         End Select
         Select Case strBatchArgs(0)
-            Case Is = CStr(0)
+            Case Is = "0"
                 strBatchInfoText(0) = "Instant Texture"
-            Case Is = CStr(1)
+            Case Is = "1"
                 strBatchInfoText(0) = "Instant Texture With 2x2"
-            Case Is = CStr(2)
+            Case Is = "2"
                 strBatchInfoText(0) = "Instant Diagonal"
         End Select
         ' strBatchArgs(6) holds 0 for rewrite, 1 for a new suffix, and otherwise the output folder
         ' path.
         Select Case strBatchArgs(6)
-            Case Is = CStr(0)
+            Case Is = "0"
                 strBatchInfoText(6) = "Rewrite Source File"
-            Case Is = CStr(1)
+            Case Is = "1"
                 strBatchInfoText(6) = "Create New File: " + Me.txtNewSuffix.Text
             Case Else
                 strBatchInfoText(6) = Me.txtPath.Text
@@ -179,26 +179,26 @@ Partial Public Class frmBatchConfig
         strBatchInfoText(4) = Me.nudRepeat.Value & " times"
         If strBatchArgs(0) = 2 Then
             Select Case strBatchArgs(5)
-                Case Is = CStr(0)
+                Case Is = "0"
                     strBatchInfoText(5) = "Horizontal"
-                Case Is = CStr(1)
+                Case Is = "1"
                     strBatchInfoText(5) = "Vertical"
             End Select
         Else
             strBatchInfoText(5) = "Nothing"
         End If
         Select Case strBatchArgs(8)
-            Case CStr(0)
+            Case "0"
                 strBatchInfoText(8) = "Open Containing Folder and Show Conversion Log"
-            Case CStr(1)
+            Case "1"
                 strBatchInfoText(8) = "Open Containing Folder"
-            Case CStr(2)
+            Case "2"
                 strBatchInfoText(8) = "Show Conversion Log"
-            Case CStr(3)
+            Case "3"
                 strBatchInfoText(8) = "Do Nothing"
         End Select
         Select Case strBatchArgs(9)
-            Case Is = CStr(True)
+            Case Is = "True"
                 ' The flag "True" is replaced by the text form, e.g. W 512 and H 256 give "New
                 ' Size: W: 512H: 256".
                 strBatchArgs(9) = "New Size: W: " & Me.nudWidth.Value & "H: " & Me.nudHeight.Value
@@ -242,11 +242,11 @@ Partial Public Class frmBatchConfig
         End If
         Select Case Me.chkInvert.CheckState
             Case Is = CheckState.Checked
-                strBatchInfoText(11) = CStr(1)
-                strBatchArgs(11) = CStr(1)
+                strBatchInfoText(11) = "1"
+                strBatchArgs(11) = "1"
             Case Is = CheckState.Unchecked
-                strBatchInfoText(11) = CStr(0)
-                strBatchArgs(11) = CStr(0)
+                strBatchInfoText(11) = "0"
+                strBatchArgs(11) = "0"
         End Select
         If Me.rbtNewFile.Checked Then
             strBatchInfoText(7) = Me.txtNewSuffix.Text
@@ -312,22 +312,22 @@ Partial Public Class frmBatchConfig
         ' default matches the designer's initial state: range 3, step 2, both "to do" boxes
         ' checked give 8 = 0, top-to-bottom light gives 12 = 1, normalization checked gives 13 =
         ' 1.
-        strBatchArgs(0) = CStr(0)
-        strBatchArgs(1) = CStr(1)
-        strBatchArgs(2) = CStr(3)
-        strBatchArgs(3) = CStr(2)
-        strBatchArgs(4) = CStr(0)
-        strBatchArgs(5) = CStr(0)
-        strBatchArgs(6) = CStr(0)
+        strBatchArgs(0) = "0"
+        strBatchArgs(1) = "1"
+        strBatchArgs(2) = "3"
+        strBatchArgs(3) = "2"
+        strBatchArgs(4) = "0"
+        strBatchArgs(5) = "0"
+        strBatchArgs(6) = "0"
         strBatchArgs(7) = Nothing
-        strBatchArgs(8) = CStr(0)
+        strBatchArgs(8) = "0"
         strBatchArgs(9) = "Nothing"
-        strBatchArgs(10) = CStr(4)
+        strBatchArgs(10) = "4"
         ' 11 holds 1 for invert and 0 for none; btnStart always overwrites this default with 0 or
         ' 1.
-        strBatchArgs(11) = CStr(2) 'low cost texture random map/invert
-        strBatchArgs(12) = CStr(1) 'random map direction
-        strBatchArgs(13) = CStr(1) 'normalization
+        strBatchArgs(11) = "2" 'low cost texture random map/invert
+        strBatchArgs(12) = "1" 'random map direction
+        strBatchArgs(13) = "1" 'normalization
         Try
             ' A missing log file raises an error that is ignored, so each session starts with no
             ' previous log.
@@ -384,30 +384,30 @@ Partial Public Class frmBatchConfig
 
     Private Sub rbtinstantTexture_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtInstantTexture.CheckedChanged
         If Me.rbtInstantTexture.Checked Then
-            strBatchArgs(0) = CStr(0)
+            strBatchArgs(0) = "0"
         End If
     End Sub
 
     Private Sub rbt2x2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbt2x2.CheckedChanged
         If Me.rbt2x2.Checked Then
-            strBatchArgs(0) = CStr(1)
+            strBatchArgs(0) = "1"
         Else
         End If
     End Sub
 
     Private Sub chkDiagonalRetouch_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDiagonalRetouch.CheckedChanged
         If Me.chkDiagonalRetouch.CheckState = CheckState.Checked Then
-            strBatchArgs(1) = CStr(1)
+            strBatchArgs(1) = "1"
         Else
-            strBatchArgs(1) = CStr(0)
+            strBatchArgs(1) = "0"
         End If
     End Sub
 
     Private Sub rbtHor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtHor.CheckedChanged
         If Me.rbtHor.Checked Then
-            strBatchArgs(5) = CStr(0) 'horizontal
+            strBatchArgs(5) = "0" 'horizontal
         Else
-            strBatchArgs(5) = CStr(1) 'vertical
+            strBatchArgs(5) = "1" 'vertical
         End If
     End Sub
 
@@ -415,9 +415,9 @@ Partial Public Class frmBatchConfig
         If Me.rbtRewriteFile.Checked Then
             ' Leaving rewrite mode stores 1 and the current suffix; choosing the specific folder
             ' or browsing later replaces slot 6 with the path.
-            strBatchArgs(6) = CStr(0) 'Rewrite
+            strBatchArgs(6) = "0" 'Rewrite
         Else
-            strBatchArgs(6) = CStr(1) 'NewSuffix
+            strBatchArgs(6) = "1" 'NewSuffix
             strBatchArgs(7) = Me.txtNewSuffix.Text
         End If
     End Sub
@@ -426,25 +426,25 @@ Partial Public Class frmBatchConfig
         ' strBatchArgs(8) codes: 0 open folder and show log, 1 open only, 2 show only, 3 neither.
         ' chkShow uses the same mapping, so either box refreshes it.
         If Me.chkOpen.CheckState = CheckState.Checked And Me.chkShow.CheckState = CheckState.Checked Then
-            strBatchArgs(8) = CStr(0)
+            strBatchArgs(8) = "0"
         ElseIf Me.chkOpen.CheckState = CheckState.Checked And Me.chkShow.CheckState = CheckState.Unchecked Then
-            strBatchArgs(8) = CStr(1)
+            strBatchArgs(8) = "1"
         ElseIf Me.chkOpen.CheckState = CheckState.Unchecked And Me.chkShow.CheckState = CheckState.Checked Then
-            strBatchArgs(8) = CStr(2)
+            strBatchArgs(8) = "2"
         ElseIf Me.chkOpen.CheckState = CheckState.Unchecked And Me.chkShow.CheckState = CheckState.Unchecked Then
-            strBatchArgs(8) = CStr(3)
+            strBatchArgs(8) = "3"
         End If
     End Sub
 
     Private Sub chkShow_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShow.CheckedChanged
         If Me.chkOpen.CheckState = CheckState.Checked And Me.chkShow.CheckState = CheckState.Checked Then
-            strBatchArgs(8) = CStr(0)
+            strBatchArgs(8) = "0"
         ElseIf Me.chkOpen.CheckState = CheckState.Checked And Me.chkShow.CheckState = CheckState.Unchecked Then
-            strBatchArgs(8) = CStr(1)
+            strBatchArgs(8) = "1"
         ElseIf Me.chkOpen.CheckState = CheckState.Unchecked And Me.chkShow.CheckState = CheckState.Checked Then
-            strBatchArgs(8) = CStr(2)
+            strBatchArgs(8) = "2"
         ElseIf Me.chkOpen.CheckState = CheckState.Unchecked And Me.chkShow.CheckState = CheckState.Unchecked Then
-            strBatchArgs(8) = CStr(3)
+            strBatchArgs(8) = "3"
         End If
     End Sub
 
@@ -473,11 +473,11 @@ Partial Public Class frmBatchConfig
             End If
 
             Select Case strBatchArgs(0)
-                Case CStr(0) 'Instant Texture
+                Case "0" 'Instant Texture
                     bmpBatchBuffer = IT(bmpBatchBuffer.Clone)
-                Case CStr(1) 'Instant Texture with 2x2
+                Case "1" 'Instant Texture with 2x2
                     bmpBatchBuffer = IT2(bmpBatchBuffer.Clone)
-                Case CStr(2) 'Instant Diagonal
+                Case "2" 'Instant Diagonal
                     bmpBatchBuffer = ID(bmpBatchBuffer.Clone)
             End Select
 
@@ -529,18 +529,18 @@ Partial Public Class frmBatchConfig
     Private Function ID(ByVal bmpBitmap As Bitmap) As Bitmap
         ' Values other than 0 and 1 in slot 1 or 5 return the bitmap unchanged.
         Select Case strBatchArgs(1)
-            Case CStr(0)
+            Case "0"
                 Select Case strBatchArgs(5)
-                    Case CStr(0) 'hor
+                    Case "0" 'hor
                         bmpBitmap = BatchTex.InstantDiagonal_hor(bmpBitmap, False, CInt(strBatchArgs(2)), CInt(strBatchArgs(3)), bmpBatchBuffer)
-                    Case CStr(1) 'vert
+                    Case "1" 'vert
                         bmpBitmap = BatchTex.InstantDiagonal_vert(bmpBitmap, False, CInt(strBatchArgs(2)), CInt(strBatchArgs(3)), bmpBatchBuffer)
                 End Select
-            Case CStr(1)
+            Case "1"
                 Select Case strBatchArgs(5)
-                    Case CStr(0) 'hor
+                    Case "0" 'hor
                         bmpBitmap = BatchTex.InstantDiagonal_hor(bmpBitmap, True, CInt(strBatchArgs(2)), CInt(strBatchArgs(3)), bmpBatchBuffer)
-                    Case CStr(1) 'vert
+                    Case "1" 'vert
                         bmpBitmap = BatchTex.InstantDiagonal_vert(bmpBitmap, True, CInt(strBatchArgs(2)), CInt(strBatchArgs(3)), bmpBatchBuffer)
                 End Select
         End Select
@@ -683,7 +683,7 @@ Partial Public Class frmBatchConfig
     Private Sub btnInterpolation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInterpolation.Click
         Dim intAnswerQuestion As MsgBoxResult
         ' Shows the current interpolation mode; frmSettings is where it can be changed.
-        intAnswerQuestion = MsgBox("Image Interpolation Mode:" & vbNewLine & CStr(itpInterpolation.ToString) + vbNewLine + vbNewLine + "Change Image Interpolation Mode?", MsgBoxStyle.YesNo)
+        intAnswerQuestion = MsgBox("Image Interpolation Mode:" & vbNewLine & itpInterpolation.ToString + vbNewLine + vbNewLine + "Change Image Interpolation Mode?", MsgBoxStyle.YesNo)
         If intAnswerQuestion = MsgBoxResult.Yes Then
             frmSettings.ShowDialog()
         End If
@@ -699,10 +699,10 @@ Partial Public Class frmBatchConfig
         Select Case Me.chkDirection.CheckState
             Case CheckState.Checked
                 Me.chkDirection.Text = "Light Direction: Top to Bottom"
-                strBatchArgs(12) = CStr(1)
+                strBatchArgs(12) = "1"
             Case CheckState.Unchecked
                 Me.chkDirection.Text = "Light Direction: Left to Right"
-                strBatchArgs(12) = CStr(0)
+                strBatchArgs(12) = "0"
         End Select
     End Sub
 

@@ -65,7 +65,7 @@ Public Class frmFX
         ' intImageMode is set to 0 before AdjustMarkersPos runs.
         intImageMode = 0
         A.AdjustMarkersPos()
-        frmMain.imgResult.Image = CType(bmpCropBitmap, System.Drawing.Image)
+        frmMain.imgResult.Image = bmpCropBitmap
         ' A Gold back colour on tbb3D is used as its on state, and only then is the main view
         ' refreshed.
         If frmMain.tbb3D.BackColor = Color.Gold Then
@@ -142,10 +142,10 @@ Public Class frmFX
                                 ' source to TMP\FX.bmp, overwriting the previous file, and then
                                 ' reads it back through the call.
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.ConvertSepiaTone(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.ConvertSepiaTone(strDefDir & "\TMP\FX.bmp")
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.ConvertSepiaTone(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                imgPreview.Image = Image.ConvertSepiaTone(strDefDir & "\TMP\FX.bmp")
                         End Select
                     Catch ex As Exception
                         ' Every failure in this block, including a failed save, is reported as a
@@ -162,10 +162,10 @@ Public Class frmFX
                                 ' The Decimal from nudRange is converted to Integer; its bounds
                                 ' come from the limits set in SelectedIndexChanged (2 to 5 for
                                 ' Median).
-                                frmMain.imgMain.Image = CType(Image.MedianFilter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.MedianFilter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.MedianFilter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.MedianFilter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -176,10 +176,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.LaplaceEdgeDetection(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.LaplaceEdgeDetection(strDefDir & "\TMP\FX.bmp")
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.LaplaceEdgeDetection(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                imgPreview.Image = Image.LaplaceEdgeDetection(strDefDir & "\TMP\FX.bmp")
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -190,10 +190,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.Jitter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.Jitter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.Jitter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.Jitter(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -204,10 +204,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.KuwaharaBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.KuwaharaBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.KuwaharaBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.KuwaharaBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -218,10 +218,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.GaussianBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.GaussianBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.GaussianBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.GaussianBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -232,10 +232,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.AddNoise(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.AddNoise(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.AddNoise(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.AddNoise(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -246,10 +246,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.BoxBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.BoxBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.BoxBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.BoxBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -260,10 +260,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.Dilate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.Dilate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.Dilate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.Dilate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -283,12 +283,12 @@ Public Class frmFX
                             Case False
                                 If colCD.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                    frmMain.imgMain.Image = CType(Image.EdgeDetection(strDefDir & "\TMP\FX.bmp", sngThreshold, colCD.Color), System.Drawing.Image)
+                                    frmMain.imgMain.Image = Image.EdgeDetection(strDefDir & "\TMP\FX.bmp", sngThreshold, colCD.Color)
                                 End If
                             Case True
                                 If colCD.ShowDialog = Windows.Forms.DialogResult.OK Then
                                     bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                    imgPreview.Image = CType(Image.EdgeDetection(strDefDir & "\TMP\FX.bmp", sngThreshold, colCD.Color), System.Drawing.Image)
+                                    imgPreview.Image = Image.EdgeDetection(strDefDir & "\TMP\FX.bmp", sngThreshold, colCD.Color)
                                 End If
                         End Select
                     Catch ex As Exception
@@ -300,10 +300,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.Emboss(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.Emboss(strDefDir & "\TMP\FX.bmp")
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.Emboss(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                imgPreview.Image = Image.Emboss(strDefDir & "\TMP\FX.bmp")
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -314,10 +314,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.Pixelate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.Pixelate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.Pixelate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.Pixelate(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -328,10 +328,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.SharpenLess(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.SharpenLess(strDefDir & "\TMP\FX.bmp")
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.SharpenLess(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                imgPreview.Image = Image.SharpenLess(strDefDir & "\TMP\FX.bmp")
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -342,10 +342,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.SNNBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.SNNBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.SNNBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.SNNBlur(strDefDir & "\TMP\FX.bmp", CType(nudRange.Value, Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -356,10 +356,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.SobelEdgeDetection(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.SobelEdgeDetection(strDefDir & "\TMP\FX.bmp")
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.SobelEdgeDetection(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                imgPreview.Image = Image.SobelEdgeDetection(strDefDir & "\TMP\FX.bmp")
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -370,10 +370,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.SobelEmboss(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.SobelEmboss(strDefDir & "\TMP\FX.bmp")
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.SobelEmboss(strDefDir & "\TMP\FX.bmp"), System.Drawing.Image)
+                                imgPreview.Image = Image.SobelEmboss(strDefDir & "\TMP\FX.bmp")
                         End Select
                     Catch ex As Exception
                         MsgBox("You must load image!", MsgBoxStyle.Exclamation, "FX_LIB Error")
@@ -396,10 +396,10 @@ Public Class frmFX
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = CType(Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(A(0), Integer), A(1), CType(A(2), Integer)), System.Drawing.Image)
+                                frmMain.imgMain.Image = Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(A(0), Integer), A(1), CType(A(2), Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = CType(Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(A(0), Integer), A(1), CType(A(2), Integer)), System.Drawing.Image)
+                                imgPreview.Image = Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(A(0), Integer), A(1), CType(A(2), Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("Invalid arguments for turbolence!", MsgBoxStyle.Exclamation, "FX_LIB Error")

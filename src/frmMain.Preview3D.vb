@@ -389,7 +389,7 @@ Partial Public Class frmMain
         Dim TBuffer As System.Array
 
         Dim abyFlags(0) As Integer
-        abyFlags(0) = CInt(m.NumberVertices)
+        abyFlags(0) = m.NumberVertices
 
         VBuffer = m.VertexBuffer.Lock(0, GetType(CustomVertex.PositionNormal), 0, abyFlags)
         TBuffer = mshTexObject.VertexBuffer.Lock(0, GetType(CustomVertex.PositionNormalTextured), 0, abyFlags)
@@ -421,7 +421,7 @@ Partial Public Class frmMain
 
         ' Three 16-bit indices per triangle; the new mesh was created without 32-bit indices, so
         ' Short is the matching type. Vertex order was kept, so the indices copy unchanged.
-        abyFlags(0) = CInt(m.NumberFaces) * 3
+        abyFlags(0) = m.NumberFaces * 3
         VBuffer = m.LockIndexBuffer(GetType(Short), 0, abyFlags)
         mshTexObject.IndexBuffer.SetData(VBuffer, 0, 0)
         m.UnlockIndexBuffer()
