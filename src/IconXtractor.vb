@@ -57,11 +57,11 @@ Public Class IconXtractor
         ' not name an existing file.
         Dim flags As SHGFI = SHGFI.Icon Or SHGFI.UseFileAttributes
         If Ico = IconType.SmallIcon Then
-            ' Adding 1 sets the SmallIcon bit, turning &H110 into &H111. LargeIcon is 0, so
+            ' Adding SmallIcon (1) sets its bit, turning &H110 into &H111. LargeIcon is 0, so
             ' the else branch keeps the default large size.
-            flags += 1
+            flags += SHGFI.SmallIcon
         Else
-            flags += 0
+            flags += SHGFI.LargeIcon
         End If
         ' shell32 is Windows' own: where it can't be loaded, the framework gives the file's icon.
         Try

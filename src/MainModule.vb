@@ -145,7 +145,7 @@ Module MainModule
             ' bytes. A 3,500,000-byte file gives 3.5 and asks first.
             sngFilesize = LdFile.GetFileSize(strLastLoad) / 1000000
             If sngFilesize > 3 Then
-                savedResults = MsgBox("Warning!" & Chr(13) & Chr(10) & "You're about to load file bigger than 3mb, this can make 'CalsaVel' stop working!" & Chr(13) & Chr(10) & "Are you sure you want to continue?", _
+                savedResults = MsgBox("Warning!" & vbCrLf & "You're about to load file bigger than 3mb, this can make 'CalsaVel' stop working!" & vbCrLf & "Are you sure you want to continue?", _
                                                 MsgBoxStyle.YesNo, "File Size Warning")
                 If savedResults = MsgBoxResult.Yes Then
 

@@ -233,16 +233,16 @@ Partial Public Class UserInteract
             End If
         End If
 
-        Select Case CInt(e.KeyData)
+        Select Case e.KeyData
 
 #Region "***Alpha-Numeric Keys Are Activated Here***"
 
             ''1 Key One To One
-            Case 49 ''Normal
+            Case Keys.D1 ''Normal
                 frmMain.tbbOneToOne.PerformClick()
 
             ''F Key Show Filter Editor
-            Case 70 ''Normal
+            Case Keys.F ''Normal
                 Select Case intImageMode
                     Case 0
                         frmFX.ShowDialog()
@@ -255,7 +255,7 @@ Partial Public Class UserInteract
                 End Select
 
             ''U Key Hide/Show Adjustment Tools
-            Case 85 ''Normal
+            Case Keys.U ''Normal
                 If frmMain.lblAdjShowHide.Text = "undock tools" Then
                     frmMain.lblAdjShowHide.Text = "dock tools"
 
@@ -271,22 +271,22 @@ Partial Public Class UserInteract
                 End If
 
             ''F9 Key Open Avalanche
-            Case 120 ''Normal
+            Case Keys.F9 ''Normal
                 frmBatchConfig.ShowDialog()
 
             ''Z Key No Action
-            Case 90 ''Normal
+            Case Keys.Z ''Normal
 
             ''C Key Crop To New Size
-            Case 67 ''Normal
+            Case Keys.C ''Normal
                 CropToNewSize()
 
             ''3 Key 3D View
-            Case 51 ''Normal
+            Case Keys.D3 ''Normal
                 frmMain.tbb3D.PerformClick()
 
             ''I Key Show/Hide Instant Menu
-            Case 73 ''Normal
+            Case Keys.I ''Normal
                 If frmMain.tbbShowHide.BackColor = Color.Gold Then
                     Try
                         If frmMain.panInstant.Visible = False Then
@@ -316,51 +316,51 @@ Partial Public Class UserInteract
                 End If
 
             ''W Key Show Manipulator
-            Case 87 ''Normal
+            Case Keys.W ''Normal
                 frmRectFill.ShowDialog()
 
             ''J Key Color Preview Preciser
-            Case 74 ''Normal
+            Case Keys.J ''Normal
                 frmMain.ColorsJToolStripMenuItem.PerformClick()
 
             ''X Key Load Test
-            Case 88 ''Normal
+            Case Keys.X ''Normal
                 TestLoad()
 
             ''Space Key Show/Hide Src Img
-            Case 32 ''Normal
+            Case Keys.Space ''Normal
                 frmMain.tbbShowHide.PerformClick()
 
             ''Q Key Mirror Image
-            Case 81 ''Normal
+            Case Keys.Q ''Normal
                 MainServ.QuickAdd(False)
 
             ''G Key Hide/Show Grid
-            Case 71 ''Normal
+            Case Keys.G ''Normal
                 ShowHideGrid()
                 DrawGrid(frmMain.imgPreview)
 
             ''O Load Pattern Texture
-            Case 79 ''Normal
+            Case Keys.O ''Normal
                 ImgLoad()
 
             ''L Key Patch
-            Case 76 ''Normal
+            Case Keys.L ''Normal
                 SlcLoad()
 
             ''P Send To 'Mspaint.exe'
-            Case 80 ''Normal
+            Case Keys.P ''Normal
                 SendToPaint()
 
             ''S Key Insert Image
-            Case 83 ''Normal
+            Case Keys.S ''Normal
                 frmMain.AdobePhotoshopToolStripMenuItem.PerformClick()
 
             ''F8 Key Settings
-            Case 119 ''Normal
+            Case Keys.F8 ''Normal
                 frmSettings.ShowDialog()
                 ''2 Key Expand/Shrink
-            Case 50 ''Normal
+            Case Keys.D2 ''Normal
                 If frmMain.chk2x2.Enabled = True Then
                     If frmMain.chk2x2.CheckState = CheckState.Checked Then
                         frmMain.chk2x2.CheckState = CheckState.Unchecked
@@ -369,17 +369,17 @@ Partial Public Class UserInteract
                     End If
                 End If
             ''H Key Mask Tool
-            Case 72 ''Normal
+            Case Keys.H ''Normal
                 frmMain.grpSource.Location = New Point(79, 60)
                 frmMain.grpSource.Show()
                 ShowHideSelection()
                 frmMain.imgMain.Refresh()
             ''M Key Merge Slice
-            Case 77 ''Normal
+            Case Keys.M ''Normal
                 MainServ.InstantMerge()
 
             ''Numpad + Key (Increase Texture Detail)
-            Case 107 ''Normal
+            Case Keys.Add ''Normal
                 If frmMain.nudRange.Value < 10 Then
                     If frmMain.nudRange.Enabled = True Then
                         frmMain.nudRange.Value += 1
@@ -388,7 +388,7 @@ Partial Public Class UserInteract
                 End If
 
             ''Numpad - Key (Decrease Texture Detail)
-            Case 109 ''Normal
+            Case Keys.Subtract ''Normal
                 If frmMain.nudRange.Value > 3 Then
                     If frmMain.nudRange.Enabled = True Then
                         frmMain.nudRange.Value -= 1
@@ -397,23 +397,23 @@ Partial Public Class UserInteract
                 End If
 
             ''N Key Slice Switch
-            Case 78 ''Normal
+            Case Keys.N ''Normal
                 MainServ.InstantOnOff()
 
             ''D Key Slice Diag
-            Case 68 ''Normal
+            Case Keys.D ''Normal
                 MainServ.InstantOnOff2()
 
             ''F1 Key About
-            Case 112 ''Normal
+            Case Keys.F1 ''Normal
                 frmAbout.ShowDialog()
 
             ''F2 Key Load Last Image In Workspace
-            Case 113 ''Normal
+            Case Keys.F2 ''Normal
                 ReloadLast()
 
             ''Esc Key X Y Reset
-            Case 27 ''Normal
+            Case Keys.Escape ''Normal
                 ResetVal()
 
 #End Region

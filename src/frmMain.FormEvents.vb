@@ -74,7 +74,7 @@ InitializeAndLoadBars:
         '######Show 1'st time dialog(welcome) to guide the users in using Slice
         If Not My.Computer.FileSystem.FileExists(strDefDir & "\Settings.sls") And booActivationProcessing = True Then
             frmInstant.Show() : frmInstant.WindowState = FormWindowState.Maximized
-            Dim msgResult As MsgBoxResult = MsgBox("Thank you for purchasing CalsaVel!" & Chr(13) & Chr(10) & "First time to CalsaVel? Do you want to read the user manual now?", MsgBoxStyle.YesNo, "Welcome!")
+            Dim msgResult As MsgBoxResult = MsgBox("Thank you for purchasing CalsaVel!" & vbCrLf & "First time to CalsaVel? Do you want to read the user manual now?", MsgBoxStyle.YesNo, "Welcome!")
             If msgResult = MsgBoxResult.Yes Then
                 If File.Exists(strDefDir & "\UserManual.pdf") Then
                     Try

@@ -38,9 +38,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub chkMoveResize_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkMoveResize.CheckedChanged
-        ' A CheckState of 1 is Checked. Indeterminate falls to the Else branch like Unchecked.
-        ' Both branches copy the state to the control box's checkbox so the two stay in step.
-        If chkMoveResize.CheckState = 1 Then
+        ' Indeterminate falls to the Else branch like Unchecked. Both branches copy the state to
+        ' the control box's checkbox so the two stay in step.
+        If chkMoveResize.CheckState = CheckState.Checked Then
             panLocation.Visible = True
             Button2.Visible = False
             Button4.Visible = False

@@ -62,9 +62,8 @@ Public Class frmNew
 
     Sub RealTime1()
         Try
-            ' CheckState 1 is Checked. Exceptions from the regeneration are dropped, so a spinner
-            ' change shows no message.
-            If chkRealTime.CheckState = 1 Then
+            ' Exceptions from the regeneration are dropped, so a spinner change shows no message.
+            If chkRealTime.CheckState = CheckState.Checked Then
                 tbbGen.PerformClick()
                 imgTexFill.Refresh()
             End If

@@ -62,20 +62,20 @@ Public Class frmResize
     End Sub
 
     Private Sub NumericUpDown1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudW.KeyUp
-        ' CheckState 1 is Checked; with auto update on, every key release regenerates the preview.
-        If Me.chkRealTime.CheckState = 1 Then Me.Button2.PerformClick()
+        ' With auto update on, every key release regenerates the preview.
+        If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
     Private Sub NumericUpDown2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudH.KeyUp
-        If Me.chkRealTime.CheckState = 1 Then Me.Button2.PerformClick()
+        If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
     Private Sub NumericUpDown1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nudW.MouseDown
-        If Me.chkRealTime.CheckState = 1 Then Me.Button2.PerformClick()
+        If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
     Private Sub NumericUpDown2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nudH.MouseDown
-        If Me.chkRealTime.CheckState = 1 Then Me.Button2.PerformClick()
+        If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
 

@@ -4,8 +4,8 @@ Public Class frmSendToReachEd
     Private Sub frmSendToReachEd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Size.ToString gives the framework format, so a 256x128 crop at 96 dpi shows "{Width=256,
         ' Height=128}" and "96 x 96".
-        lblTexInfo.Text = "Texture Info:" & Chr(13) & Chr(10) & _
-                                    "Dimensions: " & MainModule.bmpCropBitmap.Size.ToString & Chr(13) & Chr(10) & _
+        lblTexInfo.Text = "Texture Info:" & vbCrLf & _
+                                    "Dimensions: " & MainModule.bmpCropBitmap.Size.ToString & vbCrLf & _
                                     "Resolution : " & MainModule.bmpCropBitmap.HorizontalResolution & " x " & _
                                     MainModule.bmpCropBitmap.VerticalResolution
 
@@ -83,7 +83,7 @@ Public Class frmSendToReachEd
                 MsgBox("ReachEd hasn't sent a data transfer request!", MsgBoxStyle.Exclamation, "Connection Failed!")
             End If
         Else
-            MsgBox("Unable to complete data transfer, CalsaVel has lost connection to ReachEd!" & Chr(13) & Chr(10) & "ReachEd is either not running or responding!", MsgBoxStyle.Exclamation, "Cannot Establish Communication With ReachEd")
+            MsgBox("Unable to complete data transfer, CalsaVel has lost connection to ReachEd!" & vbCrLf & "ReachEd is either not running or responding!", MsgBoxStyle.Exclamation, "Cannot Establish Communication With ReachEd")
             ' The send button is hidden since ReachEd cannot be reached.
             frmMain.rbtSend.Hide()
         End If
