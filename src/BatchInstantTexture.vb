@@ -173,43 +173,43 @@ Public Class BatchInstantTexture
     Public Function GenerateTexturePattern(ByVal bmpSource As Bitmap, ByVal intStepB As Integer, ByVal intFeatherB As Integer) As Bitmap
 
         Dim bmpCrop(3) As Bitmap
-        Dim x(3) As Integer
+        Dim intStrip(3) As Integer
 
-        ' Integer division by zero throws when intStepB or intFeatherB is 0. If x(1) comes out 0,
-        ' CropPattern is asked for a zero-width bitmap. Example: width 400, step 4, feather 2
-        ' gives x(0)=100 and x(1)=50.
-        x(0) = bmpSource.Width \ intStepB
-        x(1) = x(0) \ intFeatherB
+        ' Integer division by zero throws when intStepB or intFeatherB is 0. If intStrip(1) comes
+        ' out 0, CropPattern is asked for a zero-width bitmap. Example: width 400, step 4, feather
+        ' 2 gives intStrip(0)=100 and intStrip(1)=50.
+        intStrip(0) = bmpSource.Width \ intStepB
+        intStrip(1) = intStrip(0) \ intFeatherB
 
         ' With the numbers above, columns 100-149 become the rising strip placed at columns
         ' 350-399. Columns 150-199 become the falling strip placed at columns 0-49.
-        bmpCrop(0) = CropPattern(x(0), 0, x(1), bmpSource.Height, bmpSource)
-        bmpCrop(1) = CropPattern((x(0) + x(1)), 0, x(1), bmpSource.Height, bmpSource)
+        bmpCrop(0) = CropPattern(intStrip(0), 0, intStrip(1), bmpSource.Height, bmpSource)
+        bmpCrop(1) = CropPattern((intStrip(0) + intStrip(1)), 0, intStrip(1), bmpSource.Height, bmpSource)
 
         bmpCrop(0) = GenerateAlphaGradient(0, bmpCrop(0))
         bmpCrop(1) = GenerateAlphaGradient(1, bmpCrop(1))
 
-        Dim ptrPoint As New Point(0 + 0, 0)
+        Dim ptrPoint As New Point(0, 0)
         bmpSource = DrawSlices(bmpSource, bmpCrop(1), ptrPoint)
 
-        ptrPoint = New Point(bmpSource.Width + 0 - x(1), 0)
+        ptrPoint = New Point(bmpSource.Width - intStrip(1), 0)
         bmpSource = DrawSlices(bmpSource, bmpCrop(0), ptrPoint)
 
         ' The vertical pass runs after the horizontal one, so its strips are cut from the already
         ' blended image.
-        x(2) = bmpSource.Height \ intStepB
-        x(3) = x(2) \ intFeatherB
+        intStrip(2) = bmpSource.Height \ intStepB
+        intStrip(3) = intStrip(2) \ intFeatherB
 
-        bmpCrop(2) = CropPattern(0, x(2), bmpSource.Width, x(3), bmpSource)
-        bmpCrop(3) = CropPattern(0, (x(2) + x(3)), bmpSource.Width, x(3), bmpSource)
+        bmpCrop(2) = CropPattern(0, intStrip(2), bmpSource.Width, intStrip(3), bmpSource)
+        bmpCrop(3) = CropPattern(0, (intStrip(2) + intStrip(3)), bmpSource.Width, intStrip(3), bmpSource)
 
         bmpCrop(2) = GenerateAlphaGradient(3, bmpCrop(2))
         bmpCrop(3) = GenerateAlphaGradient(2, bmpCrop(3))
 
-        ptrPoint = New Point(0 + 0, bmpSource.Height + 0 - x(3))
+        ptrPoint = New Point(0, bmpSource.Height - intStrip(3))
         bmpSource = DrawSlices(bmpSource, bmpCrop(2), ptrPoint)
 
-        ptrPoint = New Point(0 + 0, 0 + 0)
+        ptrPoint = New Point(0, 0)
         bmpSource = DrawSlices(bmpSource, bmpCrop(3), ptrPoint)
 
         Return bmpSource

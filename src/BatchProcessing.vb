@@ -29,7 +29,6 @@ Public Class BatchProcessing
 
     Public Sub StartThread()
 
-        Dim booDrumRoll As Boolean = True
         ' One BumpMap, set up from strBatchArgs(12), is reused for every file in the batch.
         Dim BumpConversion As Utilities.Media.Image.BumpMap = New Utilities.Media.Image.BumpMap(strBatchArgs(12))
         Dim NormalConversion As Utilities.Media.Image.NormalMap = New Utilities.Media.Image.NormalMap
@@ -191,42 +190,42 @@ Public Class BatchProcessing
                         Case 0
                             bmpConvertedBitmap = NormalConversion.Create(bmpConvertedBitmap, strBatchArgs(11), strBatchArgs(12), strBatchArgs(13))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, True, bmpConvertedBitmap)
 
                         Case 30
                             bmpConvertedBitmap = NormalConversion.Create(bmpConvertedBitmap, strBatchArgs(11), strBatchArgs(12), strBatchArgs(13))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, True, bmpConvertedBitmap)
 
                         Case 1
                             bmpConvertedBitmap = BumpConversion.Create(bmpConvertedBitmap, strBatchArgs(11))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, Not booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, False, bmpConvertedBitmap)
                         Case 31
                             bmpConvertedBitmap = BumpConversion.Create(bmpConvertedBitmap, strBatchArgs(11))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, Not booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, False, bmpConvertedBitmap)
 
                         Case 2
                             bmpConvertedBitmap = NormalConversion.Create(bmpConvertedBitmap, strBatchArgs(11), strBatchArgs(12), strBatchArgs(13))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, True, bmpConvertedBitmap)
 
                             ' The normal map replaced the working copy, so the working copy is
                             ' restored from the backup first.
                             bmpConvertedBitmap = CType(bmpBackupBuffer.Clone, Bitmap)
                             bmpConvertedBitmap = BumpConversion.Create(bmpConvertedBitmap, strBatchArgs(11))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, Not booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, False, bmpConvertedBitmap)
                         Case 32
                             bmpConvertedBitmap = NormalConversion.Create(bmpConvertedBitmap, strBatchArgs(11), strBatchArgs(12), strBatchArgs(13))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, True, bmpConvertedBitmap)
 
                             bmpConvertedBitmap = CType(bmpBackupBuffer.Clone, Bitmap)
                             bmpConvertedBitmap = BumpConversion.Create(bmpConvertedBitmap, strBatchArgs(11))
                             bmpConvertedBitmap = CType(GenerateTexture(bmpConvertedBitmap).Clone, Bitmap)
-                            SaveOutput(i, Not booDrumRoll, bmpConvertedBitmap)
+                            SaveOutput(i, False, bmpConvertedBitmap)
 
                     End Select
                 End If
@@ -257,7 +256,7 @@ Public Class BatchProcessing
 
                     strLog = strLog & vbNewLine & "> Image Processing Ended Successfully At: " & Now() & vbNewLine & "--------------------------------------------------" & vbNewLine
 
-                ElseIf booError = booDrumRoll = True Then
+                ElseIf booError = True Then
 
                     strLog = strLog & vbNewLine & "> Image Processing Ended with Errors At: " & Now() & vbNewLine & "--------------------------------------------------" & vbNewLine
 
@@ -284,19 +283,19 @@ Public Class BatchProcessing
                 ' modes come from the untiled image.
                 If strBatchArgs(10) < 30 Then
                     strLog = strLog & vbNewLine & "> Image Processing Started At: " & Now()
-                    bmpInput = IT(CType(bmpInput.Clone, Bitmap))
+                    bmpInput = InstantTexture(CType(bmpInput.Clone, Bitmap))
                 End If
 
             Case 1
                 If strBatchArgs(10) < 30 Then
                     strLog = strLog & vbNewLine & "> Image Processing Started At: " & Now()
-                    bmpInput = IT2(CType(bmpInput.Clone, Bitmap))
+                    bmpInput = InstantTexture2x2(CType(bmpInput.Clone, Bitmap))
                 End If
 
             Case 2
                 If strBatchArgs(10) < 30 Then
                     strLog = strLog & vbNewLine & "> Image Processing Started At: " & Now()
-                    bmpInput = ID(CType(bmpInput.Clone, Bitmap))
+                    bmpInput = InstantDiagonal(CType(bmpInput.Clone, Bitmap))
                 End If
         End Select
 
@@ -327,7 +326,7 @@ Public Class BatchProcessing
     End Sub
 
 
-    Private Function IT(ByVal bmpBitmap As System.Drawing.Bitmap) As Bitmap
+    Private Function InstantTexture(ByVal bmpBitmap As System.Drawing.Bitmap) As Bitmap
 
         If strBatchArgs(4) > 0 Then
 
@@ -350,7 +349,7 @@ Public Class BatchProcessing
         Return bmpBitmap
 
     End Function
-    Private Function IT2(ByVal bmpBitmap As System.Drawing.Bitmap) As Bitmap
+    Private Function InstantTexture2x2(ByVal bmpBitmap As System.Drawing.Bitmap) As Bitmap
         If strBatchArgs(4) > 0 Then
 
             Dim i As Integer
@@ -372,7 +371,7 @@ Public Class BatchProcessing
 
         Return bmpBitmap
     End Function
-    Private Function ID(ByVal bmpBitmap As System.Drawing.Bitmap) As Bitmap
+    Private Function InstantDiagonal(ByVal bmpBitmap As System.Drawing.Bitmap) As Bitmap
 
         ' Any value of strBatchArgs(1) or strBatchArgs(5) outside 0 or 1 returns the bitmap
         ' unchanged.

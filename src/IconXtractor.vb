@@ -52,7 +52,7 @@ Public Class IconXtractor
     Public Shared Function GetIcon(ByVal Path As String, Optional ByVal Ico As IconType = IconType.SmallIcon) As Icon
         Dim ico1 As New SHFILEINFO(True)
         ' Passed as cbFileInfo so the native call knows how many bytes of ico1 it may fill.
-        Dim BiggerIcon As Integer = Marshal.SizeOf(ico1)
+        Dim intInfoSize As Integer = Marshal.SizeOf(ico1)
         ' UseFileAttributes lets the shell choose the icon from the extension, so Path need
         ' not name an existing file.
         Dim flags As SHGFI = SHGFI.Icon Or SHGFI.UseFileAttributes
@@ -65,15 +65,15 @@ Public Class IconXtractor
         End If
         ' shell32 is Windows' own: where it can't be loaded, the framework gives the file's icon.
         Try
-            SHGetFileInfo(Path, 256, ico1, BiggerIcon, flags)
+            SHGetFileInfo(Path, 256, ico1, intInfoSize, flags)
         Catch ex As TypeLoadException
             Return Icon.ExtractAssociatedIcon(Path)
         End Try
         ' If no icon is found, hIcon keeps the IntPtr.Zero set by the constructor. The returned
         ' icon is a copy that owns its handle; the shell's handle is destroyed here.
-        Dim Bitty = CType(Icon.FromHandle(ico1.hIcon).Clone, Icon)
+        Dim icoCopy = CType(Icon.FromHandle(ico1.hIcon).Clone, Icon)
         DestroyIcon(ico1.hIcon)
-        Return Bitty
+        Return icoCopy
     End Function
     Public Enum IconType As Integer
         ''' <summary>

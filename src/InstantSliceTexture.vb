@@ -38,7 +38,7 @@ Public Class InstantSliceTexture
     Private Function GenerateAlphaGradient(ByVal intDirection As Integer, ByVal bmpSource As Bitmap) As Bitmap
         Dim bmpTmp As Bitmap
         Dim bmpClone As Bitmap
-        Dim ptrGetPoint As Color
+        Dim clrPixel As Color
         bmpClone = CType(bmpSource.Clone, Bitmap)
         bmpTmp = New Bitmap(bmpClone.Width, bmpClone.Height)
         Dim g As Graphics = Graphics.FromImage(bmpTmp)
@@ -53,10 +53,10 @@ Public Class InstantSliceTexture
                         ' copy.
                         intTMP = (255 * X) \ bmpClone.Width
                         For Y As Integer = 0 To bmpClone.Height - 1
-                            ptrGetPoint = bmpClone.GetPixel(X, Y)
+                            clrPixel = bmpClone.GetPixel(X, Y)
                             ' The pixel's own alpha is replaced, not scaled.
-                            ptrGetPoint = Color.FromArgb(intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
-                            bmpClone.SetPixel(X, Y, ptrGetPoint)
+                            clrPixel = Color.FromArgb(intTMP, clrPixel.R, clrPixel.G, clrPixel.B)
+                            bmpClone.SetPixel(X, Y, clrPixel)
                         Next
                     Next
 
@@ -64,9 +64,9 @@ Public Class InstantSliceTexture
                     For X As Integer = 0 To bmpClone.Width - 1
                         intTMP = (255 * X) \ bmpClone.Width
                         For Y As Integer = 0 To bmpClone.Height - 1
-                            ptrGetPoint = bmpClone.GetPixel(X, Y)
-                            ptrGetPoint = Color.FromArgb(255 - intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
-                            bmpClone.SetPixel(X, Y, ptrGetPoint)
+                            clrPixel = bmpClone.GetPixel(X, Y)
+                            clrPixel = Color.FromArgb(255 - intTMP, clrPixel.R, clrPixel.G, clrPixel.B)
+                            bmpClone.SetPixel(X, Y, clrPixel)
                         Next
                     Next
 
@@ -74,9 +74,9 @@ Public Class InstantSliceTexture
                     For Y As Integer = 0 To bmpClone.Height - 1
                         intTMP = (255 * Y) \ bmpClone.Height
                         For X As Integer = 0 To bmpClone.Width - 1
-                            ptrGetPoint = bmpClone.GetPixel(X, Y)
-                            ptrGetPoint = Color.FromArgb(255 - intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
-                            bmpClone.SetPixel(X, Y, ptrGetPoint)
+                            clrPixel = bmpClone.GetPixel(X, Y)
+                            clrPixel = Color.FromArgb(255 - intTMP, clrPixel.R, clrPixel.G, clrPixel.B)
+                            bmpClone.SetPixel(X, Y, clrPixel)
                         Next
                     Next
 
@@ -84,9 +84,9 @@ Public Class InstantSliceTexture
                     For Y As Integer = 0 To bmpClone.Height - 1
                         intTMP = (255 * Y) \ bmpClone.Height
                         For X As Integer = 0 To bmpClone.Width - 1
-                            ptrGetPoint = bmpClone.GetPixel(X, Y)
-                            ptrGetPoint = Color.FromArgb(intTMP, ptrGetPoint.R, ptrGetPoint.G, ptrGetPoint.B)
-                            bmpClone.SetPixel(X, Y, ptrGetPoint)
+                            clrPixel = bmpClone.GetPixel(X, Y)
+                            clrPixel = Color.FromArgb(intTMP, clrPixel.R, clrPixel.G, clrPixel.B)
+                            bmpClone.SetPixel(X, Y, clrPixel)
                         Next
                     Next
 
@@ -189,15 +189,15 @@ Public Class InstantSliceTexture
     End Function
 
     Public Function GenerateTexturePattern(ByVal bmpSource As Bitmap) As Bitmap
-        Dim CropW1(3) As Integer
+        Dim intStrip(3) As Integer
         ' This local array hides the field of the same name, so the field is not touched here.
         Dim bmpTMP(3) As Bitmap
         ' A zero intFeather or intStep throws here. A strip width of zero makes CropPattern fail
         ' on an empty bitmap.
-        CropW1(0) = bmpSource.Width \ intFeather
-        CropW1(1) = CropW1(0) \ intStep
-        bmpTMP(0) = CropPattern(CropW1(0), 0, (CropW1(1)), bmpSource.Height, bmpSource)
-        bmpTMP(1) = CropPattern(CropW1(0) + CropW1(1), 0, CropW1(1), bmpSource.Height, bmpSource)
+        intStrip(0) = bmpSource.Width \ intFeather
+        intStrip(1) = intStrip(0) \ intStep
+        bmpTMP(0) = CropPattern(intStrip(0), 0, (intStrip(1)), bmpSource.Height, bmpSource)
+        bmpTMP(1) = CropPattern(intStrip(0) + intStrip(1), 0, intStrip(1), bmpSource.Height, bmpSource)
         bmpTMP(0) = GenerateAlphaGradient(0, bmpTMP(0))
         bmpTMP(1) = GenerateAlphaGradient(1, bmpTMP(1))
         Dim ptr As Point
@@ -210,30 +210,30 @@ Public Class InstantSliceTexture
                 ' edge and the first at the right edge makes them continue each other across the
                 ' tile boundary. Example with width 400, intFeather 4 and intStep 2: the strips
                 ' cover x 100 to 149 and 150 to 199, and they land at x 350 and x 0.
-                ptr = New Point(bmpSource.Width + 0 - CropW1(1), 0)
+                ptr = New Point(bmpSource.Width - intStrip(1), 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(0), ptr)
             Case "Horizontal"
                 ptr = New Point(0, 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(1), ptr)
-                ptr = New Point(bmpSource.Width + 0 - CropW1(1), 0)
+                ptr = New Point(bmpSource.Width - intStrip(1), 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(0), ptr)
         End Select
         ' These strips are cropped after the horizontal retouch, so they already hold the
         ' retouched left and right edges.
-        CropW1(2) = bmpSource.Height \ intFeather
-        CropW1(3) = CropW1(2) \ intStep
-        bmpTMP(2) = CropPattern(0, CropW1(2), bmpSource.Width, CropW1(3), bmpSource)
-        bmpTMP(3) = CropPattern(0, CropW1(2) + CropW1(3), bmpSource.Width, CropW1(3), bmpSource)
+        intStrip(2) = bmpSource.Height \ intFeather
+        intStrip(3) = intStrip(2) \ intStep
+        bmpTMP(2) = CropPattern(0, intStrip(2), bmpSource.Width, intStrip(3), bmpSource)
+        bmpTMP(3) = CropPattern(0, intStrip(2) + intStrip(3), bmpSource.Width, intStrip(3), bmpSource)
         bmpTMP(2) = GenerateAlphaGradient(3, bmpTMP(2))
         bmpTMP(3) = GenerateAlphaGradient(2, bmpTMP(3))
         Select Case frmMain.cobSeamRetouch.Text
             Case "Both"
-                ptr = New Point(0, bmpSource.Height + 0 - CropW1(3))
+                ptr = New Point(0, bmpSource.Height - intStrip(3))
                 bmpSource = DrawSlices(bmpSource, bmpTMP(2), ptr)
                 ptr = New Point(0, 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(3), ptr)
             Case "Vertical"
-                ptr = New Point(0, bmpSource.Height + 0 - CropW1(3))
+                ptr = New Point(0, bmpSource.Height - intStrip(3))
                 bmpSource = DrawSlices(bmpSource, bmpTMP(2), ptr)
                 ptr = New Point(0, 0)
                 bmpSource = DrawSlices(bmpSource, bmpTMP(3), ptr)
@@ -302,14 +302,14 @@ Public Class InstantSliceTexture
 #End Region
 
     Public Function GetCurrentPixel(ByVal bmpSource As Bitmap, ByVal ptrloc As Point) As Color
-        Dim ptr As Color
+        Dim clrPixel As Color
         Try
-            ptr = bmpSource.GetPixel(ptrloc.X, ptrloc.Y)
+            clrPixel = bmpSource.GetPixel(ptrloc.X, ptrloc.Y)
         Catch ex As Exception
 
         End Try
         ' Outside the bitmap this returns Color.Empty, with all channels zero.
-        Return ptr
+        Return clrPixel
     End Function
 
 #End Region

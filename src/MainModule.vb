@@ -186,9 +186,7 @@ Module MainModule
 
     Public Sub ReloadLast()
         Dim LdFile As UserInteract
-        Dim booIsReload As Boolean = True
-        ' booIsReload is True, so this only tests that an image has been loaded.
-        If booIsImageLoaded = booIsReload Then
+        If booIsImageLoaded = True Then
             ' An unsaved pattern is offered for saving first. Cancel returns without reloading,
             ' and Yes saves with Bmp24Save before reloading.
             Select Case booIsPatternSaved
@@ -240,8 +238,6 @@ Module MainModule
     ''' </summary>
     Public Sub ApplyTexture(ByVal intWidth As Integer, ByVal intHeight As Integer, ByVal objDevice As Object, Optional ByVal booImageOrientation As Boolean = False)
 
-        Dim booNotRotate As Boolean = False
-        Dim booRotate As Boolean = True
         Dim szeNewPattern As New Size(intWidth, intHeight)
 
         Try
@@ -252,10 +248,10 @@ Module MainModule
             ' them, so 300x200 becomes 200x300.
             Select Case booImageOrientation
 
-                Case booNotRotate
+                Case False
                     objDevice.Size = szeNewPattern
                     objDevice.Image = ApplyTextureBrush(bmpCropBitmap, szeNewPattern)
-                Case booRotate
+                Case True
                     szeNewPattern = New Size(intHeight, intWidth)
                     objDevice.Size = szeNewPattern
                     objDevice.Image = ApplyTextureBrush(bmpCropBitmap, szeNewPattern)

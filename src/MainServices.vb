@@ -320,7 +320,6 @@ Public Class MainServices
             frmMain.lblHybrid.BorderStyle = BorderStyle.FixedSingle
             frmMain.lblHybrid.BackColor = Color.Transparent
             frmMain.lblHybrid.ForeColor = Color.Black
-            Dim objHybrid As New UserInteract
             Call TurnHybridOff()
 
             frmControlBox.lblHybrid.BorderStyle = BorderStyle.FixedSingle

@@ -48,33 +48,33 @@ Partial Public Class UserInteract
 
 #End Region
 
-    Public Function RemoveForbidden(ByVal txtFileName As String) As String
+    Public Function RemoveForbidden(ByVal strFileName As String) As String
         Dim i As Integer
-        Dim strLength As Integer
+        Dim intLength As Integer
 
-        strLength = txtFileName.Length
-        For i = 0 To strLength
-            txtFileName = Replace(txtFileName, "?", "")
-            txtFileName = Replace(txtFileName, ".", "")
-            txtFileName = Replace(txtFileName, ";", "")
-            txtFileName = Replace(txtFileName, "/", "")
-            txtFileName = Replace(txtFileName, "\", "")
-            txtFileName = Replace(txtFileName, "|", "")
-            txtFileName = Replace(txtFileName, "*", "")
-            txtFileName = Replace(txtFileName, ":", "")
-            txtFileName = Replace(txtFileName, ".", "")
-            txtFileName = Replace(txtFileName, ">", "")
-            txtFileName = Replace(txtFileName, "<", "")
-            txtFileName = Replace(txtFileName, """", "")
-            txtFileName = Replace(txtFileName, " ", "")
-            txtFileName = Replace(txtFileName, ",", "")
-            txtFileName = Replace(txtFileName, vbNullChar, "")
+        intLength = strFileName.Length
+        For i = 0 To intLength
+            strFileName = Replace(strFileName, "?", "")
+            strFileName = Replace(strFileName, ".", "")
+            strFileName = Replace(strFileName, ";", "")
+            strFileName = Replace(strFileName, "/", "")
+            strFileName = Replace(strFileName, "\", "")
+            strFileName = Replace(strFileName, "|", "")
+            strFileName = Replace(strFileName, "*", "")
+            strFileName = Replace(strFileName, ":", "")
+            strFileName = Replace(strFileName, ".", "")
+            strFileName = Replace(strFileName, ">", "")
+            strFileName = Replace(strFileName, "<", "")
+            strFileName = Replace(strFileName, """", "")
+            strFileName = Replace(strFileName, " ", "")
+            strFileName = Replace(strFileName, ",", "")
+            strFileName = Replace(strFileName, vbNullChar, "")
         Next
 
         ''Replace gives Nothing for an empty string, and Mono raises TextChanged again when an empty
         ''TextBox's Text is set to Nothing: the callers' TextChanged handlers would call this without end
-        If txtFileName Is Nothing Then txtFileName = ""
-        Return txtFileName
+        If strFileName Is Nothing Then strFileName = ""
+        Return strFileName
     End Function
 
 
@@ -905,13 +905,13 @@ Partial Public Class UserInteract
 
     Public Sub MagnifyImage(ByVal e As MouseEventArgs)
         Try
-            Dim intPixelSample As New Rectangle(e.X - 25, e.Y - 25, 50, 50)
+            Dim rctPixelSample As New Rectangle(e.X - 25, e.Y - 25, 50, 50)
             Dim bmpBitmap As New Bitmap(frmMain.imgMain.Image, frmMain.imgMain.Image.Width, frmMain.imgMain.Image.Height)
             Dim bmpNewBitmap As New Bitmap(50, 50)
             Dim grcGraphic As Graphics = Graphics.FromImage(bmpNewBitmap)
 
             grcGraphic.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
-            grcGraphic.DrawImage(bmpBitmap, 4, 4, intPixelSample, GraphicsUnit.Pixel)
+            grcGraphic.DrawImage(bmpBitmap, 4, 4, rctPixelSample, GraphicsUnit.Pixel)
             grcGraphic.Dispose()
             bmpBitmap.Dispose()
 
@@ -1190,9 +1190,9 @@ Partial Public Class UserInteract
             Else
                 Try
 
-                    Dim intFileSize As Double = GetFileSize(ofdLoad.FileName) / 1000000
+                    Dim dblFileSize As Double = GetFileSize(ofdLoad.FileName) / 1000000
 
-                    If intFileSize > 3 Then
+                    If dblFileSize > 3 Then
 
                         Select Case MsgBox("Warning!" & vbNewLine & _
                                            "You're about to load file bigger than 3mb, this can make 'CalsaVel' stop working!" & vbNewLine & _
@@ -1708,39 +1708,39 @@ Partial Public Class UserInteract
     Private Sub Drag_N_DropImgLoad(ByVal e As System.Windows.Forms.DragEventArgs)
         Try
 
-            Dim txtFileDrop As String = CType(e.Data.GetData( _
+            Dim strFileDrop As String = CType(e.Data.GetData( _
                      DataFormats.FileDrop), System.Array).GetValue(0).ToString()
 
-            If Path.GetExtension(txtFileDrop).ToLower = ".slc" Then
+            If Path.GetExtension(strFileDrop).ToLower = ".slc" Then
 
                 ResetVal()
 
-                BinSerW.Deserialize(txtFileDrop, ArrX)
+                BinSerW.Deserialize(strFileDrop, ArrX)
                 frmAcc.ShowDialog()
 
-            ElseIf Path.GetExtension(txtFileDrop).ToLower = ".tga" Then
+            ElseIf Path.GetExtension(strFileDrop).ToLower = ".tga" Then
 
                 ResetVal()
 
-                LoadTGA(txtFileDrop)
+                LoadTGA(strFileDrop)
 
                 MainServ.AfterLoad()
                 ResetUndoStorage()
 
                 booIsSomethingLoaded = True
-                strLastLoad = txtFileDrop
+                strLastLoad = strFileDrop
 
                 frmMain.mnuRtm.Text = "Real Time Texture Generating\Off"
-                frmMain.Text = "CalsaVel  " & txtFileDrop
+                frmMain.Text = "CalsaVel  " & strFileDrop
 
                 booIsImageLoaded = True
 
             Else
                 Try
 
-                    Dim intFileSize As Double = GetFileSize(txtFileDrop) / 1000000
+                    Dim dblFileSize As Double = GetFileSize(strFileDrop) / 1000000
 
-                    If intFileSize > 3 Then
+                    If dblFileSize > 3 Then
                         Select Case MsgBox("Warning!" & vbNewLine & _
                                         "You're about to load file bigger than 3mb, this can make 'CalsaVel' stop working!" & vbNewLine & _
                                         "Are you sure you want to continue?", MsgBoxStyle.YesNo, "File Size Warning")
@@ -1748,15 +1748,15 @@ Partial Public Class UserInteract
                             Case MsgBoxResult.Yes
                                 ResetVal()
 
-                                frmMain.imgMain.Image = ImageStremRead(txtFileDrop, frmMain.imgMain.Image)
-                                bmpResizeX = ImageStremRead(txtFileDrop, bmpResizeX)
+                                frmMain.imgMain.Image = ImageStremRead(strFileDrop, frmMain.imgMain.Image)
+                                bmpResizeX = ImageStremRead(strFileDrop, bmpResizeX)
 
                                 MainServ.AfterLoad()
                                 ResetUndoStorage()
 
-                                strLastLoad = txtFileDrop
+                                strLastLoad = strFileDrop
 
-                                frmMain.Text = "CalsaVel  " & txtFileDrop
+                                frmMain.Text = "CalsaVel  " & strFileDrop
 
                                 booIsImageLoaded = True
 
@@ -1766,15 +1766,15 @@ Partial Public Class UserInteract
                     Else
                         ResetVal()
 
-                        frmMain.imgMain.Image = ImageStremRead(txtFileDrop, frmMain.imgMain.Image)
-                        bmpResizeX = ImageStremRead(txtFileDrop, bmpResizeX)
+                        frmMain.imgMain.Image = ImageStremRead(strFileDrop, frmMain.imgMain.Image)
+                        bmpResizeX = ImageStremRead(strFileDrop, bmpResizeX)
 
                         MainServ.AfterLoad()
                         ResetUndoStorage()
 
-                        strLastLoad = txtFileDrop
+                        strLastLoad = strFileDrop
 
-                        frmMain.Text = "CalsaVel  " & txtFileDrop
+                        frmMain.Text = "CalsaVel  " & strFileDrop
 
                         booIsImageLoaded = True
                     End If
@@ -1799,24 +1799,24 @@ Partial Public Class UserInteract
     End Sub
 
     Public Sub DragDropTestLoad(ByVal e As System.Windows.Forms.DragEventArgs)
-        Dim txtFileDrop As String = CType(e.Data.GetData( _
+        Dim strFileDrop As String = CType(e.Data.GetData( _
             DataFormats.FileDrop), System.Array).GetValue(0).ToString()
 
         Try
-            If Path.GetExtension(txtFileDrop).ToLower = ".slc" Then
+            If Path.GetExtension(strFileDrop).ToLower = ".slc" Then
 
                 MsgBox("Unable to perform tile-test on 'Slice' protected files!", MsgBoxStyle.Exclamation, _
                        "Access Denied")
 
-            ElseIf Path.GetExtension(txtFileDrop).ToLower = ".tga" Then
-                frmMain.imgPreview.BackgroundImage = FR.TargaImage.LoadTargaImage(txtFileDrop)
+            ElseIf Path.GetExtension(strFileDrop).ToLower = ".tga" Then
+                frmMain.imgPreview.BackgroundImage = FR.TargaImage.LoadTargaImage(strFileDrop)
                 bmpCropBitmap = frmMain.imgPreview.BackgroundImage
 
                 If frmMain.tbbShowHide.BackColor <> Color.Gold Then
                     frmMain.tbbShowHide.PerformClick()
                 End If
             Else
-                frmMain.imgPreview.BackgroundImage = ImageStremRead(txtFileDrop, frmMain.imgPreview.BackgroundImage)
+                frmMain.imgPreview.BackgroundImage = ImageStremRead(strFileDrop, frmMain.imgPreview.BackgroundImage)
                 bmpCropBitmap = frmMain.imgPreview.BackgroundImage
 
                 If frmMain.tbbShowHide.BackColor <> Color.Gold Then

@@ -24,8 +24,8 @@ Partial Public Class frmBatchConfig
     Private Sub chkUserepeat_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkUserepeat.CheckedChanged
         'if check box is checked enable input for using repeat
         If Me.chkUserepeat.CheckState = CheckState.Checked Then
-            ' Turning repeat on starts it at 1; turning it off stores 0, which IT and IT2 treat as
-            ' no extra passes.
+            ' Turning repeat on starts it at 1; turning it off stores 0, which InstantTexture and
+            ' InstantTexture2x2 treat as no extra passes.
             Me.nudRepeat.Enabled = True
             Me.nudRepeat.Value = 1
         Else
@@ -122,7 +122,7 @@ Partial Public Class frmBatchConfig
     End Sub
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
-        Dim strTmp As Integer
+        Dim intFile As Integer
         Dim strBatchInfoText(13) As String
         ' With no folder chosen, the dialog can open the folder browser and then re-run Start; if
         ' the browser is cancelled, the question is asked again until the user answers No.
@@ -289,8 +289,8 @@ Partial Public Class frmBatchConfig
                     ' to 3); the last slot is left Nothing and only slots 0 to Count - 1 hold
                     ' paths.
                     ReDim strBatchFileCollection(Me.lstFileList.Items.Count)
-                    For strTmp = 0 To Me.lstFileList.Items.Count - 1 Step 1
-                        strBatchFileCollection(strTmp) = CStr(Me.lstFileList.Items(strTmp))
+                    For intFile = 0 To Me.lstFileList.Items.Count - 1 Step 1
+                        strBatchFileCollection(intFile) = CStr(Me.lstFileList.Items(intFile))
                     Next
                     ' The info window is opened owned by frmMain before this form is disposed.
                     frmBatchInfo.Show(frmMain)
@@ -453,14 +453,14 @@ Partial Public Class frmBatchConfig
     End Sub
 
     Private Sub TexturePreview()
-        Dim imgextest As String
+        Dim strExt As String
         Try
             ' With no selection this path throws and lands in the Catch; any other failure, such
             ' as an unreadable image, shows the same message.
-            imgextest = Path.GetExtension(CStr(Me.lstFileList.SelectedItem))
-            imgextest = imgextest.ToLower()
+            strExt = Path.GetExtension(CStr(Me.lstFileList.SelectedItem))
+            strExt = strExt.ToLower()
             ' GDI+ cannot decode TGA, so those files go through the Targa loader.
-            If imgextest = ".tga" Then
+            If strExt = ".tga" Then
                 bmpBatchBuffer = FR.TargaImage.LoadTargaImage(CStr(Me.lstFileList.SelectedItem))
             Else
                 bmpBatchBuffer = UsrInteract.ImageStremRead(CStr(Me.lstFileList.SelectedItem), bmpBatchBuffer)
@@ -474,11 +474,11 @@ Partial Public Class frmBatchConfig
 
             Select Case strBatchArgs(0)
                 Case "0" 'Instant Texture
-                    bmpBatchBuffer = IT(bmpBatchBuffer.Clone)
+                    bmpBatchBuffer = InstantTexture(bmpBatchBuffer.Clone)
                 Case "1" 'Instant Texture with 2x2
-                    bmpBatchBuffer = IT2(bmpBatchBuffer.Clone)
+                    bmpBatchBuffer = InstantTexture2x2(bmpBatchBuffer.Clone)
                 Case "2" 'Instant Diagonal
-                    bmpBatchBuffer = ID(bmpBatchBuffer.Clone)
+                    bmpBatchBuffer = InstantDiagonal(bmpBatchBuffer.Clone)
             End Select
 
             ' The result replaces the main window's preview, and the source group is hidden so the
@@ -493,7 +493,7 @@ Partial Public Class frmBatchConfig
         End Try
     End Sub
 
-    Private Function IT(ByVal bmpBitmap As Bitmap) As Bitmap
+    Private Function InstantTexture(ByVal bmpBitmap As Bitmap) As Bitmap
         Dim intTmp1 As Integer
 
         ' A repeat count n above 0 runs n + 1 passes because the loop includes both ends; repeat 2
@@ -508,7 +508,7 @@ Partial Public Class frmBatchConfig
         Return bmpBitmap
     End Function
 
-    Private Function IT2(ByVal bmpBitmap As Bitmap) As Bitmap
+    Private Function InstantTexture2x2(ByVal bmpBitmap As Bitmap) As Bitmap
         Dim intTmp1 As Integer
         ' With repeat n above 0 there are n + 1 passes before the 2x2 step and one more after it;
         ' with repeat 0 only the pass after the 2x2 step runs.
@@ -526,7 +526,7 @@ Partial Public Class frmBatchConfig
         Return bmpBitmap
     End Function
 
-    Private Function ID(ByVal bmpBitmap As Bitmap) As Bitmap
+    Private Function InstantDiagonal(ByVal bmpBitmap As Bitmap) As Bitmap
         ' Values other than 0 and 1 in slot 1 or 5 return the bitmap unchanged.
         Select Case strBatchArgs(1)
             Case "0"

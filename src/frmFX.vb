@@ -61,10 +61,10 @@ Public Class frmFX
     End Sub
 
     Private Sub tbbSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbbSave.Click
-        Dim A As New MainServices
+        Dim MainServ As New MainServices
         ' intImageMode is set to 0 before AdjustMarkersPos runs.
         intImageMode = 0
-        A.AdjustMarkersPos()
+        MainServ.AdjustMarkersPos()
         frmMain.imgResult.Image = bmpCropBitmap
         ' A Gold back colour on tbb3D is used as its on state, and only then is the main view
         ' refreshed.
@@ -85,9 +85,8 @@ Public Class frmFX
                 intRes += 1
             End If
         End If
-        Dim intReses As Integer = intRes
         ' Answering No skips processing and leaves Save as it was.
-        If intReses > 1 Then
+        If intRes > 1 Then
             Dim res As MsgBoxResult = _
                 MsgBox("Loaded image is too big for processing!" & _
                 vbCrLf & "If you choose to continue the program could crash, are you sure you want to proceed?", _
@@ -105,7 +104,7 @@ Public Class frmFX
                     frmMain.bmpDefault = CType(frmMain.imgMain.Image, System.Drawing.Bitmap)
                 End If
             End If
-        ElseIf intReses <= 1 Then
+        ElseIf intRes <= 1 Then
             Me.Text = "Processing data - this operation could take a while..."
             Me.Refresh()
             ApplyFilter(False)
@@ -381,25 +380,25 @@ Public Class frmFX
                 Case "Turbulence" 'Turbulence
                     FilterName = "Turbulence"
                     Try
-                        Dim A(2) As Single
+                        Dim sngArgs(2) As Single
                         ' Roughness and amount are parsed as Integer and written back, so the
                         ' boxes show the rounded value (for example "2.7" becomes 3). Only
                         ' strength keeps its fraction.
-                        A(0) = CType(txtRough.Text, Integer)
-                        txtRough.Text = CType(A(0), String)
-                        A(1) = CType(txtStrenght.Text, Single)
-                        A(2) = CType(txtAmount.Text, Integer)
-                        txtAmount.Text = CType(A(2), String)
+                        sngArgs(0) = CType(txtRough.Text, Integer)
+                        txtRough.Text = CType(sngArgs(0), String)
+                        sngArgs(1) = CType(txtStrenght.Text, Single)
+                        sngArgs(2) = CType(txtAmount.Text, Integer)
+                        txtAmount.Text = CType(sngArgs(2), String)
                         ' Repaints so the normalised values are visible before the long filter
                         ' call blocks the form.
                         Me.Refresh()
                         Select Case booIsTestMode
                             Case False
                                 frmMain.imgMain.Image.Save(strDefDir & "\TMP\FX.bmp")
-                                frmMain.imgMain.Image = Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(A(0), Integer), A(1), CType(A(2), Integer))
+                                frmMain.imgMain.Image = Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(sngArgs(0), Integer), sngArgs(1), CType(sngArgs(2), Integer))
                             Case True
                                 bmpPreview.Save(strDefDir & "\TMP\FX.bmp")
-                                imgPreview.Image = Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(A(0), Integer), A(1), CType(A(2), Integer))
+                                imgPreview.Image = Image.Turbulence(strDefDir & "\TMP\FX.bmp", CType(sngArgs(0), Integer), sngArgs(1), CType(sngArgs(2), Integer))
                         End Select
                     Catch ex As Exception
                         MsgBox("Invalid arguments for turbolence!", MsgBoxStyle.Exclamation, "FX_LIB Error")

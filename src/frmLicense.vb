@@ -5,7 +5,6 @@ Public Class frmLicense
     End Sub
 
     Private Sub frmLicense_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim booTrue As Boolean = True
         Dim strPIDtext As String
 
         ' Zero is checked first, so the server message replaces the ID in both trial and licensed
@@ -15,7 +14,7 @@ Public Class frmLicense
         ElseIf booIsRegistered = False Then
             ' The suffix shows the state: "-dm" for trial, "-xt" for licensed.
             strPIDtext = lngPID & " -dm"
-        ElseIf booIsRegistered = booTrue Then
+        ElseIf booIsRegistered = True Then
             strPIDtext = lngPID & " -xt"
         End If
 
@@ -25,7 +24,7 @@ Public Class frmLicense
             "  Product ID:  " & strPIDtext
 
 
-        ElseIf booIsRegistered = booTrue Then
+        ElseIf booIsRegistered = True Then
             Me.lblREG.ForeColor = System.Drawing.Color.Green
             ' The name shown is the current My.User account.
             Me.lblREG.Text = "This computer program is licensed to:   " & _

@@ -780,12 +780,12 @@ Partial Class frmMain
         Me.cobSeamRetouch.ToolTipText = "Seam Retouch Region"
         Me.cobSeamRetouch.Visible = False
         '
-        'F53eToolStripMenuItem
+        'FileToolStripMenuItem
         '
-        Me.F53eToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripMenuItem, Me.LoadToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.InsertFromToolStripMenuItem, Me.SendToToolStripMenuItem, Me.SaveSourceImageAsToolStripMenuItem, Me.SearchWebForImagesToolStripMenuItem, Me.BatchProcessingToolStripMenuItem, Me.ProgSettingsToolstrip, Me.ExitToolStripMenuItem})
-        Me.F53eToolStripMenuItem.Name = "F53eToolStripMenuItem"
-        Me.F53eToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
-        Me.F53eToolStripMenuItem.Text = "&File"
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripMenuItem, Me.LoadToolStripMenuItem, Me.SaveAsToolStripMenuItem, Me.InsertFromToolStripMenuItem, Me.SendToToolStripMenuItem, Me.SaveSourceImageAsToolStripMenuItem, Me.SearchWebForImagesToolStripMenuItem, Me.BatchProcessingToolStripMenuItem, Me.ProgSettingsToolstrip, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
+        Me.FileToolStripMenuItem.Text = "&File"
         '
         'NewToolStripMenuItem
         '

@@ -129,7 +129,7 @@ Partial Public Class frmMain
         MainServ.ApplyChanges()
     End Sub
 
-    Private Sub hsbHorizontalMerge_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbW.MouseEnter
+    Private Sub hsbW_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbW.MouseEnter
         Try
             ' Crop size changes through the selection buttons without touching these scrollbars,
             ' so the range is refreshed whenever the pointer arrives. Lowering Maximum below the
@@ -141,7 +141,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub hsbHorizontalMerge_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsbW.Scroll
+    Private Sub hsbW_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsbW.Scroll
         Try
             hsbW.Maximum = intCropWidth
             txtIMW.Text = hsbW.Value
@@ -162,7 +162,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub hsbVerticalMerge_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbH.MouseEnter
+    Private Sub hsbH_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbH.MouseEnter
         Try
             hsbH.Maximum = intCropHeight
 
@@ -171,7 +171,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub hsbVerticalMerge_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsbH.Scroll
+    Private Sub hsbH_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles hsbH.Scroll
         Try
             hsbH.Maximum = intCropHeight
             txtIMH.Text = hsbH.Value
@@ -258,7 +258,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub hsbHorizontalMerge_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbW.ValueChanged
+    Private Sub hsbW_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbW.ValueChanged
         Try
             If mnuRtm.Text = "Real Time Texture Generating\On" Then
                 If lblMerge.BackColor = Color.Orange Then
@@ -274,7 +274,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub hsbVerticalMerge_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbH.ValueChanged
+    Private Sub hsbH_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles hsbH.ValueChanged
         Try
             If mnuRtm.Text = "Real Time Texture Generating\On" Then
                 If lblMerge.BackColor = Color.Orange Then
@@ -418,7 +418,7 @@ Partial Public Class frmMain
         UsrInteract.ResetVal()
     End Sub
 
-    Private Sub NumericUpDown2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudRange.Click
+    Private Sub nudRange_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudRange.Click
         trbZoomInOut.Focus()
     End Sub
 
@@ -426,7 +426,7 @@ Partial Public Class frmMain
         UsrInteract.KeyManipulator(e)
     End Sub
 
-    Private Sub NumericUpDown2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudRange.ValueChanged
+    Private Sub nudRange_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudRange.ValueChanged
         ' intFeather is set before DrawInstant so the redraw uses the new range.
         intFeather = Convert.ToInt32(nudRange.Value)
         MainServ.DrawInstant()
@@ -434,7 +434,7 @@ Partial Public Class frmMain
         lblRange.Text = nudRange.Value
     End Sub
 
-    Private Sub NumericUpDown3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudStep.Click
+    Private Sub nudStep_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudStep.Click
         trbZoomInOut.Focus()
     End Sub
 
@@ -442,7 +442,7 @@ Partial Public Class frmMain
         UsrInteract.KeyManipulator(e)
     End Sub
 
-    Private Sub NumericUpDown3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudStep.ValueChanged
+    Private Sub nudStep_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudStep.ValueChanged
         ' intStep is set before DrawInstant so the redraw uses the new step.
         intStep = Convert.ToInt32(nudStep.Value)
         MainServ.DrawInstant()
@@ -472,7 +472,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtHor.CheckedChanged
+    Private Sub rbtHor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtHor.CheckedChanged
         Try
             If lblInstDiag.BackColor = Color.Orange Then
                 imgResult.Image = bmpCropBitmap
@@ -490,7 +490,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtVert.CheckedChanged
+    Private Sub rbtVert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtVert.CheckedChanged
         Try
             If lblInstDiag.BackColor = Color.Orange Then
                 imgResult.Image = bmpCropBitmap

@@ -123,10 +123,10 @@ Partial Public Class frmMain
                 MsgBox("Unable to complete the requested operation - source image is in 'Bump Map' mode!", MsgBoxStyle.Exclamation, "Bump Map Is On")
         End Select
     End Sub
-    Private Sub WindowsClipboardToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles winclip.Click
+    Private Sub winclip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles winclip.Click
         UsrInteract.PasteWC()
     End Sub
-    Private Sub CalsaVelClipboardToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dwcache.Click
+    Private Sub dwcache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dwcache.Click
         UsrInteract.PasteSC()
     End Sub
     Private Sub CropSelectedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CropSelectedToolStripMenuItem.Click
@@ -141,7 +141,7 @@ Partial Public Class frmMain
     Private Sub BitPortableNetworkGraphicspngToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BitPortableNetworkGraphicspngToolStripMenuItem.Click
         UsrInteract.PngSave()
     End Sub
-    Private Sub LoadCalsaVelProtectedFilesclToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCalsaVelProtectedFilesclToolStrip.Click
+    Private Sub SaveCalsaVelProtectedFilesclToolStrip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveCalsaVelProtectedFilesclToolStrip.Click
         Call SlcSave()
     End Sub
     Private Sub ImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImageToolStripMenuItem.Click
@@ -185,7 +185,7 @@ Partial Public Class frmMain
     Private Sub RedoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedoToolStripMenuItem.Click
         RedoState()
     End Sub
-    Private Sub UndoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgSettingsToolstrip.Click
+    Private Sub ProgSettingsToolstrip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgSettingsToolstrip.Click
         frmSettings.ShowDialog()
     End Sub
     Private Sub CalsaVelClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CalsaVelClipboardToolStripMenuItem.Click
@@ -215,7 +215,7 @@ Partial Public Class frmMain
     Private Sub SaveSourceImageAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSourceImageAsToolStripMenuItem.Click
         UsrInteract.SaveSourceImageAs(DirectCast(imgMain.Image, Bitmap))
     End Sub
-    Private Sub WindowsClipboardToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clipinsert.Click
+    Private Sub clipinsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles clipinsert.Click
         Select Case intImageMode
             Case 0
                 Call UsrInteract.SelHide()
@@ -243,7 +243,7 @@ Partial Public Class frmMain
                 MsgBox("Unable to complete the requested operation - source image is in 'Bump Map' mode!", MsgBoxStyle.Exclamation, "Bump Map Is On")
         End Select
     End Sub
-    Private Sub CalsaVelCacheToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cacheinsert.Click
+    Private Sub cacheinsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cacheinsert.Click
         Select Case intImageMode
             Case 0
                 Call UsrInteract.SelHide()
@@ -386,7 +386,7 @@ Partial Public Class frmMain
             MsgBox("This service is unavailable in trial mode!", MsgBoxStyle.Exclamation, "Slice Update")
         End If
     End Sub
-    Private Sub StripeGeneratorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
+    Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
         UsrInteract.NewImage()
     End Sub
     Private Sub GeneratedPatternHorizontalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GeneratedPatternHorizontalToolStripMenuItem.Click

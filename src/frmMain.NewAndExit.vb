@@ -134,20 +134,19 @@ Partial Public Class frmMain
 #Region "Some Cleanup Suff-BETA-, Call There Is Too - Form1.Designer.vb"
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        Dim Activate As Boolean = True
-
         ' Runs before the save question, so it also happens when the user later cancels the close.
         If btnSwitch.BackColor = Color.Gold Then btnSwitch.PerformClick()
 
-        Dim ty As Boolean = False
-        ' ty decides whether the base Dispose runs below; only the Cancel answer sets it to True.
+        Dim booCancel As Boolean = False
+        ' booCancel decides whether the base Dispose runs below; only the Cancel answer sets it to
+        ' True.
         If booIsPatternSaved Then 'The pattern was saved, so we just activate the 'Dispose()' workaround  as if they pressed CTRL + S
             Try
                 Kill_Me()
             Catch ex As Exception
                 MsgBox("Unable to complete requested operation, media is full or write protected!", MsgBoxStyle.Exclamation, "Rread/Write I/O Error")
             End Try
-            ty = False
+            booCancel = False
         Else 'pattern was not saved, we test all scenarios :P
 
             If UsrInteract.IsGeneratorsOn() = False Then 'No paint generator or pattern filter or fractal is on so no pattern is being generated =)
@@ -156,28 +155,28 @@ Partial Public Class frmMain
                 Catch ex As Exception
                     MsgBox("Unable to complete requested operation, media is full or write protected!", MsgBoxStyle.Exclamation, "Rread/Write I/O Error")
                 End Try
-                ty = False
+                booCancel = False
             Else 'This IS A MORON TEST, WHY? BECAUSE IF THE USER ENABLED A FUCKING GENERATOR THEN WHAT THE FUCK DID HE WANTED TO GENERATE IF NOT A PATTERN? LMAO...
 
                 Select Case MsgBox("Do you want to save the generated texture pattern?", MsgBoxStyle.YesNoCancel, "Save Pattern")
                     Case MsgBoxResult.Yes
-                        ' The bitmap save (Ctrl + S) runs, then the same exit work as No; ty
+                        ' The bitmap save (Ctrl + S) runs, then the same exit work as No; booCancel
                         ' keeps its False value, so disposal goes ahead.
                         PNGToolStripMenuItem.PerformClick()
                         Kill_Me()
                     Case MsgBoxResult.No
                         Kill_Me()
-                        ty = False
+                        booCancel = False
                     Case MsgBoxResult.Cancel
-                        ' On Cancel, ty stays True, and both Kill_Me and the base Dispose are
+                        ' On Cancel, booCancel stays True, and both Kill_Me and the base Dispose are
                         ' skipped.
-                        ty = True
+                        booCancel = True
                 End Select
 
             End If
         End If
 
-        If Not ty Then
+        If Not booCancel Then
 
             Try
                 ' Designer-created components are released only on an explicit Dispose, not from
@@ -193,7 +192,7 @@ Partial Public Class frmMain
 
         Else
 
-            If ty = Activate Then
+            If booCancel = True Then
 
             End If
 

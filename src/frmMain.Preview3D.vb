@@ -123,7 +123,7 @@ Partial Public Class frmMain
         Render()
     End Sub
 
-    Private Sub BackColour_Click(sender As System.Object, e As System.EventArgs) Handles lblBackColor.Click
+    Private Sub lblBackColor_Click(sender As System.Object, e As System.EventArgs) Handles lblBackColor.Click
         Dim diaColours As New ColorDialog
 
         If diaColours.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -131,7 +131,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub rbtBox_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbtFlat.CheckedChanged
+    Private Sub rbtFlat_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles rbtFlat.CheckedChanged
         If rbtFlat.Checked = True Then
             nudRadius.Increment = 1
             ' For the box, Radius is the width and Rows the height; Columns has no use there. Each
@@ -192,8 +192,6 @@ Partial Public Class frmMain
     '3 DIMENSIONAL VIEW
 
     Public Function InitializeGraphics() As Boolean
-        Dim Ex_Exception As DirectXException
-
         Try
 
             Dim dppParams As New  _
@@ -215,7 +213,6 @@ Partial Public Class frmMain
             OnResetDevice(devDevice, Nothing)
         Catch Te_Exception As DirectXException
 
-            Ex_Exception = Te_Exception
             Return False
         End Try
         Return True
@@ -388,11 +385,11 @@ Partial Public Class frmMain
         Dim VBuffer As System.Array
         Dim TBuffer As System.Array
 
-        Dim abyFlags(0) As Integer
-        abyFlags(0) = m.NumberVertices
+        Dim intRanks(0) As Integer
+        intRanks(0) = m.NumberVertices
 
-        VBuffer = m.VertexBuffer.Lock(0, GetType(CustomVertex.PositionNormal), 0, abyFlags)
-        TBuffer = mshTexObject.VertexBuffer.Lock(0, GetType(CustomVertex.PositionNormalTextured), 0, abyFlags)
+        VBuffer = m.VertexBuffer.Lock(0, GetType(CustomVertex.PositionNormal), 0, intRanks)
+        TBuffer = mshTexObject.VertexBuffer.Lock(0, GetType(CustomVertex.PositionNormalTextured), 0, intRanks)
 
         For intIterator As Integer = 0 To VBuffer.Length - 1
             Dim Vertex = CType(VBuffer.GetValue(intIterator), CustomVertex.PositionNormal)
@@ -421,8 +418,8 @@ Partial Public Class frmMain
 
         ' Three 16-bit indices per triangle; the new mesh was created without 32-bit indices, so
         ' Short is the matching type. Vertex order was kept, so the indices copy unchanged.
-        abyFlags(0) = m.NumberFaces * 3
-        VBuffer = m.LockIndexBuffer(GetType(Short), 0, abyFlags)
+        intRanks(0) = m.NumberFaces * 3
+        VBuffer = m.LockIndexBuffer(GetType(Short), 0, intRanks)
         mshTexObject.IndexBuffer.SetData(VBuffer, 0, 0)
         m.UnlockIndexBuffer()
         ' The source mesh is no longer needed once its geometry is copied

@@ -39,7 +39,7 @@ Partial Public Class frmMain
     Friend WithEvents lblHybrid As CalsaVel.SliceOnOffButton
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents cobSeamRetouch As System.Windows.Forms.ToolStripComboBox
-    Friend WithEvents F53eToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LoadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

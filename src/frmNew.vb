@@ -60,7 +60,7 @@ Public Class frmNew
         End Try
     End Sub
 
-    Sub RealTime1()
+    Sub RealTimeUpdate()
         Try
             ' Exceptions from the regeneration are dropped, so a spinner change shows no message.
             If chkRealTime.CheckState = CheckState.Checked Then
@@ -207,7 +207,7 @@ Public Class frmNew
     End Sub
 
     Private Sub numUPDWN_H_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numUPDWN_H.ValueChanged
-        RealTime1()
+        RealTimeUpdate()
     End Sub
 
     Private Sub numUPDWN_W_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles numUPDWN_W.KeyUp
@@ -219,7 +219,7 @@ Public Class frmNew
     End Sub
 
     Private Sub numUPDWN_W_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numUPDWN_W.ValueChanged
-        RealTime1()
+        RealTimeUpdate()
     End Sub
 
     Private Sub frmNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click

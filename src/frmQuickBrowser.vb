@@ -15,7 +15,7 @@ Public Class frmQuickBrowser
     Dim UsrInteract As New UserInteract
     
     '-------------------------------------------------------------------------------------
-    Private Sub frmQuickSettings_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmQuickBrowser_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
 
         ' check if tooltips are on
         If booTooltip = False Then ToolTip1.Dispose()

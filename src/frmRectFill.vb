@@ -28,7 +28,7 @@ Public Class frmRectFill
         imgTexFill.Location = New Point(5, 35)
         Try
             imgTexFill.Image = bmpCropBitmap
-            ' Assigning Value raises ValueChanged and so RealTime1. Height is set first, so the
+            ' Assigning Value raises ValueChanged and so RealTimeUpdate. Height is set first, so the
             ' width is briefly still the old value.
             numUPDWN_H.Value = bmpCropBitmap.Height
             numUPDWN_W.Value = bmpCropBitmap.Width
@@ -248,7 +248,7 @@ Public Class frmRectFill
     End Sub
 
     Private Sub numUPDWN_W_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numUPDWN_W.ValueChanged
-        RealTime1()
+        RealTimeUpdate()
     End Sub
 
     Private Sub numUPDWN_H_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles numUPDWN_H.KeyUp
@@ -260,13 +260,13 @@ Public Class frmRectFill
     End Sub
 
     Private Sub numUPDWN_H_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numUPDWN_H.ValueChanged
-        RealTime1()
+        RealTimeUpdate()
     End Sub
 
     ''' <summary>
     ''' All exceptions are swallowed, so a failed regeneration leaves the previous preview in place.
     ''' </summary>
-    Public Sub RealTime1()
+    Public Sub RealTimeUpdate()
         Try
             ' not so realtime if intermidiate value are incorrect, but if we press Enter wrong value is deleted
             If chkRealTime.CheckState = Windows.Forms.CheckState.Checked Then

@@ -5,7 +5,7 @@ Public Class frmResize
     ''' Current target size that Half and Double step from.
     ''' </summary>
     Dim szeSize As Size
-    Private MAinServ As New MainServices
+    Private MainServ As New MainServices
     ''' <summary>
     ''' Set by Generate; makes the next Half or Double start from the original size.
     ''' </summary>
@@ -61,20 +61,20 @@ Public Class frmResize
         Me.imgPreview.Location = New Point(5, 35)
     End Sub
 
-    Private Sub NumericUpDown1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudW.KeyUp
+    Private Sub nudW_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudW.KeyUp
         ' With auto update on, every key release regenerates the preview.
         If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
-    Private Sub NumericUpDown2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudH.KeyUp
+    Private Sub nudH_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles nudH.KeyUp
         If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
-    Private Sub NumericUpDown1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nudW.MouseDown
+    Private Sub nudW_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nudW.MouseDown
         If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
-    Private Sub NumericUpDown2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nudH.MouseDown
+    Private Sub nudH_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nudH.MouseDown
         If Me.chkRealTime.CheckState = CheckState.Checked Then Me.Button2.PerformClick()
     End Sub
 
@@ -107,7 +107,7 @@ Public Class frmResize
             ' A copy, so the main image does not share the object still shown in the preview.
             frmMain.imgMain.Image = DirectCast(Me.imgPreview.Image.Clone, Image)
             bmpResizeX = DirectCast(Me.imgPreview.Image.Clone, Bitmap)
-            MAinServ.AfterLoad()
+            MainServ.AfterLoad()
         Catch ex As System.Exception
             'silent failure: don't care
         End Try

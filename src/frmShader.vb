@@ -28,7 +28,6 @@ Public Class frmShader
 
     Private Sub SizeCheck(ByVal bmpBitmap As Bitmap, ByVal booBumpOrNorm As Boolean)
 
-        Dim booResult As Boolean = True
         Me.Text = "Working..."
         Me.Refresh()
 
@@ -55,8 +54,7 @@ Public Class frmShader
                             ' which is used only for the size test.
                             frmMain.imgMain.Image = cBump.Create(frmMain.bmpDefault, CBool(chkMapInvert.CheckState))
                             intImageMode = 2
-                        ' booResult is always True, so this branch is the normal map.
-                        Case booResult
+                        Case True
                             frmMain.imgMain.Image = cNormal.Create(frmMain.bmpDefault, CBool(chkMapInvert.CheckState), CBool(chkDirection.CheckState), CBool(chkNormalization.CheckState))
                             intImageMode = 1
                     End Select
@@ -66,7 +64,7 @@ Public Class frmShader
                 Case False
                     frmMain.imgMain.Image = cBump.Create(frmMain.bmpDefault, CBool(chkMapInvert.CheckState))
                     intImageMode = 2
-                Case booResult
+                Case True
                     frmMain.imgMain.Image = cNormal.Create(frmMain.bmpDefault, CBool(chkMapInvert.CheckState), CBool(chkDirection.CheckState), CBool(chkNormalization.CheckState))
                     intImageMode = 1
             End Select

@@ -54,7 +54,7 @@ Public Class frmSysInfo
         End Try
     End Function
 
-    Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSysInfo_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim drives() As String, drs As String
         drives = Directory.GetLogicalDrives()
         For Each drs In drives
@@ -89,7 +89,7 @@ Public Class frmSysInfo
     Private Sub lstDrives_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDrives.SelectedIndexChanged
         Try
             ' The list index is reused as an index into My.Computer.FileSystem.Drives, so
-            ' lstDrives must stay in the order Form1_Load fills it. Example: 536870912000 bytes /
+            ' lstDrives must stay in the order frmSysInfo_Load fills it. Example: 536870912000 bytes /
             ' 1024^3 = 500 GB.
             MsgBox("Free Space: " & Math.Round(Convert.ToDouble(Val(My.Computer.FileSystem.Drives(lstDrives.SelectedIndex).AvailableFreeSpace)) / 1024 / 1024 / 1024, 2) _
                    & " GB" & vbCrLf & "Total Space: " & Math.Round(Convert.ToDouble(Val(My.Computer.FileSystem.Drives(lstDrives.SelectedIndex).TotalSize)) / 1024 / 1024 / 1024, 2) & _

@@ -255,7 +255,7 @@ Public Class frmThemeEditor
             booIsSomethingLoaded = True
         End If
     End Sub
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSkinName.TextChanged
+    Private Sub txtSkinName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSkinName.TextChanged
         Me.txtSkinName.Text = UsrInteract.RemoveForbidden(Me.txtSkinName.Text)
         Me.txtSkinName.SelectionStart = Me.txtSkinName.Text.Length
     End Sub
@@ -322,10 +322,10 @@ Public Class frmThemeEditor
                 SkinCargo(5) = booDynamicColor
                 SkinCargo(6) = booVisualStyles
                 If IO.File.Exists(strDefDir & "\Slice_Skins\" & txtSkinName.Text & ".slt") = True Then
-                    Dim Res1 As MsgBoxResult
-                    Res1 = MsgBox(txtSkinName.Text & " already exists!" & ControlChars.NewLine & _
+                    Dim msgResult As MsgBoxResult
+                    msgResult = MsgBox(txtSkinName.Text & " already exists!" & ControlChars.NewLine & _
                                   "Do you want to replace it?", MsgBoxStyle.YesNo, "Replace File?")
-                    If Res1 = MsgBoxResult.Yes Then
+                    If msgResult = MsgBoxResult.Yes Then
                         BinSerW.Serialize(strDefDir & "\Slice_Skins\" & txtSkinName.Text, SkinCargo, ".slt")
                         lstSkins.Items.Clear()
                         FillList(strDefDir & "\Slice_Skins\", lstSkins)

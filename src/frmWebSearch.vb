@@ -2,12 +2,11 @@ Public Class frmWebSearch
 
     ' event handler on btnGo
     Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGo.Click
-        Dim GoogleImages As Boolean = True
         Dim theGoogleWS As New UserInteract
         ' Images unchecked means the search option is chosen, so a general web search runs.
         If rbtImages.Checked = False Then
             theGoogleWS.SearchGoogle(txtGoogleIt.Text, False)
-        ElseIf rbtImages.Checked = GoogleImages Then
+        ElseIf rbtImages.Checked = True Then
             theGoogleWS.SearchGoogle(txtGoogleIt.Text, True)
         End If
         ' Focus returns to the text box so the next keywords can be typed at once.
