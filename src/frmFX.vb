@@ -1,5 +1,4 @@
 Imports System.Runtime.InteropServices
-Imports FX_LAB
 Imports Utilities.Media.Image
 Imports System.Drawing.Drawing2D
 Public Class frmFX

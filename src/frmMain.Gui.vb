@@ -1,10 +1,8 @@
 Imports System.Math
-Imports FX_LAB.PixelToolBox
 
 ' Direct X
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.Direct3D
-Imports Microsoft.DirectX.Direct3DX
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,3 @@
-Imports CalsaVel.fX
 Imports System
 Imports System.IO
 Imports System.Math
@@ -15,7 +14,6 @@ Imports System.Windows.Forms
 Imports System.Drawing.Color
 Imports System.Drawing.Rectangle
 Imports System.ComponentModel
-Imports System.Math.DivRem
 Imports System.Array
 Imports System.Nullable
 Imports System.Security

@@ -1,4 +1,3 @@
-Imports FX_LAB_API.FX_LAB
 Imports System.IO
 Imports System.Drawing.Drawing2D
 Imports System.Resources
@@ -6,9 +5,6 @@ Imports Photoshop
 Imports System.Management
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports Microsoft.VisualBasic.VBMath
-
-
-Imports FX_LAB_API
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,3 @@
-Imports FX_LAB.FX_Objects
-Imports FX_LAB.Filters
-Imports FX_LAB.Colors
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.Direct3D
 

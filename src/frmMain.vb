@@ -3,7 +3,6 @@ Imports System.Drawing
 Imports System.Drawing.Imaging
 Imports System.Drawing.Drawing2D
 Imports System.Timers
-Imports FX_LAB
 Imports System
 Imports System.Numerics
 Imports System.Runtime.InteropServices
@@ -15,7 +14,6 @@ Imports System.ComponentModel.Container
 Imports System.Drawing.Brushes
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.Direct3D
-Imports Microsoft.DirectX.Direct3DX
 Imports System.Math
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain

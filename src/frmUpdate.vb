@@ -1,5 +1,4 @@
 Imports CalsaVel.Brarora.FTP_CON
-Imports FX_LAB.Summarization
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.IO
 Imports System.Configuration.ConfigurationManager
