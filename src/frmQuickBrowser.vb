@@ -48,10 +48,10 @@ Public Class frmQuickBrowser
 
                 ' The extension is lower-cased so ".EXE" also matches. A file with no extension
                 ' falls to the image branch.
-                Dim strIsImage As String = Path.GetExtension(OpenFD.FileName).ToLower
+                Dim strExt As String = Path.GetExtension(OpenFD.FileName).ToLower
 
                 'exe ?
-                If strIsImage = ".exe" Then
+                If strExt = ".exe" Then
                     ' set the icon, then is executable (a failed icon leaves both as they were)
                     tbbBrowse.BackgroundImage = IconXtractor.GetIcon(OpenFD.FileName, IconXtractor.IconType.SmallIcon).ToBitmap
                     booIsExe = True
@@ -64,7 +64,7 @@ Public Class frmQuickBrowser
 
                 Else ' no exe
 
-                    If strIsImage <> ".exe" Then
+                    If strExt <> ".exe" Then
 
                         'Not Targa ?
                         If Path.GetExtension(OpenFD.FileName).ToLower <> ".tga" Then
